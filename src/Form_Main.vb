@@ -1,0 +1,148 @@
+#Region "Imports"
+
+
+#End Region
+
+Partial Public Class Form_Main
+    Inherits System.Windows.Forms.Form
+
+#Region "Public Variables"
+
+    ''' <summary>
+    ''' These fields are Public and mutable, so other classes can change them. Nothing here
+    ''' synchronises access, so they should be touched only from the UI thread.
+    ''' </summary>
+    Public PRV_DB_Saving As Boolean = False
+    Public PRV_DB_Key As String = ""
+    Public PRV_TreeCategory As String = ""
+    Public PRV_TreeSeriesID As String = ""
+    Public PRV_TreeSeriesName As String = ""
+    Public PRV_TreeRefreshing As Boolean = False
+    Public PRV_DBFile_Series As String = ""
+    Public PRV_DBFile_Categories As String = ""
+    Public PRV_DBFile_Video As String = ""
+    Public PRV_DBFile_Bloopers As String = ""
+    ''' <summary>
+    ''' The posters, fan art and actor page counters all start at 0 until something sets them.
+    ''' </summary>
+    Public PRV_Posters_ID As String = ""
+    Public PRV_Posters_CPage As Integer = 0
+    Public PRV_Posters_TPage As Integer = 0
+    Public PRV_Fanart_ID As String = ""
+    Public PRV_Fanart_CPage As Integer = 0
+    Public PRV_Fanart_TPage As Integer = 0
+    Public PRV_Actor_ID As String = ""
+    Public PRV_Actor_CPage As Integer = 0
+    Public PRV_Actor_TPage As Integer = 0
+    ''' <summary>
+    ''' This stays Nothing until it is assigned, so readers must check for Nothing before using it.
+    ''' </summary>
+    Public DAT_ImageMenu_Picture As PictureBox = Nothing
+    Public PRV_AlreadySearched As Boolean = False
+    Public FILTER_Text As String = ""
+    Public FILTER_Last As String = ""
+    Public FILTER_Highlight As Boolean = False
+    ''' <summary>
+    ''' These start at -1, which lies outside any zero-based index range.
+    ''' </summary>
+    Public FILTER_PosCat As Integer = -1
+    Public FILTER_PosName As Integer = -1
+    Public FILTER_Bloopers_Last As String = ""
+    Public FILTER_Bloopers_Highlight As Boolean = False
+    Public FILTER_Bloopers_Pos As Integer = -1
+    Public PRV_Selected_Actor As String = ""
+
+#End Region
+
+#Region "Controls"
+
+    ''' <summary>
+    ''' Each WithEvents field re-wires its Handles clauses whenever it is assigned. Replacing a
+    ''' control therefore moves its event handlers to the new instance and detaches them from the
+    ''' old one.
+    ''' </summary>
+    Friend WithEvents ListView_Cast As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents TabControl_Tv As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage_Series As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Cast As System.Windows.Forms.TabPage
+    Friend WithEvents TreeView_TV As System.Windows.Forms.TreeView
+    Friend WithEvents TB_Movie_Released As System.Windows.Forms.TextBox
+    Friend WithEvents TB_Movie_Title As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TB_Movie_Writer As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents TB_Movie_Director As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage_Posters As System.Windows.Forms.TabPage
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents TB_Movie_PG As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TB_Movie_Genre As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage_Fanart As System.Windows.Forms.TabPage
+    Friend WithEvents TextBox40 As System.Windows.Forms.TextBox
+    Friend WithEvents PB_Movie_Poster As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Cast_Actor As System.Windows.Forms.PictureBox
+    Friend WithEvents Label_EpOverview As System.Windows.Forms.Label
+    Friend WithEvents PB_Add_Movie As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Config As System.Windows.Forms.PictureBox
+    Friend WithEvents Label_Line As System.Windows.Forms.Label
+    ''' <summary>
+    ''' PB_Star_1 to PB_Star_10 are ten separate boxes, and PictureBox_Star0 to PictureBox_Star2 are
+    ''' a separate set of three.
+    ''' </summary>
+    Friend WithEvents PB_Star_1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Star_10 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Star_9 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Star_8 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Star_7 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Star_6 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Star_5 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Star_4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Star_3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Star_2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox_Star0 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox_Star1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox_Star2 As System.Windows.Forms.PictureBox
+    Friend WithEvents TabPage_AddSeries As System.Windows.Forms.TabPage
+    Friend WithEvents PB_GetData As System.Windows.Forms.PictureBox
+    Friend WithEvents TB_SearchMovie As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Status As System.Windows.Forms.Label
+    Friend WithEvents ListView_SearchMovie As System.Windows.Forms.ListView
+    Friend WithEvents PB_SearchBanner As System.Windows.Forms.PictureBox
+    Friend WithEvents ColumnHeader_ID As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader_Series As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader_Aired As System.Windows.Forms.ColumnHeader
+    Friend WithEvents PB_Donate As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Blank_Actor As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Posters_4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Posters_1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Posters_3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Posters_2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Posters_5 As System.Windows.Forms.PictureBox
+    Friend WithEvents PB_Posters_6 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label_Config As System.Windows.Forms.Label
+    Friend WithEvents PB_Posters_Next As System.Windows.Forms.PictureBox
+
+#End Region
+
+    ''' <summary>
+    ''' InitializeComponent must run first because it assigns the WithEvents fields. Until then
+    ''' those fields are Nothing, and no Handles event is attached.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' The container is disposed only on an explicit Dispose. During finalization its managed
+        ' objects may already be collected.
+        If disposing Then
+            If components IsNot Nothing Then components.Dispose()
+        End If
+        ' The base call runs in both cases so the form always releases its own resources.
+        MyBase.Dispose(disposing)
+    End Sub
+
+End Class
