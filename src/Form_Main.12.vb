@@ -61,7 +61,7 @@ Partial Public Class Form_Main
 
     Private Sub PB_Facebook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_Facebook.Click
         Try
-            System.Diagnostics.Process.Start(PRG_Facebook_URL)
+            System.Diagnostics.Process.Start(WEB_Facebook_URL)
         Catch ex As Exception
             Update_LOG("ERROR [PB_Facebook_Click] [" & ex.Message & "]", False)
         End Try

@@ -56,6 +56,7 @@ Partial Public Class Form_Main
 
 #Region "Controls"
 
+    Private components As System.ComponentModel.IContainer
     ''' <summary>
     ''' Each WithEvents field re-wires its Handles clauses whenever it is assigned. Replacing a
     ''' control therefore moves its event handlers to the new instance and detaches them from the

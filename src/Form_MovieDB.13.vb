@@ -42,7 +42,7 @@ Partial Public Class Form_MovieDB
 #Region "Buttons"
 
 	Private Sub PB_Facebook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_Facebook.Click
-		Process.Start(Module_Functions.PRG_Facebook_URL)
+		Process.Start(Module_Internet.WEB_Facebook_URL)
 	End Sub
 
 #End Region

@@ -58,7 +58,7 @@ Partial Public Class Form_MovieDB
     ''' <summary>
     ''' This starts as Nothing, so any code reading it must check for Nothing first.
     ''' </summary>
-    Dim DAT_ImageMenu_Picture As Image = Nothing
+    Dim DAT_ImageMenu_Picture As PictureBox = Nothing
     ''' <summary>
     ''' Starts False until a search has run.
     ''' </summary>

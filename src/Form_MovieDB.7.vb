@@ -13,7 +13,7 @@ Partial Public Class Form_MovieDB
 #Region "Form Load"
 
     Private Sub Form_TVShowDB_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        init_Data()
+        Init_PRG_Data()
         ' The video table starts empty on every load.
         PRV_DB_VideoHT = New Hashtable
 
