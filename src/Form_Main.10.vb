@@ -8,7 +8,7 @@ Partial Public Class Form_Main
 
 #Region "********** Movie Tab **********"
 
-    Private Sub PB_Movie_Backdrop_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_Movie_Backdrop_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Movie_Backdrop.Click
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ShowFull_Image(PB_Movie_Backdrop.Tag, TB_Movie_Title.Text)
@@ -248,7 +248,7 @@ Partial Public Class Form_Main
         End If
     End Sub
 
-    Private Sub PB_Posters_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_Posters_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Posters_1.Click, PB_Posters_2.Click, PB_Posters_3.Click, PB_Posters_4.Click, PB_Posters_5.Click, PB_Posters_6.Click
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ' The Tag (image path) is passed both as the image and as its title.
@@ -366,7 +366,7 @@ Partial Public Class Form_Main
         Show_Fanart(PRV_Fanart_ID)
     End Sub
 
-    Private Sub PB_Fanart_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_Fanart_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Fanart_1.Click, PB_Fanart_2.Click, PB_Fanart_3.Click, PB_Fanart_4.Click, PB_Fanart_5.Click, PB_Fanart_6.Click
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 If sender.tag <> "" Then ShowFull_Image(sender.Tag, sender.tag)

@@ -117,7 +117,7 @@ Partial Public Class Form_Main
     End Sub
 
     'SHOW FULL IMAGES - ACTOR IMAGES
-    Private Sub PB_Images_Click(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub PB_Images_Click(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PB_Images_01.Click, PB_Images_02.Click, PB_Images_03.Click, PB_Images_04.Click, PB_Images_05.Click, PB_Images_06.Click, PB_Images_07.Click, PB_Images_08.Click, PB_Images_09.Click, PB_Images_10.Click, PB_Images_11.Click, PB_Images_12.Click
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ' The Tag is passed as both arguments. An empty Tag means the slot has no picture,
@@ -240,7 +240,7 @@ Partial Public Class Form_Main
                     PB_RND_IMG_4.Image = PB_DWL_Fanart.Image
                     Application.DoEvents()
                     ' Image.FromFile keeps the file open for as long as the image is in use.
-                    PB_RND_IMG_4.Image = Image.FromFile(My_ArrayList.Item(3))
+                    PB_RND_IMG_4.Image = Image.FromFile(Path.GetFullPath(My_ArrayList.Item(3)))
                     PB_RND_IMG_4.Tag = My_ArrayList.Item(3)
                     PB_RND_IMG_4.Visible = True
                 Else
@@ -251,7 +251,7 @@ Partial Public Class Form_Main
                 If My_ArrayList.Count > 2 Then
                     PB_RND_IMG_3.Image = PB_DWL_Fanart.Image
                     Application.DoEvents()
-                    PB_RND_IMG_3.Image = Image.FromFile(My_ArrayList.Item(2))
+                    PB_RND_IMG_3.Image = Image.FromFile(Path.GetFullPath(My_ArrayList.Item(2)))
                     PB_RND_IMG_3.Tag = My_ArrayList.Item(2)
                     PB_RND_IMG_3.Visible = True
                     Application.DoEvents()
@@ -263,7 +263,7 @@ Partial Public Class Form_Main
                 If My_ArrayList.Count > 1 Then
                     PB_RND_IMG_2.Image = PB_DWL_Fanart.Image
                     Application.DoEvents()
-                    PB_RND_IMG_2.Image = Image.FromFile(My_ArrayList.Item(1))
+                    PB_RND_IMG_2.Image = Image.FromFile(Path.GetFullPath(My_ArrayList.Item(1)))
                     PB_RND_IMG_2.Tag = My_ArrayList.Item(1)
                     PB_RND_IMG_2.Visible = True
                     Application.DoEvents()
@@ -274,14 +274,14 @@ Partial Public Class Form_Main
                 End If
                 PB_RND_IMG_1.Image = PB_DWL_Fanart.Image
                 Application.DoEvents()
-                PB_RND_IMG_1.Image = Image.FromFile(My_ArrayList.Item(0))
+                PB_RND_IMG_1.Image = Image.FromFile(Path.GetFullPath(My_ArrayList.Item(0)))
                 PB_RND_IMG_1.Tag = My_ArrayList.Item(0)
                 PB_RND_IMG_1.Visible = True
 
             Else
-                ' RndNumber is Count-1, so each draw falls in 0..Count-2. Count is at least 5
-                ' here, so at least 4 distinct values exist for the 4 draws.
-                Dim RndNumber As Double = My_ArrayList.Count - 1
+                ' RndNumber is Count, so each draw falls in 0..Count-1. Count is at least 5 here,
+                ' so at least 4 distinct values exist for the 4 draws.
+                Dim RndNumber As Double = My_ArrayList.Count
 
                 ' The shared hashtable keeps the four chosen indices distinct within one rotation.
                 FileName = CType(My_ArrayList.Item(Rotate_Fanart_GetRnd(My_Hashtable, RndNumber)), String)
@@ -332,13 +332,13 @@ Partial Public Class Form_Main
             Return RndValue
         Catch ex As Exception
             Update_LOG("ERROR [Rotate_Fanart_GetRnd] [" & ex.Message & "]", False)
-            ' On error, my_MaxNumber is returned. It is still a valid index for the caller, since
-            ' it equals Count-1.
-            Return my_MaxNumber
+            ' On error, my_MaxNumber - 1 is returned. It is still a valid index for the caller,
+            ' since it equals Count-1.
+            Return my_MaxNumber - 1
         End Try
     End Function
 
-    Private Sub PB_RND_IMG_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_RND_IMG_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_RND_IMG_1.Click, PB_RND_IMG_2.Click, PB_RND_IMG_3.Click, PB_RND_IMG_4.Click
         Try
             ' Boxes hidden for lack of a backdrop have an empty Tag and ignore clicks.
             If sender.tag <> "" Then

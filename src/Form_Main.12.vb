@@ -100,7 +100,7 @@ Partial Public Class Form_Main
             If DAT_ImageMenu_Picture IsNot Nothing Then
                 'FILE IMAGE
                 If DAT_ImageMenu_Picture.tag <> "" Then
-                    CopyToClipboard(Image.FromFile(DAT_ImageMenu_Picture.tag), Me, 10)
+                    CopyToClipboard(Image.FromFile(Path.GetFullPath(DAT_ImageMenu_Picture.tag)), Me, 10)
                 End If
 
             End If
@@ -125,7 +125,7 @@ Partial Public Class Form_Main
     End Sub
 
 
-    Private Sub PB_SearchBanner_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_SearchBanner_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_SearchBanner.Click
         Try
             ' The image menu needs both a loaded image and a file path in Tag. Otherwise any mouse
             ' button opens CMS_NoImage.
@@ -517,6 +517,7 @@ Partial Public Class Form_Main
 
         'CLEAR SEARCH BOX
         TB_Filter.Text = ""
+        FILTER_Text = ""
         ' Resets the match position and the highlight flag as well as the colours.
         remove_Highlight()
 

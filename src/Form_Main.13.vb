@@ -187,7 +187,7 @@ Partial Public Class Form_Main
             PB_Bloopers_6.Tag = ""
             PB_Bloopers_6.Visible = False
         Else
-            pos = PRV_DB_BloopersGallery.Count - 1
+            pos = PRV_DB_BloopersGallery.Count
 
             t_file = PRV_DB_BloopersGallery.Item(Rotate_Fanart_GetRnd(my_disordered, pos))
             Show_Youtube_Image(PB_Bloopers_1, t_file)
@@ -237,7 +237,7 @@ Partial Public Class Form_Main
                 End If
             End If
 
-            my_PictureBox.Image = System.Drawing.Image.FromFile(DB_PATH_Images_Youtube & my_YoutubeID & ".jpg")
+            my_PictureBox.Image = System.Drawing.Image.FromFile(Path.GetFullPath(DB_PATH_Images_Youtube & my_YoutubeID & ".jpg"))
             my_PictureBox.Tag = my_YoutubeID
 
 

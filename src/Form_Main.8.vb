@@ -299,6 +299,7 @@ Partial Public Class Form_Main
 
                 If Not IsNothing(ListView_Cast.SelectedItems(0).Name) Then
                     Dim _name As String = ListView_Cast.SelectedItems(0).Name
+                    PRV_Selected_Actor = ListView_Cast.SelectedItems(0).Text
                     ' Actor data is cached per id and downloaded only on first selection.
                     If Not IO.File.Exists(DB_PATH_Actors & "actor-" & _name & ".xml") Then
                         Update_Status("Downloading [" & ListView_Cast.SelectedItems(0).Text & "] data, please wait...", False)

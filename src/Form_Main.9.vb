@@ -470,7 +470,7 @@ Partial Public Class Form_Main
             '
             If IO.File.Exists(Image_Thumb) Then 'Show Thumbnail
                 Try
-                    my_PictureBox.Image = System.Drawing.Image.FromFile(Image_Thumb)
+                    my_PictureBox.Image = System.Drawing.Image.FromFile(IO.Path.GetFullPath(Image_Thumb))
                     ' Tag holds the full-size path that the click handlers pass to ShowFull_Image.
                     my_PictureBox.Tag = my_ImagePath & Image_ThumbName
                     System.Windows.Forms.Application.DoEvents()
@@ -501,7 +501,7 @@ Partial Public Class Form_Main
         End Try
     End Function
 
-    Private Sub PB_Cast_Actor_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_Cast_Actor_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Cast_Actor.Click
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ShowFull_Image(PB_Cast_Actor.Tag, PRV_Selected_Actor)
@@ -519,7 +519,7 @@ Partial Public Class Form_Main
         End Try
     End Sub
 
-    Private Sub PB_Series_Season_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_Series_Season_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Movie_Poster.Click
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ShowFull_Image(Me.PB_Movie_Poster.Tag, Me.TB_Movie_Title.Text)

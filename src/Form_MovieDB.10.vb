@@ -637,7 +637,7 @@ Partial Public Class Form_MovieDB
 
 #Region " A C T O R   I M A G E  M E N U "
 
-    Private Sub PB_Cast_Actor_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_Cast_Actor_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Cast_Actor.Click
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -674,7 +674,7 @@ Partial Public Class Form_MovieDB
 
 #Region " M O V I E   P O S T E R   M E N U "
 
-    Private Sub PB_Series_Season_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_Series_Season_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Movie_Poster.Click
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -714,7 +714,7 @@ Partial Public Class Form_MovieDB
 
 #Region " M O V I E   B A C K D R O P   M E N U "
 
-    Private Sub PB_Movie_Backdrop_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_Movie_Backdrop_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Movie_Backdrop.Click
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++

@@ -235,7 +235,7 @@ Partial Public Class Form_MovieDB
     ''' The box's Tag is empty when it has no image, so a left click then does nothing. sender is
     ''' late bound.
     ''' </summary>
-    Private Sub PB_Posters_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_Posters_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Posters_1.Click, PB_Posters_2.Click, PB_Posters_3.Click, PB_Posters_4.Click, PB_Posters_5.Click, PB_Posters_6.Click
         '####  SHOW FULL IMAGE (Left Mouse)
         '####  SHOW AS IMAGE OR THUMBNAIL (Right Mouse)
         Try
@@ -367,7 +367,7 @@ Partial Public Class Form_MovieDB
     ''' Same click handling as PB_Posters_Click. A left click needs a non-empty Tag, and a right
     ''' click records the box for the menu.
     ''' </summary>
-    Private Sub PB_Fanart_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_Fanart_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Fanart_1.Click, PB_Fanart_2.Click, PB_Fanart_3.Click, PB_Fanart_4.Click, PB_Fanart_5.Click, PB_Fanart_6.Click
         Try
             '####  SHOW FULL IMAGE (Left Mouse)
             '####  SHOW AS IMAGE OR THUMBNAIL (Right Mouse)

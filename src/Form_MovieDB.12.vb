@@ -80,7 +80,7 @@ Partial Public Class Form_MovieDB
         End If
     End Sub
 
-    Private Sub PB_Images_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_Images_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Images_01.Click, PB_Images_02.Click, PB_Images_03.Click, PB_Images_04.Click, PB_Images_05.Click, PB_Images_06.Click, PB_Images_07.Click, PB_Images_08.Click, PB_Images_09.Click, PB_Images_10.Click, PB_Images_11.Click, PB_Images_12.Click
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ' The same Tag value is passed as both arguments of ShowFull_Image.
@@ -319,7 +319,7 @@ Partial Public Class Form_MovieDB
 
 #Region " Fanart Images Rotating "
 
-    Private Sub PB_RND_IMG_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PB_RND_IMG_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_RND_IMG_1.Click, PB_RND_IMG_2.Click, PB_RND_IMG_3.Click, PB_RND_IMG_4.Click
         Try
             ' An empty Tag marks a cleared box, and both mouse buttons are ignored for it.
             If sender.tag <> "" Then

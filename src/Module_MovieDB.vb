@@ -161,7 +161,7 @@ Module Module_MovieDB
     ''' </summary>
     Public Function Resize_Image(ByVal my_ImageFile As String, ByVal my_Width As Integer, ByVal my_Height As Integer) As Boolean
         Try
-            Dim myImage As New Bitmap(Image.FromFile(my_ImageFile))
+            Dim myImage As New Bitmap(Image.FromFile(Path.GetFullPath(my_ImageFile)))
             Dim ImageResized As New Bitmap(my_Width, my_Height)
             Dim myGraphic As Graphics = Graphics.FromImage(ImageResized)
 
@@ -174,7 +174,7 @@ Module Module_MovieDB
                 myGraphic.DrawImage(myImage, New Rectangle(0, 0, my_Width, my_Height), New Rectangle(0, 0, myImage.Width, myImage.Height), GraphicsUnit.Pixel)
                 myGraphic.Dispose()
                 myEncoderParameters.Param(0) = New System.Drawing.Imaging.EncoderParameter(System.Drawing.Imaging.Encoder.Quality, 85L)
-                ImageResized.Save(Path.GetDirectoryName(my_ImageFile) & "\tmb_" & Path.GetFileName(my_ImageFile), myEncoderInfo, myEncoderParameters)
+                ImageResized.Save(Path.GetFullPath(Path.GetDirectoryName(my_ImageFile) & "\tmb_" & Path.GetFileName(my_ImageFile)), myEncoderInfo, myEncoderParameters)
 
                 myImage.Dispose()
                 ImageResized.Dispose()
@@ -188,7 +188,7 @@ Module Module_MovieDB
                 myGraphic.DrawImage(myImage, New Rectangle(0, 0, my_Width, my_Height), New Rectangle(0, 0, myImage.Width, myImage.Height), GraphicsUnit.Pixel)
                 myGraphic.Dispose()
                 myEncoderParameters.Param(0) = New System.Drawing.Imaging.EncoderParameter(System.Drawing.Imaging.Encoder.Quality, 85L)
-                ImageResized.Save(Path.GetDirectoryName(my_ImageFile) & "\tmb_" & Path.GetFileName(my_ImageFile), myEncoderInfo, myEncoderParameters)
+                ImageResized.Save(Path.GetFullPath(Path.GetDirectoryName(my_ImageFile) & "\tmb_" & Path.GetFileName(my_ImageFile)), myEncoderInfo, myEncoderParameters)
 
                 myImage.Dispose()
                 ImageResized.Dispose()
@@ -233,7 +233,7 @@ Module Module_MovieDB
                     .SizeMode = PictureBoxSizeMode.AutoSize
                     .Location = New Point(0, 0)
                     .Cursor = Cursors.Hand
-                    .Image = Image.FromFile(my_ImageFile)
+                    .Image = Image.FromFile(Path.GetFullPath(my_ImageFile))
                     .Tag = my_ImageFile
 
                     ' Too-wide pictures are fitted to the work area width less 10, then to the

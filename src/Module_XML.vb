@@ -37,7 +37,7 @@ Module Module_XML
             Dim result As String = ""
             ' A missing attribute makes Item return Nothing and this access throw, so missing and
             ' empty attributes both yield "".
-            result = my_XMLnode.Attributes.Item(my_Attribute).InnerText
+            result = my_XMLnode.Attributes(my_Attribute).InnerText
             Return result
         Catch ex As Exception
             Return ""
@@ -62,7 +62,7 @@ Module Module_XML
                 If my_Attribute = "" Then
                     result += node.InnerText & my_Separator
                 Else
-                    result += node.Attributes.Item(my_Attribute).InnerText & my_Separator
+                    result += node.Attributes(my_Attribute).InnerText & my_Separator
                 End If
                 If my_OnlyFirst Then Exit For
             Next
