@@ -126,6 +126,8 @@ Partial Public Class Form_Main
                 'Check resolution changes
                 If f_X > (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) Then f_X = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
                 If f_Y > (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) Then f_Y = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
+                ' Manual, so the saved position is not centered again when the window is shown.
+                Me.StartPosition = FormStartPosition.Manual
                 Me.Location = New Point(f_X, f_Y)
             End If
         Catch ex As Exception

@@ -25,9 +25,9 @@ Public Class CatalogueTests
         my_Program.AddMovie("lighthouse", "1001", "Drama")
         my_Program.AddMovie("paper", "1003", "Family")
 
-        TheProgram.Raise(my_Main.TreeView_TV, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(my_Program.MovieNode("1003"), MouseButtons.Right, 1, 0, 0))
+        my_Program.RightClickMovie("1003")
         my_Main.TSCB_Movie.SelectedItem = "Comedy"
-        TheProgram.Raise(my_Main.TreeView_TV, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(my_Program.MovieNode("1001"), MouseButtons.Right, 1, 0, 0))
+        my_Program.RightClickMovie("1001")
         my_Main.TSM_Del_Movie.PerformClick()
 
         Assert.Equal(New Dictionary(Of String, String) From {{"1003", "Comedy"}}, my_Program.SavedMovies())
@@ -57,8 +57,7 @@ Public Class CatalogueTests
         Dim my_Program As New TheProgram
         Dim my_Main As Form_Main = my_Program.Start()
         my_Program.AddMovie("lighthouse", "1001", "Drama")
-        my_Main.TreeView_TV.SelectedNode = my_Program.MovieNode("1001")
-        Application.DoEvents()
+        my_Program.SelectMovie("1001")
 
         TheProgram.Click(my_Main.CK_Watched)
         my_Main.CB_Movie_Location.Text = "Shelf 3"
@@ -68,8 +67,7 @@ Public Class CatalogueTests
         my_Main = my_Program.Restart()
         Assert.Equal("Watched", my_Program.MovieNode("1001").ImageKey)
         Assert.Contains("Shelf 3", my_Main.CB_Movie_Location.Items.Cast(Of String)())
-        my_Main.TreeView_TV.SelectedNode = my_Program.MovieNode("1001")
-        Application.DoEvents()
+        my_Program.SelectMovie("1001")
         Assert.True(my_Main.CK_Watched.Checked)
         Assert.Equal("Shelf 3", my_Main.CB_Movie_Location.Text)
     End Sub
@@ -85,7 +83,7 @@ Public Class CatalogueTests
         my_Program.Catalogue.<movie>.First(Function(m) m.@id = "1003").@name = "Paper Rockets Remastered"
         my_Program.Catalogue.Save(Path.Combine(my_Program.Folder, "test-catalogue.xml"))
 
-        TheProgram.Raise(my_Main.TreeView_TV, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(my_Program.MovieNode("1001"), MouseButtons.Right, 1, 0, 0))
+        my_Program.RightClickMovie("1001")
         my_Main.TSM_Upd_Movie.PerformClick()
         Assert.Equal("The Lighthouse Keeper - Extended", my_Program.MovieNode("1001").Text)
         Assert.Equal("Paper Rockets", my_Program.MovieNode("1003").Text)
@@ -104,10 +102,9 @@ Public Class CatalogueTests
         my_Program.AddMovie("lighthouse", "1001", "Drama")
         my_Program.AddMovie("paper", "1003", "Family")
         For Each my_ID As String In {"1001", "1003"}
-            my_Main.TreeView_TV.SelectedNode = my_Program.MovieNode(my_ID)
-            Application.DoEvents()
+            my_Program.SelectMovie(my_ID)
         Next
-        TheProgram.Raise(my_Main.TreeView_TV, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(my_Program.MovieNode("1003"), MouseButtons.Right, 1, 0, 0))
+        my_Program.RightClickMovie("1003")
         my_Main.TSM_Del_Movie.PerformClick()
 
         TheProgram.Click(my_Main.PB_CompactDB)

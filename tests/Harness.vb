@@ -32,8 +32,10 @@ Public Module Harness
         my_Info.RedirectStandardOutput = True
         my_Info.RedirectStandardError = True
         my_Info.EnvironmentVariables("MONO_IOMAP") = "all"
-        ' The settings of this run only (Mono keeps the registry in files).
-        my_Info.EnvironmentVariables("MONO_REGISTRY_PATH") = Path.Combine(Path.GetTempPath(), "FreeMovieDB.Tests." & Guid.NewGuid().ToString("N"))
+        ' Settings of this run only: Mono keeps the user's registry under HOME.
+        Dim my_Home As String = Path.Combine(Path.GetTempPath(), "FreeMovieDB.Tests." & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(my_Home)
+        my_Info.EnvironmentVariables("HOME") = my_Home
         Using my_Process As Process = Process.Start(my_Info)
             Dim my_Out = my_Process.StandardOutput.ReadToEndAsync()
             Dim my_Err = my_Process.StandardError.ReadToEndAsync()
@@ -43,6 +45,7 @@ Public Module Harness
             End If
             If my_Process.ExitCode <> 0 Then Throw New Xunit.Sdk.XunitException(my_Err.Result & my_Out.Result)
         End Using
+        Directory.Delete(my_Home, True)
         Return False
     End Function
 
@@ -64,7 +67,7 @@ End Module
 ''' <summary>
 ''' The program as its user starts it, in the test's own process: stand-in web server, settings, then
 ''' the main window. Message boxes are answered as they come (Answers, else Yes or OK) and their texts
-''' kept in Messages.
+''' kept in Messages; other dialogs are accepted as they open.
 ''' </summary>
 Public Class TheProgram
 
@@ -117,9 +120,11 @@ Public Class TheProgram
         Return Main
     End Function
 
-    ''' <summary>A mouse click on a control, as Windows Forms raises it (Click with MouseEventArgs).</summary>
+    ''' <summary>A mouse click on a control, as Windows Forms raises it: Click, then MouseClick.</summary>
     Public Shared Sub Click(ByVal my_Control As Control, Optional ByVal my_Button As MouseButtons = MouseButtons.Left)
-        Raise(my_Control, "OnClick", New MouseEventArgs(my_Button, 1, 2, 2, 0))
+        Dim my_Args As New MouseEventArgs(my_Button, 1, 2, 2, 0)
+        Raise(my_Control, "OnClick", my_Args)
+        If Not my_Control.IsDisposed Then Raise(my_Control, "OnMouseClick", my_Args)
     End Sub
 
     Public Shared Sub PressEnter(ByVal my_Control As Control)
@@ -140,6 +145,22 @@ Public Class TheProgram
         Next
         Main.CB_Category.Text = my_Category
         Main.Button_Add_Movie.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Selects the movie in the tree, as a click on it does.</summary>
+    Public Sub SelectMovie(ByVal my_ID As String)
+        Main.TreeView_TV.SelectedNode = MovieNode(my_ID)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A right click on the movie in the tree, which opens its menu.</summary>
+    Public Sub RightClickMovie(ByVal my_ID As String)
+        Raise(Main.TreeView_TV, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(MovieNode(my_ID), MouseButtons.Right, 1, 0, 0))
+    End Sub
+
+    Public Shared Sub ShowTab(ByVal my_Tab As TabPage)
+        CType(my_Tab.Parent, TabControl).SelectedTab = my_Tab
         Application.DoEvents()
     End Sub
 
@@ -164,6 +185,8 @@ Public Class TheProgram
                 Else
                     my_Form.DialogResult = DialogResult.OK
                 End If
+            ElseIf my_Form.Modal And my_Form.AcceptButton IsNot Nothing Then
+                my_Form.AcceptButton.PerformClick()
             End If
         Next
     End Sub
