@@ -21,7 +21,8 @@ Partial Public Class Form_Main
 #Region "Internet Donate + Version"
 
   Sub Donate_Set()
-
+    ' A registered copy no longer shows the DONATE logo.
+    If PRG_Donate = True Then PB_Donate.Visible = False
   End Sub
 
   ''' <summary>

@@ -7,10 +7,11 @@ Module Module_Functions
 
     Public Const PRG_Name As String = "Free MovieDB"
     Public PRG_Version As String = "0.00b"
-    Public PRG_Copyright As String = "(C) FennoMex"
-    Public PRG_Icon0 As String = "Icons: program icon"
-    Public PRG_Icon1 As String = "Icons: toolbar icons"
-    Public PRG_Icon2 As String = "Icons: rating stars"
+    Public PRG_Copyright As String = "Copyright (C) the Free MovieDB authors"
+    ' Credits of the icons (About box): the icons are blank placeholders
+    Public PRG_Icon0 As String = "Icons: placeholders"
+    Public PRG_Icon1 As String = ""
+    Public PRG_Icon2 As String = ""
     Public PRG_IconUrl0 As String = "http://www.fennomex.com"
     Public PRG_IconUrl1 As String = "http://www.fennomex.com"
     Public PRG_IconUrl2 As String = "http://www.fennomex.com"

@@ -35,8 +35,8 @@ Module Module_XML
     Public Function readXMLattribute(ByRef my_XMLnode As XmlNode, ByVal my_Attribute As String) As String
         Try
             Dim result As String = ""
-            ' A missing attribute makes Item return Nothing and this access throw, so missing and
-            ' empty attributes both yield "".
+            ' A missing attribute gives Nothing and this access throws, so missing and empty
+            ' attributes both yield "".
             result = my_XMLnode.Attributes(my_Attribute).InnerText
             Return result
         Catch ex As Exception

@@ -113,6 +113,10 @@ Public Class ProgramTests
         Assert.StartsWith("There isn't a donation made by fan@example.org", my_Program.Messages.Single())
         Assert.False(PRG_Donate)
         Assert.True(my_Main.PB_Donate.Visible)
+        ' What an accepted registration does (the billing stand-in never accepts one).
+        PRG_Donate = True
+        my_Main.Donate_Set()
+        Assert.False(my_Main.PB_Donate.Visible)
     End Sub
 
     <Fact>
