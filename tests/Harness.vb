@@ -66,7 +66,7 @@ End Module
 
 ''' <summary>
 ''' The program as its user starts it, in the test's own process: stand-in web server, settings, then
-''' the main window. Message boxes are answered as they come (Answers, else Yes or OK) and their texts
+''' the main window. Message boxes are answered as they come (Yes, or OK) and their texts
 ''' kept in Messages; other dialogs are accepted as they open.
 ''' </summary>
 Public Class TheProgram
@@ -74,7 +74,6 @@ Public Class TheProgram
     Public ReadOnly Folder As String = Application.StartupPath
     Public ReadOnly Catalogue As XElement = XElement.Load(Path.Combine(Folder, "catalogue.xml"))
     Public ReadOnly Messages As New List(Of String)
-    Public ReadOnly Answers As New Queue(Of DialogResult)
     Public ReadOnly Settings As New Dictionary(Of String, String)
     Public Server As StandInServer
     Public Main As Form_Main
@@ -178,9 +177,7 @@ Public Class TheProgram
             If my_Form.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(my_Form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(my_Form)))
                 Dim my_Buttons = CType(my_Form.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(my_Form), MessageBoxButtons)
-                If Answers.Count > 0 Then
-                    my_Form.DialogResult = Answers.Dequeue()
-                ElseIf my_Buttons = MessageBoxButtons.YesNo Then
+                If my_Buttons = MessageBoxButtons.YesNo Then
                     my_Form.DialogResult = DialogResult.Yes
                 Else
                     my_Form.DialogResult = DialogResult.OK
