@@ -153,6 +153,13 @@ Public Class TheProgram
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Selects an actor in the cast of the selected movie, on its tab.</summary>
+    Public Sub SelectActor(ByVal my_Index As Integer)
+        ShowTab(Main.TabPage_Cast)
+        Main.ListView_Cast.Items(my_Index).Selected = True
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>A right click on the movie in the tree, which opens its menu.</summary>
     Public Sub RightClickMovie(ByVal my_ID As String)
         Raise(Main.TreeView_TV, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(MovieNode(my_ID), MouseButtons.Right, 1, 0, 0))

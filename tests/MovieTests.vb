@@ -113,10 +113,8 @@ Public Class MovieTests
         Dim my_Main As Form_Main = my_Program.Start()
         my_Program.AddMovie("lighthouse", "1001", "Drama")
         my_Program.SelectMovie("1001")
-        my_Main.TabControl_Tv.SelectedTab = my_Main.TabPage_Cast
 
-        my_Main.ListView_Cast.Items(0).Selected = True
-        Application.DoEvents()
+        my_Program.SelectActor(0)
         TheProgram.ShowTab(my_Main.TabPage_Images)
 
         Assert.Equal("1951-02-17", my_Main.TB_Actor_Birthday.Text)
@@ -138,9 +136,7 @@ Public Class MovieTests
         Dim my_Main As Form_Main = my_Program.Start()
         my_Program.AddMovie("lighthouse", "1001", "Drama")
         my_Program.SelectMovie("1001")
-        my_Main.TabControl_Tv.SelectedTab = my_Main.TabPage_Cast
-        my_Main.ListView_Cast.Items(1).Selected = True
-        Application.DoEvents()
+        my_Program.SelectActor(1)
 
         For Each my_Box As PictureBox In {my_Main.PB_Movie_Poster, my_Main.PB_Movie_Backdrop, my_Main.PB_Cast_Actor}
             TheProgram.Click(my_Box)
