@@ -102,9 +102,13 @@ Public Class ProgramTests
         Dim my_Main As Form_Main = my_Program.Start()
 
         TheProgram.Click(my_Main.PB_About)
-        Assert.Equal("Free MovieDB v0.00b", Application.OpenForms.OfType(Of Form_About)().Single().Label_Title.Text)
+        Dim my_About As Form_About = Application.OpenForms.OfType(Of Form_About)().Single()
+        Assert.Equal("Free MovieDB v0.00b", my_About.Label_Title.Text)
+        my_About.Close()
+        Application.DoEvents()
         TheProgram.Click(my_Main.PB_Donate)
         Dim my_Donate As Form_Donate = Application.OpenForms.OfType(Of Form_Donate)().Single()
+        Assert.Equal(New Form() {my_Main, my_Donate}, Application.OpenForms.Cast(Of Form)())
         Assert.False(my_Donate.Button_Close.Enabled)
         my_Donate.TextBox_EMail.Text = "fan@example.org"
         my_Donate.TextBox_PayPalID.Text = "4TX12345"
