@@ -235,6 +235,7 @@ Module Module_MovieDB
                     .Cursor = Cursors.Hand
                     .Image = Image.FromFile(Path.GetFullPath(my_ImageFile))
                     .Tag = my_ImageFile
+                    dim_Form.Controls.Add(dim_PicBox)
 
                     ' Too-wide pictures are fitted to the work area width less 10, then to the
                     ' height less 25 if still too tall. Example with a 1920x1040 area and a
@@ -287,7 +288,6 @@ Module Module_MovieDB
                     Application.DoEvents()
 
                     dim_Form.Location = New Point(new_LocX, new_LocY)
-                    dim_Form.Controls.Add(dim_PicBox)
 
                     dim_Form.Visible = True
 

@@ -145,6 +145,11 @@ Public Class MovieTests
         Dim my_Views = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Controls.Count = 1 AndAlso TypeOf f.Controls(0) Is PictureBox).ToList()
         Assert.Equal({"The Lighthouse Keeper", "The Lighthouse Keeper", "Siobhan Leary"}, my_Views.Select(Function(f) f.Text))
         Assert.Equal({my_Main.PB_Movie_Poster.Tag, my_Main.PB_Movie_Backdrop.Tag, my_Main.PB_Cast_Actor.Tag}, my_Views.Select(Function(f) f.Controls(0).Tag))
+        For Each my_View As Form In my_Views
+            Dim my_Box As PictureBox = my_View.Controls(0)
+            If my_Box.Image.Width <= Screen.PrimaryScreen.WorkingArea.Width AndAlso my_Box.Image.Height <= Screen.PrimaryScreen.WorkingArea.Height Then Assert.Equal(my_Box.Image.Size, my_Box.Size)
+            Assert.True(my_View.ClientRectangle.Contains(my_Box.Bounds), my_View.ClientSize.ToString() & " " & my_Box.Bounds.ToString())
+        Next
         TheProgram.Click(my_Views(0).Controls(0))
         Assert.True(my_Views(0).IsDisposed)
     End Sub
