@@ -10,6 +10,7 @@ Public Class ProgramTests
         Dim my_Main As Form_Main = my_Program.Start()
 
         Assert.True(my_Main.Visible)
+        Assert.True(my_Main.TabControl_Tv.Left >= my_Main.TB_Filter.Right, "the window was rescaled")
         Assert.Equal(0, my_Main.TreeView_TV.Nodes.Count)
         Assert.Contains("Science Fiction", my_Main.CB_Category.Items.Cast(Of String)())
         Assert.DoesNotContain("[INTERNAL_USE_DO_NOT_MODIFY]", my_Main.CB_Category.Items.Cast(Of String)())
