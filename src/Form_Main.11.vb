@@ -236,7 +236,9 @@ Partial Public Class Form_Main
             If My_ArrayList.Count < 5 Then
                 If My_ArrayList.Count > 3 Then
                     ' The placeholder image is set and painted by DoEvents before the file loads,
-                    ' so the box never shows a stale picture while the file loads.
+                    ' so the box never shows a stale picture while the file loads. The picture it
+                    ' replaces is released first, so that file is not kept open.
+                    If PB_RND_IMG_4.Image IsNot PB_DWL_Fanart.Image And PB_RND_IMG_4.Image IsNot Nothing Then PB_RND_IMG_4.Image.Dispose()
                     PB_RND_IMG_4.Image = PB_DWL_Fanart.Image
                     Application.DoEvents()
                     ' Image.FromFile keeps the file open for as long as the image is in use.
@@ -249,6 +251,7 @@ Partial Public Class Form_Main
                     PB_RND_IMG_4.Visible = False
                 End If
                 If My_ArrayList.Count > 2 Then
+                    If PB_RND_IMG_3.Image IsNot PB_DWL_Fanart.Image And PB_RND_IMG_3.Image IsNot Nothing Then PB_RND_IMG_3.Image.Dispose()
                     PB_RND_IMG_3.Image = PB_DWL_Fanart.Image
                     Application.DoEvents()
                     PB_RND_IMG_3.Image = Image.FromFile(Path.GetFullPath(My_ArrayList.Item(2)))
@@ -261,6 +264,7 @@ Partial Public Class Form_Main
                     PB_RND_IMG_3.Visible = False
                 End If
                 If My_ArrayList.Count > 1 Then
+                    If PB_RND_IMG_2.Image IsNot PB_DWL_Fanart.Image And PB_RND_IMG_2.Image IsNot Nothing Then PB_RND_IMG_2.Image.Dispose()
                     PB_RND_IMG_2.Image = PB_DWL_Fanart.Image
                     Application.DoEvents()
                     PB_RND_IMG_2.Image = Image.FromFile(Path.GetFullPath(My_ArrayList.Item(1)))
@@ -272,6 +276,7 @@ Partial Public Class Form_Main
                     PB_RND_IMG_2.Tag = ""
                     PB_RND_IMG_2.Visible = False
                 End If
+                If PB_RND_IMG_1.Image IsNot PB_DWL_Fanart.Image And PB_RND_IMG_1.Image IsNot Nothing Then PB_RND_IMG_1.Image.Dispose()
                 PB_RND_IMG_1.Image = PB_DWL_Fanart.Image
                 Application.DoEvents()
                 PB_RND_IMG_1.Image = Image.FromFile(Path.GetFullPath(My_ArrayList.Item(0)))

@@ -224,7 +224,9 @@ Partial Public Class Form_MovieDB
                 'PB 4
                 If ArrayImages.Count > 3 Then
                     ' The placeholder is painted first, and DoEvents lets it show while the file
-                    ' loads.
+                    ' loads. The picture it replaces is released first, so that file is not kept
+                    ' open.
+                    If PB_RND_IMG_4.Image IsNot PB_DWL_Fanart.Image And PB_RND_IMG_4.Image IsNot Nothing Then PB_RND_IMG_4.Image.Dispose()
                     PB_RND_IMG_4.Image = PB_DWL_Fanart.Image : Application.DoEvents()
                     ' Image.FromFile keeps the file open for as long as the image is alive.
                     PB_RND_IMG_4.Image = Image.FromFile(CStr(ArrayImages(3)))
@@ -236,6 +238,7 @@ Partial Public Class Form_MovieDB
 
                 'PB 3
                 If ArrayImages.Count > 2 Then
+                    If PB_RND_IMG_3.Image IsNot PB_DWL_Fanart.Image And PB_RND_IMG_3.Image IsNot Nothing Then PB_RND_IMG_3.Image.Dispose()
                     PB_RND_IMG_3.Image = PB_DWL_Fanart.Image : Application.DoEvents()
                     PB_RND_IMG_3.Image = Image.FromFile(CStr(ArrayImages(2)))
                     PB_RND_IMG_3.Tag = ArrayImages(2)
@@ -246,6 +249,7 @@ Partial Public Class Form_MovieDB
 
                 'PB 2
                 If ArrayImages.Count > 1 Then
+                    If PB_RND_IMG_2.Image IsNot PB_DWL_Fanart.Image And PB_RND_IMG_2.Image IsNot Nothing Then PB_RND_IMG_2.Image.Dispose()
                     PB_RND_IMG_2.Image = PB_DWL_Fanart.Image : Application.DoEvents()
                     PB_RND_IMG_2.Image = Image.FromFile(CStr(ArrayImages(1)))
                     PB_RND_IMG_2.Tag = ArrayImages(1)
@@ -255,6 +259,7 @@ Partial Public Class Form_MovieDB
                 End If
 
                 'PB 1
+                If PB_RND_IMG_1.Image IsNot PB_DWL_Fanart.Image And PB_RND_IMG_1.Image IsNot Nothing Then PB_RND_IMG_1.Image.Dispose()
                 PB_RND_IMG_1.Image = PB_DWL_Fanart.Image : Application.DoEvents()
                 PB_RND_IMG_1.Image = Image.FromFile(CStr(ArrayImages(0)))
                 PB_RND_IMG_1.Tag = ArrayImages(0)
@@ -264,7 +269,7 @@ Partial Public Class Form_MovieDB
                 'MORE than or equal to 5 Images
                 '---------------------------------------------------------
 
-                RndNumber = ArrayImages.Count - 1
+                RndNumber = ArrayImages.Count
 
                 Image_Path = CStr(ArrayImages(Rotate_Fanart_GetRnd(htImages, RndNumber)))
                 ' showImage takes the folder and the file name separately. The folder needs the

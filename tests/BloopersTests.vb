@@ -51,13 +51,21 @@ Public Class BloopersTests
         Dim my_Program As New TheProgram
         Dim my_Backdrops As String = Path.Combine(my_Program.Folder, "DB_Data", "images", "wallpapers", "1001")
         Directory.CreateDirectory(my_Backdrops)
-        For my_i As Integer = 1 To 5
-            Using my_Image As New Bitmap(64, 36)
-                my_Image.Save(Path.Combine(my_Backdrops, "1001-b" & my_i & ".jpg"), Imaging.ImageFormat.Jpeg)
-            End Using
+        Dim my_AddBackdrop = Sub(my_i As Integer)
+                                 Using my_Image As New Bitmap(64, 36)
+                                     my_Image.Save(Path.Combine(my_Backdrops, "1001-b" & my_i & ".jpg"), Imaging.ImageFormat.Jpeg)
+                                 End Using
+                             End Sub
+        For my_i As Integer = 1 To 4
+            my_AddBackdrop(my_i)
         Next
         Dim my_Main As Form_Main = my_Program.Start()
 
+        ' With four backdrops a turn loads them again and releases the pictures it replaces.
+        Dim my_Shown As Image = my_Main.PB_RND_IMG_4.Image
+        TheProgram.Click(my_Main.PB_Rotate_Fanart)
+        Assert.Throws(Of ArgumentException)(Function() my_Shown.Width)
+        my_AddBackdrop(5)
         Dim my_Seen As New HashSet(Of String)
         For my_Turn As Integer = 1 To 15
             For Each my_Box As PictureBox In {my_Main.PB_RND_IMG_1, my_Main.PB_RND_IMG_2, my_Main.PB_RND_IMG_3, my_Main.PB_RND_IMG_4}
