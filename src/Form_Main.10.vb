@@ -159,10 +159,10 @@ Partial Public Class Form_Main
                             Label_Video_Series.Text = TB_Movie_Title.Text
                             Label_Video_URL.Text = "Trailer URL: " & my_Trailer
                             Label_Video_URL.Tag = my_Trailer
-                            ' The YouTube ID is everything after "?v=". For example,
-                            ' "...watch?v=abc123" gives "abc123". For non-YouTube URLs the ID
-                            ' stays empty.
-                            If InStr(my_Trailer, "youtube.com") > 0 Then my_youtubeID = Mid(my_Trailer, InStr(my_Trailer, "?v=") + 3)
+                            ' The YouTube ID is the address's v parameter. For example,
+                            ' "...watch?feature=player&v=abc123&t=5" gives "abc123". For non-YouTube
+                            ' URLs, or with no v parameter, the ID stays empty.
+                            If InStr(my_Trailer, "youtube.com") > 0 Then my_youtubeID = System.Text.RegularExpressions.Regex.Match(my_Trailer, "[?&]v=([\w-]+)").Groups(1).Value
                             ' The iframe is 528x330, the same size the browser control was set to
                             ' above, so the player fills it with no margin.
                             WebBrowser_Video.DocumentText = "<body style='margin: 0px 0px 0px 0px;'><iframe width=""528"" height=""330"" src=""http://www.youtube.com/embed/" & my_youtubeID & "?rel=0"" frameborder=""0"" allowfullscreen></iframe></body>"

@@ -221,12 +221,12 @@ Partial Public Class Form_Main
                         PRV_DB_Series.RS_Search("id='" & IMG_NAME & "'")
                         ' Each image subfolder is named after a movie id. A folder with no
                         ' matching DB row is deleted with all its contents. A delete that fails is
-                        ' ignored and the loop moves on.
+                        ' not counted, and the loop moves on.
                         If PRV_DB_Series.RS_SearchResult.Length = 0 Then
                             Try
                                 'DELETE FOLDER
-                                IMG_COUNT += 1
                                 Directory.Delete(IMG_SDIR, True)
+                                IMG_COUNT += 1
                             Catch ex As Exception
 
                             End Try

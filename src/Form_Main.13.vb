@@ -239,6 +239,7 @@ Partial Public Class Form_Main
 
             my_PictureBox.Image = System.Drawing.Image.FromFile(Path.GetFullPath(DB_PATH_Images_Youtube & my_YoutubeID & ".jpg"))
             my_PictureBox.Tag = my_YoutubeID
+            my_PictureBox.Visible = True
 
 
         Catch ex As Exception

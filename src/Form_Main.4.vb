@@ -42,7 +42,7 @@ Partial Public Class Form_Main
                     ' expanded.
                     For ni As Integer = 0 To TreeView_TV.Nodes.Count - 1
                         streamW.WriteLine(vbTab + "<category>")
-                        streamW.WriteLine(vbTab + vbTab + "<name>" + TreeView_TV.Nodes(ni).Name + "</name>")
+                        streamW.WriteLine(vbTab + vbTab + "<name>" + Module_MovieDB.Parse_DBDataOUT(TreeView_TV.Nodes(ni).Name) + "</name>")
                         If TreeView_TV.Nodes(ni).IsExpanded Then
                             xmlX = "1"
                         Else

@@ -124,8 +124,8 @@ Partial Public Class Form_Main
                 If f_X < 0 Then f_X = 0
                 If f_Y < 0 Then f_Y = 0
                 'Check resolution changes
-                If f_X > (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) Then f_X = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
-                If f_Y > (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) Then f_Y = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
+                If f_X > (Screen.PrimaryScreen.WorkingArea.Width - f_Width) Then f_X = Screen.PrimaryScreen.WorkingArea.Width - f_Width
+                If f_Y > (Screen.PrimaryScreen.WorkingArea.Height - f_Height) Then f_Y = Screen.PrimaryScreen.WorkingArea.Height - f_Height
                 ' Manual, so the saved position is not centered again when the window is shown.
                 Me.StartPosition = FormStartPosition.Manual
                 Me.Location = New Point(f_X, f_Y)

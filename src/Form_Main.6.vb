@@ -526,6 +526,7 @@ Partial Public Class Form_Main
         ' Cleared here as well, so a failed refresh does not leave node clicks blocked.
         PRV_TreeRefreshing = False
         PBAR_Tree.Visible = False
+        Me.Cursor = Cursors.Default
         Update_LOG("ERROR [RefreshTvDBTree] [" & ex.Message & "]", True)
       End Try
 

@@ -7,6 +7,7 @@ Partial Public Class Form_Main
 
 #Region " DB routines "
     Public Function DB_SaveXML(Optional ByVal my_OnlyInitialize As Boolean = False) As Boolean
+        Dim my_SW As StreamWriter = Nothing
         Try
             ' Guard against a second save starting while one is running; Application.DoEvents in
             ' the loop below lets UI events run mid-save. A call made while saving returns False
@@ -23,7 +24,7 @@ Partial Public Class Form_Main
 
             Dim my_i As Integer
             Dim my_Total As Integer
-            Dim my_SW As New StreamWriter(my_TMP_File)
+            my_SW = New StreamWriter(my_TMP_File)
             ' The placeholder record is removed from the in-memory data because it is always
             ' written explicitly just below. Without this it would be saved twice.
             If my_OnlyInitialize = False Then PRV_DB_Series.RS_Delete("id='[INTERNAL_USE]'")
@@ -79,6 +80,8 @@ Partial Public Class Form_Main
             Return True
         Catch my_Ex As Exception
             Update_LOG("ERROR [DB_SaveXML] [" & my_Ex.Message & "]", False)
+            ' The side file is released, so the next save can delete it.
+            If Not my_SW Is Nothing Then my_SW.Close()
             MessageBox.Show("FATAL ERROR: cannote save DB. Please close and reopen " & PRG_Name & "." & vbNewLine & "Error description: " & my_Ex.Message, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' Clear the flag on failure too; otherwise every later save would return False at
             ' once.
@@ -89,6 +92,7 @@ Partial Public Class Form_Main
         End Try
     End Function
     Public Function DB_Categories_SaveXML(Optional ByVal my_OnlyInitialize As Boolean = False) As Boolean
+        Dim my_SW As StreamWriter = Nothing
         Try
             If my_OnlyInitialize = False Then
                 ' A non-empty typed category is added to the list only if the categories file does
@@ -105,7 +109,7 @@ Partial Public Class Form_Main
 
             ' Unlike the movie save, this overwrites the categories file directly, with no side
             ' file.
-            Dim my_SW As New StreamWriter(PRV_DBFile_Categories)
+            my_SW = New StreamWriter(PRV_DBFile_Categories)
 
             my_SW.WriteLine("<xml>")
             my_SW.WriteLine(vbTab & "<!-- DO NOT MODIFY THIS FILE! -->")
@@ -177,6 +181,7 @@ Partial Public Class Form_Main
             my_SW.Close()
         Catch my_Ex As Exception
             Update_LOG("ERROR [DB_Categories_SaveXML] [" & my_Ex.Message & "]", True)
+            If Not my_SW Is Nothing Then my_SW.Close()
         End Try
     End Function
 #End Region

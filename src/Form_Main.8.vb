@@ -63,6 +63,7 @@ Partial Public Class Form_Main
                     If Not IO.File.Exists(DB_PATH_Movies & SERIES_ID & ".xml") Then
                         If Download_Movie(SERIES_ID, False) = False Then
                             MessageBox.Show("Error, db " & SERIES_ID & ".xml not found!", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End If
@@ -78,6 +79,7 @@ Partial Public Class Form_Main
                     Dim xNode_List As XmlNodeList = readXMLdocument(DB_PATH_Movies & SERIES_ID & ".xml", "OpenSearchDescription/movies/movie")
                     If xNode_List Is Nothing Then
                         MessageBox.Show("Error reading " & DB_PATH_Movies & SERIES_ID & ".xml - wrong xml format?", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Cursor = Cursors.Default
                         Exit Sub
                     End If
 
@@ -95,10 +97,13 @@ Partial Public Class Form_Main
                             If Not IO.File.Exists(DB_PATH_Movies & SERIES_ID & "-en.xml") Then Download_Movie(SERIES_ID, True)
                             If IO.File.Exists(DB_PATH_Movies & SERIES_ID & "-en.xml") Then
                                 Dim _xNode_List As XmlNodeList = readXMLdocument(DB_PATH_Movies & SERIES_ID & "-en.xml", "OpenSearchDescription/movies/movie")
-                                Dim _xNode As XmlNode = _xNode_List.Item(0)
+                                ' An English copy that cannot be read adds nothing.
+                                If _xNode_List IsNot Nothing Then
+                                    Dim _xNode As XmlNode = _xNode_List.Item(0)
 
-                                If Series_Runtime = "" Then Series_Runtime = readXML(_xNode, "runtime", "", False, "")
-                                If Series_TageLine = "" Then Series_TageLine = readXML(_xNode, "tagline", "", False, "")
+                                    If Series_Runtime = "" Then Series_Runtime = readXML(_xNode, "runtime", "", False, "")
+                                    If Series_TageLine = "" Then Series_TageLine = readXML(_xNode, "tagline", "", False, "")
+                                End If
                                 _xNode_List = Nothing
                             End If
                         End If

@@ -113,7 +113,7 @@ Partial Public Class Form_Main
                 '
                 Dim my_Path As String = FolderBrowserDialog_Movie.SelectedPath
                 Dim my_FileName As String = ""
-                Dim my_ExtensionList As String = "|.AVI|.MKV|.MOV|.WMV|.WMP|.WM|.ASF|.MPG|.MPEG|.MPE|.M1V|.M2V|.MPV2|.MP2V|.TS|.TP|.TPR|.PVA|.M2TS|.M2T|.MTS|.EVO|.M2P|.MP4|.M4V|.MP4V|.MPV4|.HDMOV|.3GP|.3GPP|.OGM|.OGV|.DIVX|.VP6|.RMVB|.AMV"
+                Dim my_ExtensionList As String = "|.AVI|.MKV|.MOV|.WMV|.WMP|.WM|.ASF|.MPG|.MPEG|.MPE|.M1V|.M2V|.MPV2|.MP2V|.TS|.TP|.TPR|.PVA|.M2TS|.M2T|.MTS|.EVO|.M2P|.MP4|.M4V|.MP4V|.MPV4|.HDMOV|.3GP|.3GPP|.OGM|.OGV|.DIVX|.VP6|.RMVB|.AMV|"
                 Dim my_ListFound As New Hashtable
                 '
                 Me.PRV_SearchData = New Hashtable

@@ -605,7 +605,7 @@ Partial Public Class Form_MovieDB
                         ' check above rebuilds whenever the original is missing.
                         File.Delete(my_ImagePath & Image_FileName)
                     Catch ex1 As Exception
-                        Update_LOG("ERROR [Show_Image.Delete][" & ImageThumb_FileName & "]: " & ex.Message)
+                        Update_LOG("ERROR [Show_Image.Delete][" & ImageThumb_FileName & "]: " & ex1.Message)
                     End Try
 
                     my_PictureBox.Image = Nothing

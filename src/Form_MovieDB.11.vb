@@ -143,7 +143,7 @@ Partial Public Class Form_MovieDB
 
                         'youtube.com ----> ob Url youtube oder sonstige
                         If InStr(my_URL, "youtube.com") > 0 Then
-                            my_ID = Mid(my_URL, InStr(my_URL, "?v=") + 3)
+                            my_ID = System.Text.RegularExpressions.Regex.Match(my_URL, "[?&]v=([\w-]+)").Groups(1).Value
                         End If
 
                         ' The ID is HTML-encoded because it is placed inside the src attribute. A

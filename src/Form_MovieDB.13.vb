@@ -176,10 +176,10 @@ Partial Public Class Form_MovieDB
 					If Me.PRV_DB_Series.RS_SearchResult.Length = 0 Then
 						'Delete the folder
 						Try
-							' The count is raised before the delete attempt, so it counts every
-							' folder found without a match.
-							DAT_DEL_COUNT += 1
+							' The count is raised after the delete, so a folder that could not be
+							' deleted is not counted.
 							IO.Directory.Delete(DAT_DIR_IMG, True)
+							DAT_DEL_COUNT += 1
 						Catch ex As Exception
 							'Failed to delete...
 						End Try

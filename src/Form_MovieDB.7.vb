@@ -113,11 +113,11 @@ Partial Public Class Form_MovieDB
                 If (frmX < 0) Then frmX = 0
                 If (frmY < 0) Then frmY = 0
                 'check if form is off screen
-                If (frmX > (Screen.PrimaryScreen.WorkingArea.Width - Me.Width)) Then
-                    frmX = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
+                If (frmX > (Screen.PrimaryScreen.WorkingArea.Width - frmW)) Then
+                    frmX = Screen.PrimaryScreen.WorkingArea.Width - frmW
                 End If
-                If (frmY > (Screen.PrimaryScreen.WorkingArea.Height - Me.Height)) Then
-                    frmY = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
+                If (frmY > (Screen.PrimaryScreen.WorkingArea.Height - frmH)) Then
+                    frmY = Screen.PrimaryScreen.WorkingArea.Height - frmH
                 End If
                 Me.Location = New System.Drawing.Point(frmX, frmY)
             End If

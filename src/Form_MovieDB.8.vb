@@ -380,7 +380,7 @@ Partial Public Class Form_MovieDB
     '* SAVE XML
     '*****************************************************
     Function DB_SaveXML(Optional ByVal my_OnlyInitialize As Boolean = False) As Boolean
-        Dim myDBFileOut As System.IO.StreamWriter
+        Dim myDBFileOut As System.IO.StreamWriter = Nothing
         Dim My_OldCursor As Cursor
         Dim My_DBFileOld As String
         Try
@@ -454,6 +454,8 @@ Partial Public Class Form_MovieDB
             ' Any failure leaves the previous database file in place, because it is only replaced
             ' by the copy above.
             System.Windows.Forms.MessageBox.Show("FATAL ERROR: cannote save DB. Please close and reopen Free MovieDB." & vbNewLine & "Error description: " & ex.Message, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ' The .tmp file is released, so the next save can delete it.
+            If myDBFileOut IsNot Nothing Then myDBFileOut.Close()
             PRV_DB_Saving = False
             Me.Cursor = Cursors.Default
             ' Callers must check the result. False also means another save was already in

@@ -11,10 +11,11 @@ Module Module_ZIP
     ''' empty archive.
     ''' </summary>
     Public Function ExtractArchive(ByVal zipFilename As String, ByVal ExtractDir As String) As Boolean
+        Dim ostream As FileStream = Nothing
+        Dim istream As ZipInputStream = Nothing
         Try
             Dim record_cnt As Integer = 1
-            Dim ostream As FileStream = Nothing
-            Dim istream As ZipInputStream = New ZipInputStream(New FileStream(zipFilename, FileMode.Open, FileAccess.Read))
+            istream = New ZipInputStream(New FileStream(zipFilename, FileMode.Open, FileAccess.Read))
             Dim zipEntry As ZipEntry = istream.GetNextEntry
             Directory.CreateDirectory(ExtractDir)
             While Not zipEntry Is Nothing
@@ -51,6 +52,9 @@ Module Module_ZIP
             Return True
         Catch ex As Exception
             Update_LOG("ERROR ZIP.ExtractArchive [" & zipFilename & "] to [" & ExtractDir & "]: " & ex.Message, False)
+            ' The archive and the file being written are released.
+            If Not istream Is Nothing Then istream.Close()
+            If Not ostream Is Nothing Then ostream.Close()
             Return False
         End Try
     End Function
