@@ -131,6 +131,7 @@ Partial Public Class Form_Main
                 CMS_Images.Show(Cursor.Position.X - 5, Cursor.Position.Y - 5)
             End If
         Catch ex As Exception
+            Update_LOG("ERROR [PB_Images_Click] [" & ex.Message & "]", False)
         End Try
     End Sub
 

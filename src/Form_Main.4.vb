@@ -15,7 +15,7 @@ Partial Public Class Form_Main
         If PRG_Loading Then
             If MessageBox.Show("The software is initializing the database, are you sure you want to exit? This may cause some errors.", PRG_Name, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.No Then e.Cancel = True
         ElseIf PRV_DB_Saving Then
-            MessageBox.Show("The software is saving the database, please wait until this operation is done!", PRG_Name, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
+            MessageBox.Show("The software is saving the database, please wait until this operation is done!", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             e.Cancel = True
         ElseIf PRG_AdminRights Then
             Try

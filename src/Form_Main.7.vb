@@ -179,6 +179,7 @@ Partial Public Class Form_Main
 
             my_SW.WriteLine("</xml>")
             my_SW.Close()
+            Return True
         Catch my_Ex As Exception
             Update_LOG("ERROR [DB_Categories_SaveXML] [" & my_Ex.Message & "]", True)
             If Not my_SW Is Nothing Then my_SW.Close()

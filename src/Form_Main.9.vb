@@ -27,7 +27,7 @@ Partial Public Class Form_Main
             Me.TB_SearchOverview.Text = ""
             ' Lets the cleared overview and the banner repaint before the blocking web request.
             System.Windows.Forms.Application.DoEvents()
-            Dim XML_Result As String = WEB_Get(DB_Mirror & DB_QueryMovie.Replace("<search>", my_Movie).Replace("<language>", DB_Language), True)
+            Dim XML_Result As String = WEB_Get(DB_Mirror & DB_QueryMovie.Replace("<search>", Uri.EscapeDataString(my_Movie)).Replace("<language>", DB_Language), True)
             '
             If Not XML_Result Is Nothing Then
                 Dim XML_Movie As XmlNodeList = readXMLdocument(XML_Result, "OpenSearchDescription/movies/movie")
@@ -89,7 +89,9 @@ Partial Public Class Form_Main
             Lbl_Status.Text = ""
             Return False
         End Try
-        '
+        ' No answer from the web: the banner and the cursor are reset as well.
+        PB_SearchBanner.Image = Nothing
+        Me.Cursor = Cursors.Default
         Return False
     End Function
 
@@ -232,6 +234,7 @@ Partial Public Class Form_Main
             If Not CheckDBState() Then Exit Sub
             '
             Dim Movie_Added As Boolean = False
+            Dim Movies_Added As Integer = 0
             '
             Me.GroupBox_Wait.Visible = True
             '
@@ -262,13 +265,14 @@ Partial Public Class Form_Main
                         ' back after the category list is reloaded.
                         CB_Category.Text = MovieCategory
                         Movie_Added = True
+                        Movies_Added += 1
                         Update_Status("Movie [" & MovieTitle & "] has been added to database")
                     End If
                 End If
             Next
             '
             GroupBox_Wait.Visible = False
-            If Movie_Added And Movies_Selected.Count > 1 Then Update_Status(Movies_Selected.Count & " movies added to database")
+            If Movie_Added And Movies_Selected.Count > 1 Then Update_Status(Movies_Added & " movies added to database")
             If Movie_Added Then set_FormTitle()
             '
         Catch ex As Exception
@@ -480,7 +484,7 @@ Partial Public Class Form_Main
                     Update_LOG("ERROR [Show_Image][" & Image_Thumb & "]: " & ex.Message, False)
                     '
                     Try : IO.File.Delete(my_ImagePath & Image_ThumbName)
-                    Catch ex2 As Exception : Update_LOG("ERROR [Show_Image.Delete][" & Image_Thumb & "]: " & ex.Message, False)
+                    Catch ex2 As Exception : Update_LOG("ERROR [Show_Image.Delete][" & Image_Thumb & "]: " & ex2.Message, False)
                     End Try
                     '
                     my_PictureBox.Image = Nothing

@@ -59,7 +59,7 @@ Partial Public Class Form_MovieDB
         ' Lets the status text, placeholder and wait cursor paint before the blocking web request.
         Application.DoEvents()
 
-        Dim xmlData As String = WEB_Get(DB_Mirror & DB_QueryMovie.Replace("<search>", TB_SearchMovie.Text).Replace("<language>", DB_Language), True)
+        Dim xmlData As String = WEB_Get(DB_Mirror & DB_QueryMovie.Replace("<search>", Uri.EscapeDataString(TB_SearchMovie.Text)).Replace("<language>", DB_Language), True)
         ' A Nothing result ends the search with the UI reset and no message shown.
         If xmlData Is Nothing Then
             PB_SearchBanner.Image = Nothing

@@ -98,7 +98,7 @@ Partial Public Class Form_MovieDB
 
             End If
         Catch ex As Exception
-            'EMPTY
+            Update_LOG("ERROR PB_Images_Click(): " & ex.Message)
         End Try
     End Sub
 

@@ -254,6 +254,8 @@ Partial Public Class Form_MovieDB
         Catch ex As System_Backup.Exception
             PRV_TreeRefreshing = False
             PBAR_Tree.Visible = False
+            Me.Cursor = Cursors.Default
+            Update_Status("")
             Update_LOG("ERROR RefreshTvDBTree(): " & ex.Message)
             System.Windows.Forms.MessageBox.Show("ERROR: " & ex.Message, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -107,7 +107,7 @@ Partial Public Class Form_MovieDB
 
       myFileOut.WriteLine("</xml>")
       myFileOut.Close()
-
+      Return True
    End Function
    ''' <summary>
    ''' Rebuilds both category lists from the file. TSCB_Movie holds a prompt at index 0, so its

@@ -110,6 +110,8 @@ Module Module_Internet
         Optional ByVal my_ShowError As Boolean = True,
         Optional ByVal my_StandardTimeout As Boolean = False) As Byte()
 
+        Dim my_ReceiveStream As Stream = Nothing
+        Dim my_WriterStream As BinaryWriter = Nothing
         Try
             Dim my_FileBytes() As Byte = Nothing
             Dim my_Bytes(0) As Byte
@@ -174,12 +176,12 @@ Module Module_Internet
                 Dim my_PercRead As Double = 0
                 Application.DoEvents()
 
-                Dim my_ReceiveStream As Stream = my_WebResponse.GetResponseStream()
+                my_ReceiveStream = my_WebResponse.GetResponseStream()
                 Dim my_Reader As New BinaryReader(my_ReceiveStream)
 
                 Application.DoEvents()
 
-                Dim my_WriterStream As New BinaryWriter(File.Create(my_SavePATH))
+                my_WriterStream = New BinaryWriter(File.Create(my_SavePATH))
 
                 my_FileBytes = my_NULL
 
@@ -232,6 +234,9 @@ Module Module_Internet
             my_URL = Replace(my_URL, PRG_APIKEY, "<APIKEY>")
 
             UPDATE_LOG("ERROR [WEB_Download] [" & my_ERROR & "]", False)
+            ' The file being written and the response are released.
+            If Not my_WriterStream Is Nothing Then my_WriterStream.Close()
+            If Not my_ReceiveStream Is Nothing Then my_ReceiveStream.Close()
 
             If InStr(ex.Message, "404") > 0 Then
                 WEB_Error_404 = True

@@ -81,8 +81,9 @@ Module Module_ZIP
                                  ByVal my_folderName As String, _
                                  Optional ByVal my_fileFilter As String = "", _
                                  Optional ByVal my_password As String = "") As Boolean
+        Dim fileStreamOut As FileStream = Nothing
         Try
-            Dim fileStreamOut As FileStream = File.Create(my_outPathname)
+            fileStreamOut = File.Create(my_outPathname)
             Dim zipStream As New ZipOutputStream(fileStreamOut)
             zipStream.SetLevel(9)      ' 0-9, 9 being the highest level of compression
             If my_password <> "" Then zipStream.Password = my_password ' optional. Null is the same as not setting.
@@ -120,6 +121,8 @@ Module Module_ZIP
             Return True
         Catch ex As Exception
             Update_LOG("ERROR ZIP.CreateZIP [" & my_outPathname & "] from [" & my_folderName & "]: " & ex.Message, False)
+            ' The output file is released.
+            If Not fileStreamOut Is Nothing Then fileStreamOut.Close()
             Return False
         End Try
     End Function
