@@ -1,6 +1,8 @@
 Imports ICSharpCode.SharpZipLib.Zip
 Imports System.Threading
 Imports ICSharpCode.SharpZipLib.Core
+Imports VB = Microsoft.VisualBasic
+Imports System.Reflection.BindingFlags
 
 Partial Public Class Form_MovieDB
     Inherits System.Windows.Forms.Form
