@@ -356,7 +356,7 @@ Partial Public Class Form_Main
         If e.KeyCode = Keys.Enter Then PB_Bloopers_Search_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub PB_Bloopers_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_Bloopers_1.Click, PB_Bloopers_2.Click, PB_Bloopers_3.Click, PB_Bloopers_4.Click, PB_Bloopers_5.Click, PB_Bloopers_6.Click, ListView_Bloopers.SelectedIndexChanged
+    Private Sub PB_Bloopers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_Bloopers_1.Click, PB_Bloopers_2.Click, PB_Bloopers_3.Click, PB_Bloopers_4.Click, PB_Bloopers_5.Click, PB_Bloopers_6.Click, ListView_Bloopers.SelectedIndexChanged
         Dim t_youtubeID As String
 
         Try
@@ -386,7 +386,7 @@ Partial Public Class Form_Main
                 update_Status("", False)
             End If
         Catch ex As Exception
-            Update_LOG("ERROR [PB_Bloopers_1_Click] [" & ex.Message & "]", False)
+            Update_LOG("ERROR [PB_Bloopers_Click] [" & ex.Message & "]", False)
             update_Status("", False)
         End Try
 

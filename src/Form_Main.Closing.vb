@@ -11,7 +11,7 @@ Partial Public Class Form_Main
     ''' Closing is cancelled only if the user answers No while loading. While saving, closing is
     ''' always cancelled. Only administrators get tree state and window geometry stored.
     ''' </summary>
-    Private Sub Form_TvDB_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form_Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If PRG_Loading Then
             If MessageBox.Show("The software is initializing the database, are you sure you want to exit? This may cause some errors.", PRG_Name, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.No Then e.Cancel = True
         ElseIf PRV_DB_Saving Then

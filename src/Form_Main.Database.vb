@@ -18,7 +18,7 @@ Partial Public Class Form_Main
             ' Everything is written to a side file first and copied over the real file only after
             ' it has been closed. A failure while writing leaves the existing movie file
             ' untouched.
-            Dim my_TMP_File As String = PRV_DBFile_Series & ".tmp"
+            Dim my_TMP_File As String = PRV_DBFile_Movies & ".tmp"
             MyBase.Cursor = Cursors.WaitCursor
             If File.Exists(my_TMP_File) = True Then File.Delete(my_TMP_File)
 
@@ -27,7 +27,7 @@ Partial Public Class Form_Main
             my_SW = New StreamWriter(my_TMP_File)
             ' The placeholder record is removed from the in-memory data because it is always
             ' written explicitly just below. Without this it would be saved twice.
-            If my_OnlyInitialize = False Then PRV_DB_Series.RS_Delete("id='[INTERNAL_USE]'")
+            If my_OnlyInitialize = False Then PRV_DB_Movies.RS_Delete("id='[INTERNAL_USE]'")
             my_SW.WriteLine("<xml>")
             my_SW.WriteLine(vbTab & "<!-- DO NOT MODIFY THIS FILE! -->")
             my_SW.WriteLine(vbTab & "<movies>")
@@ -42,15 +42,15 @@ Partial Public Class Form_Main
 
             If my_OnlyInitialize = False Then
                 PBAR_Tree.Visible = True
-                my_Total = PRV_DB_Series.RS_Data.Length
-                For my_i = 0 To PRV_DB_Series.RS_Data.Length - 1
+                my_Total = PRV_DB_Movies.RS_Data.Length
+                For my_i = 0 To PRV_DB_Movies.RS_Data.Length - 1
                     my_SW.WriteLine(vbTab & "<movies>")
 
-                    my_SW.WriteLine(vbTab & vbTab & "<id>" & Module_MovieDB.Parse_DBDataOUT(PRV_DB_Series.RS_Data(my_i).Item("id")) & "</id>")
-                    my_SW.WriteLine(vbTab & vbTab & "<title>" & Module_MovieDB.Parse_DBDataOUT(PRV_DB_Series.RS_Data(my_i).Item("title")) & "</title>")
-                    my_SW.WriteLine(vbTab & vbTab & "<category>" & Module_MovieDB.Parse_DBDataOUT(PRV_DB_Series.RS_Data(my_i).Item("category")) & "</category>")
-                    my_SW.WriteLine(vbTab & vbTab & "<location>" & Module_MovieDB.Parse_DBDataOUT(PRV_DB_Series.RS_Data(my_i).Item("location")) & "</location>")
-                    my_SW.WriteLine(vbTab & vbTab & "<watched>" & PRV_DB_Series.RS_Data(my_i).Item("watched") & "</watched>")
+                    my_SW.WriteLine(vbTab & vbTab & "<id>" & Module_MovieDB.Parse_DBDataOUT(PRV_DB_Movies.RS_Data(my_i).Item("id")) & "</id>")
+                    my_SW.WriteLine(vbTab & vbTab & "<title>" & Module_MovieDB.Parse_DBDataOUT(PRV_DB_Movies.RS_Data(my_i).Item("title")) & "</title>")
+                    my_SW.WriteLine(vbTab & vbTab & "<category>" & Module_MovieDB.Parse_DBDataOUT(PRV_DB_Movies.RS_Data(my_i).Item("category")) & "</category>")
+                    my_SW.WriteLine(vbTab & vbTab & "<location>" & Module_MovieDB.Parse_DBDataOUT(PRV_DB_Movies.RS_Data(my_i).Item("location")) & "</location>")
+                    my_SW.WriteLine(vbTab & vbTab & "<watched>" & PRV_DB_Movies.RS_Data(my_i).Item("watched") & "</watched>")
 
                     my_SW.WriteLine(vbTab & "</movies>")
                     Try 'NOTE: hack used to prevent software from halting/crashing if percentage is > 100%
@@ -74,7 +74,7 @@ Partial Public Class Form_Main
             my_SW.Close()
             ' The third argument overwrites the existing file. The .tmp file is left on disk and
             ' deleted at the start of the next save.
-            File.Copy(my_TMP_File, PRV_DBFile_Series, True)
+            File.Copy(my_TMP_File, PRV_DBFile_Movies, True)
             PRV_DB_Saving = False
             MyBase.Cursor = my_OldCursor
             Return True
@@ -237,15 +237,15 @@ Partial Public Class Form_Main
             my_TempHT.Add("TV bench", "TV bench")
 
             ' Without a movie file only the built-in locations are offered.
-            If File.Exists(PRV_DBFile_Series) = False Then Return
-            If PRV_DB_Series.DB_Open("", "id|season|category|location|watched") = False Then
-                MessageBox.Show("Cannot open DB! Error:" & vbNewLine & vbNewLine & PRV_DB_Series.DB_Error, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If File.Exists(PRV_DBFile_Movies) = False Then Return
+            If PRV_DB_Movies.DB_Open("", "id|season|category|location|watched") = False Then
+                MessageBox.Show("Cannot open DB! Error:" & vbNewLine & vbNewLine & PRV_DB_Movies.DB_Error, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
 
-            For my_i As Integer = 0 To PRV_DB_Series.RS_Data.Length - 1
-                If PRV_DB_Series.RS_Data(my_i).Item("id") <> "[INTERNAL_USE]" Then
-                    my_TMP_Location = Module_MovieDB.Read_DSItem(PRV_DB_Series.RS_Data(my_i).Item("location"))
+            For my_i As Integer = 0 To PRV_DB_Movies.RS_Data.Length - 1
+                If PRV_DB_Movies.RS_Data(my_i).Item("id") <> "[INTERNAL_USE]" Then
+                    my_TMP_Location = Module_MovieDB.Read_DSItem(PRV_DB_Movies.RS_Data(my_i).Item("location"))
                     ' Empty locations are skipped so the blank entry stays unique.
                     If my_TMP_Location <> "" And my_TempHT.ContainsKey(my_TMP_Location) = False Then
                         my_TMP_Loc_Count += 1

@@ -6,9 +6,9 @@ Partial Public Class Form_Main
 
 #Region "Images_ShowImages"
     'Show Actor Images
-    Private Sub Show_ActorImages(ByVal my_SeriesID As String)
+    Private Sub Show_ActorImages(ByVal my_ActorID As String)
         ' An empty ID leaves the picture boxes exactly as they were.
-        If my_SeriesID = "" Then Exit Sub
+        If my_ActorID = "" Then Exit Sub
         Dim Final_Result As Boolean
         Dim CNT As Integer
         Dim Array_Img(12, 2) As String
@@ -17,14 +17,14 @@ Partial Public Class Form_Main
         Dim mNodeList As XmlNodeList
         ' Only 'profile' images of size 'original' are paged; the other sizes in the actor file
         ' are ignored.
-        mNodeList = readXMLdocument(DB_PATH_Actors & "actor-" & my_SeriesID & ".xml", "OpenSearchDescription/people/person/images/image[@type='profile' and @size='" & "original" & "']")
+        mNodeList = readXMLdocument(DB_PATH_Actors & "actor-" & my_ActorID & ".xml", "OpenSearchDescription/people/person/images/image[@type='profile' and @size='" & "original" & "']")
         Dim Index_Start As Integer
         Dim Index_End As Integer
         If mNodeList.Count > 0 Then
             ' Paging state is reset only when the actor changes, so Prev/Next calls for the same
             ' actor keep the current page.
-            If Not (PRV_Actor_ID = my_SeriesID) Then 'New Actor Search
-                PRV_Actor_ID = my_SeriesID
+            If Not (PRV_Actor_ID = my_ActorID) Then 'New Actor Search
+                PRV_Actor_ID = my_ActorID
                 PRV_Actor_CPage = 1
                 ' TPage is the ceiling of Count/12. For example, 25 images give 2 full pages plus
                 ' 1 partial page, so 3 pages.
@@ -58,29 +58,29 @@ Partial Public Class Form_Main
             If Not Directory.Exists(DB_PATH_Images_Actor & PRV_Actor_ID) Then Directory.CreateDirectory(DB_PATH_Images_Actor & PRV_Actor_ID)
             ' Final_Result becomes True if any of the 12 showImage calls returns False. A single
             ' failure is enough to show the server-down status.
-            If Not showImage(PB_Images_01, DB_PATH_Images_Actor & my_SeriesID, Array_Img(0, 0), Array_Img(0, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_01, DB_PATH_Images_Actor & my_ActorID, Array_Img(0, 0), Array_Img(0, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_01, True) Then Final_Result = True
-            If Not showImage(PB_Images_02, DB_PATH_Images_Actor & my_SeriesID, Array_Img(1, 0), Array_Img(1, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_02, DB_PATH_Images_Actor & my_ActorID, Array_Img(1, 0), Array_Img(1, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_02, True) Then Final_Result = True
-            If Not showImage(PB_Images_03, DB_PATH_Images_Actor & my_SeriesID, Array_Img(2, 0), Array_Img(2, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_03, DB_PATH_Images_Actor & my_ActorID, Array_Img(2, 0), Array_Img(2, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_03, True) Then Final_Result = True
-            If Not showImage(PB_Images_04, DB_PATH_Images_Actor & my_SeriesID, Array_Img(3, 0), Array_Img(3, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_04, DB_PATH_Images_Actor & my_ActorID, Array_Img(3, 0), Array_Img(3, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_04, True) Then Final_Result = True
-            If Not showImage(PB_Images_05, DB_PATH_Images_Actor & my_SeriesID, Array_Img(4, 0), Array_Img(4, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_05, DB_PATH_Images_Actor & my_ActorID, Array_Img(4, 0), Array_Img(4, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_05, True) Then Final_Result = True
-            If Not showImage(PB_Images_06, DB_PATH_Images_Actor & my_SeriesID, Array_Img(5, 0), Array_Img(5, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_06, DB_PATH_Images_Actor & my_ActorID, Array_Img(5, 0), Array_Img(5, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_06, True) Then Final_Result = True
-            If Not showImage(PB_Images_07, DB_PATH_Images_Actor & my_SeriesID, Array_Img(6, 0), Array_Img(6, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_07, DB_PATH_Images_Actor & my_ActorID, Array_Img(6, 0), Array_Img(6, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_07, True) Then Final_Result = True
-            If Not showImage(PB_Images_08, DB_PATH_Images_Actor & my_SeriesID, Array_Img(7, 0), Array_Img(7, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_08, DB_PATH_Images_Actor & my_ActorID, Array_Img(7, 0), Array_Img(7, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_08, True) Then Final_Result = True
-            If Not showImage(PB_Images_09, DB_PATH_Images_Actor & my_SeriesID, Array_Img(8, 0), Array_Img(8, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_09, DB_PATH_Images_Actor & my_ActorID, Array_Img(8, 0), Array_Img(8, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_09, True) Then Final_Result = True
-            If Not showImage(PB_Images_10, DB_PATH_Images_Actor & my_SeriesID, Array_Img(9, 0), Array_Img(9, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_10, DB_PATH_Images_Actor & my_ActorID, Array_Img(9, 0), Array_Img(9, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_10, True) Then Final_Result = True
-            If Not showImage(PB_Images_11, DB_PATH_Images_Actor & my_SeriesID, Array_Img(10, 0), Array_Img(10, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_11, DB_PATH_Images_Actor & my_ActorID, Array_Img(10, 0), Array_Img(10, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_11, True) Then Final_Result = True
-            If Not showImage(PB_Images_12, DB_PATH_Images_Actor & my_SeriesID, Array_Img(11, 0), Array_Img(11, 1), PB_DWL_Posters, Nothing, _
+            If Not showImage(PB_Images_12, DB_PATH_Images_Actor & my_ActorID, Array_Img(11, 0), Array_Img(11, 1), PB_DWL_Posters, Nothing, _
                   True, PBAR_Images_12, True) Then Final_Result = True
             If Final_Result = True Then
                 Update_Status(DBNET_MsgServerDown, True)
@@ -176,7 +176,7 @@ Partial Public Class Form_Main
         ' Only an explicit No cancels. The form fields are cleared before the whole tree refresh.
         If ANSW = Windows.Forms.DialogResult.No Then Exit Sub
         FRM_ClearFields()
-        Refresh_TvDBTree("", True)
+        Refresh_MovieTree("", True)
     End Sub
 
     'Fanart
@@ -373,7 +373,7 @@ Partial Public Class Form_Main
             Dim Movie_ID As String = my_ID
 
             If my_RemoveFromTree = False Then
-                PRV_DB_Series.RS_Delete("id='" & Movie_ID & "'")
+                PRV_DB_Movies.RS_Delete("id='" & Movie_ID & "'")
                 DB_SaveXML(False)
                 FRM_ClearFields()
             End If
@@ -419,19 +419,19 @@ Partial Public Class Form_Main
                     ' at [1], so this expects the movie node to sit directly under its category.
                     Dim StrFULLPATH_Array() As String = e.Node.FullPath.Split("\")
                     If StrFULLPAGE_Array.Length = 1 Then
-                        PRV_TreeSeriesID = StrFULLPAGE_Array(0)
+                        PRV_TreeMovieID = StrFULLPAGE_Array(0)
                         PRV_TreeCategory = StrFULLPATH_Array(0)
-                        PRV_TreeSeriesName = StrFULLPATH_Array(1)
-                        TSM_Upd_Movie.Text = "Update movie [" & PRV_TreeSeriesName & "]"
-                        TSM_Del_Movie.Text = "Delete movie [" & PRV_TreeSeriesName & "]"
+                        PRV_TreeMovieName = StrFULLPATH_Array(1)
+                        TSM_Upd_Movie.Text = "Update movie [" & PRV_TreeMovieName & "]"
+                        TSM_Del_Movie.Text = "Delete movie [" & PRV_TreeMovieName & "]"
                     End If
                 End If
             End If
         Catch ex As Exception
             ' On any error, the stored tree selection is reset to empty.
             TSCB_Movie.SelectedIndex = 0
-            PRV_TreeSeriesID = ""
-            PRV_TreeSeriesName = ""
+            PRV_TreeMovieID = ""
+            PRV_TreeMovieName = ""
             PRV_TreeCategory = ""
         End Try
     End Sub

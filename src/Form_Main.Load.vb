@@ -5,7 +5,7 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form_Main
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form_TVShowDB_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Init_PRG_Data()
 
         'TMP Folder
@@ -55,17 +55,17 @@ Partial Public Class Form_Main
         If IO.Directory.Exists(DB_PATH_Images_Youtube) = False Then IO.Directory.CreateDirectory(DB_PATH_Images_Youtube)
 
         'Set the DB Files
-        PRV_DBFile_Series = DB_PATH & "MoviesDB.xml"
+        PRV_DBFile_Movies = DB_PATH & "MoviesDB.xml"
         PRV_DBFile_Categories = DB_PATH & "Categories.xml"
         PRV_DBFile_Bloopers = DB_PATH & "Bloopers.txt"
 
         'Check if the database file exist, else, create it
-        If File.Exists(PRV_DBFile_Series) = False Then
+        If File.Exists(PRV_DBFile_Movies) = False Then
             DB_SaveXML(True)
         Else
             ' A missing or zero-length file is rebuilt with DB_SaveXML(True). A file with any
             ' content is kept as it is.
-            If FileLen(PRV_DBFile_Series) = 0 Then DB_SaveXML(True)
+            If FileLen(PRV_DBFile_Movies) = 0 Then DB_SaveXML(True)
         End If
         If File.Exists(PRV_DBFile_Categories) = False Then
             DB_Categories_SaveXML(True)
@@ -75,7 +75,7 @@ Partial Public Class Form_Main
         End If
 
         'Init the database
-        PRV_DB_Series = New Class_XMLDB(PRV_DBFile_Series)
+        PRV_DB_Movies = New Class_XMLDB(PRV_DBFile_Movies)
 
         'Just in case it take some time to load (if you don't reinstall the program, the skin don't show)
         PRG_UseSkin = False
@@ -92,7 +92,7 @@ Partial Public Class Form_Main
         ' only after size and position are final.
         Me.Visible = False
         FRM_ClearFields()
-        FRM_ClearAddSeries()
+        FRM_ClearAddMovie()
 
         TreeView_TV.Nodes.Clear()
 
@@ -293,7 +293,7 @@ Partial Public Class Form_Main
 
         'Last config before show GUI !
         Refresh_VideoList()
-        Refresh_TvDBTree("", False)
+        Refresh_MovieTree("", False)
         Refresh_Categories()
         Refresh_Location()
 
@@ -347,8 +347,8 @@ Partial Public Class Form_Main
         Try
             ' The null check must come before Length. Donate_Check runs only when RS_Data has more
             ' than 10 entries, and any error is ignored.
-            If PRV_DB_Series.RS_Data Is Nothing = False Then
-                If PRV_DB_Series.RS_Data.Length > 10 Then
+            If PRV_DB_Movies.RS_Data Is Nothing = False Then
+                If PRV_DB_Movies.RS_Data.Length > 10 Then
                     Donate_Check(0)
                 End If
             End If

@@ -5,11 +5,11 @@ Partial Public Class Form_Main
 
     'DYNAMIC VARIABLES
 
-    Private Sub TSM_Del_Season_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Del_Movie.Click
-        If PRV_TreeSeriesID <> "" Then
+    Private Sub TSM_Del_Movie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Del_Movie.Click
+        If PRV_TreeMovieID <> "" Then
             ' No is the default button, so pressing Enter does not delete.
-            If MessageBox.Show("Delete [" & PRV_TreeSeriesName & "] from database?", PRG_Name, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
-                Delete_Movie(PRV_TreeSeriesID, False)
+            If MessageBox.Show("Delete [" & PRV_TreeMovieName & "] from database?", PRG_Name, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
+                Delete_Movie(PRV_TreeMovieID, False)
                 set_FormTitle()
             End If
         End If
@@ -19,14 +19,14 @@ Partial Public Class Form_Main
     ''' Order matters: download, re-add under the same category, then Delete_Movie with True, then
     ''' rebuild the tree at this id.
     ''' </summary>
-    Private Sub TSM_Upd_Series_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Upd_Movie.Click
+    Private Sub TSM_Upd_Movie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Upd_Movie.Click
         'WRITE SERIES DATA TO DB
-        If Download_Movie(PRV_TreeSeriesID, False) = True Then
+        If Download_Movie(PRV_TreeMovieID, False) = True Then
             '[RE-ADD]
-            Add_SeriesToDB(PRV_TreeSeriesID, "", PRV_TreeCategory)
+            Add_MovieToDB(PRV_TreeMovieID, "", PRV_TreeCategory)
             '[DEL]
-            Delete_Movie(PRV_TreeSeriesID, True)
-            Refresh_TvDBTree(PRV_TreeSeriesID, False)
+            Delete_Movie(PRV_TreeMovieID, True)
+            Refresh_MovieTree(PRV_TreeMovieID, False)
         End If
     End Sub
 
@@ -41,17 +41,17 @@ Partial Public Class Form_Main
             If PRG_Loading = True Then Exit Sub
             ' Entry 0 is never used as a target category. A movie must be selected and the text
             ' must not be empty.
-            If TSCB_Movie.SelectedIndex > 0 And PRV_TreeSeriesID <> "" And TSCB_Movie.Text <> "" Then
+            If TSCB_Movie.SelectedIndex > 0 And PRV_TreeMovieID <> "" And TSCB_Movie.Text <> "" Then
                 'SELECTED TEXT IS THE CATEGORY
                 SearchID = TSCB_Movie.Text
                 '--------------------------------------------------------
                 'CLOSE COMBO PANEL
                 CMS_Movie.Visible = False
                 'WRITE SERIES DATA TO DB
-                If Add_SeriesToDB(PRV_TreeSeriesID, PRV_TreeSeriesName, SearchID) = True Then
+                If Add_MovieToDB(PRV_TreeMovieID, PRV_TreeMovieName, SearchID) = True Then
                     '[DEL]
-                    Delete_Movie(PRV_TreeSeriesID, True)
-                    Refresh_TvDBTree(PRV_TreeSeriesID, False)
+                    Delete_Movie(PRV_TreeMovieID, True)
+                    Refresh_MovieTree(PRV_TreeMovieID, False)
                 End If
             End If
         Catch ex As Exception
@@ -161,7 +161,7 @@ Partial Public Class Form_Main
 
             Update_Status("Compacting database... please wait...", False)
 
-            PRV_DB_Series.DB_Open("", "")
+            PRV_DB_Movies.DB_Open("", "")
 
             'ADD IMAGE PATHS IN ORDER AS NAME AND LOCATION
             Dim IMG_PTHS(1) As String
@@ -185,11 +185,11 @@ Partial Public Class Form_Main
             ID_ARRAY = New ArrayList
 
             'COLLECT SERIES IDs
-            For i = 0 To PRV_DB_Series.RS_Data.Length - 1
+            For i = 0 To PRV_DB_Movies.RS_Data.Length - 1
                 ' Rows whose id is "[INTERNAL_USE]" are skipped, and an id seen twice is added
                 ' only once.
-                If PRV_DB_Series.RS_Data(i).Item("id") <> "[INTERNAL_USE]" Then
-                    If ID_VALUES.ContainsKey(PRV_DB_Series.RS_Data(i).Item("id")) = False Then ID_VALUES.Add(PRV_DB_Series.RS_Data(i).Item("id"), PRV_DB_Series.RS_Data(i).Item("id"))
+                If PRV_DB_Movies.RS_Data(i).Item("id") <> "[INTERNAL_USE]" Then
+                    If ID_VALUES.ContainsKey(PRV_DB_Movies.RS_Data(i).Item("id")) = False Then ID_VALUES.Add(PRV_DB_Movies.RS_Data(i).Item("id"), PRV_DB_Movies.RS_Data(i).Item("id"))
                 End If
             Next
 
@@ -218,11 +218,11 @@ Partial Public Class Form_Main
                         IMG_NAME = System.IO.Path.GetFileName(IMG_SDIR)
 
                         '-SEARCH PATHS THAT ARE NOT IN THE DB
-                        PRV_DB_Series.RS_Search("id='" & IMG_NAME & "'")
+                        PRV_DB_Movies.RS_Search("id='" & IMG_NAME & "'")
                         ' Each image subfolder is named after a movie id. A folder with no
                         ' matching DB row is deleted with all its contents. A delete that fails is
                         ' not counted, and the loop moves on.
-                        If PRV_DB_Series.RS_SearchResult.Length = 0 Then
+                        If PRV_DB_Movies.RS_SearchResult.Length = 0 Then
                             Try
                                 'DELETE FOLDER
                                 Directory.Delete(IMG_SDIR, True)
@@ -288,20 +288,20 @@ Partial Public Class Form_Main
             Else
 
                 ' The node Name holds the movie id before its first backslash.
-                Dim TreeSerie() As String = TreeView_TV.SelectedNode.Name.Split("\")
+                Dim TreeMovie() As String = TreeView_TV.SelectedNode.Name.Split("\")
                 ' Only nodes that have a parent are movies. Top-level nodes are categories, so
                 ' nothing is saved for them.
                 If TreeView_TV.SelectedNode.Parent Is Nothing = False Then
                     'MOVIE
-                    If PRV_DB_Series.RS_Search("id='" & TreeSerie(0) & "'") Then
+                    If PRV_DB_Movies.RS_Search("id='" & TreeMovie(0) & "'") Then
                         ' The change is written only when exactly one row matches. No match or
                         ' duplicate ids leave the DB unchanged.
-                        If PRV_DB_Series.RS_SearchResult.Length = 1 Then
+                        If PRV_DB_Movies.RS_SearchResult.Length = 1 Then
 
                             Dim status As String = ""
                             ' Watched status is stored as "Y" or "N".
                             If CK_Watched.Checked = True Then status = "Y" Else status = "N"
-                            PRV_DB_Series.RS_SearchResult(0).Item("watched") = status
+                            PRV_DB_Movies.RS_SearchResult(0).Item("watched") = status
                             DB_SaveXML(False)
 
                             'UPDATE THE SERIES ICON
@@ -325,7 +325,7 @@ Partial Public Class Form_Main
     End Sub
 
 
-    Private Sub CB_Series_Location_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CB_Movie_Location.KeyUp
+    Private Sub CB_Movie_Location_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CB_Movie_Location.KeyUp
         ' Typing marks the location as changed but not yet saved.
         PB_Location.Image = PB_Location_M.Image
     End Sub
@@ -339,14 +339,14 @@ Partial Public Class Form_Main
             If TreeView_TV.SelectedNode Is Nothing = False Then
                 '*******************************************
                 'SELECT THE ID IN THE HIDDEN TREE ITEM
-                Dim TreeSerie() As String = TreeView_TV.SelectedNode.Name.Split("\")
-                If PRV_DB_Series.RS_Search("id='" & TreeSerie(0) & "'") Then
-                    If PRV_DB_Series.RS_SearchResult.Length = 1 Then
+                Dim TreeMovie() As String = TreeView_TV.SelectedNode.Name.Split("\")
+                If PRV_DB_Movies.RS_Search("id='" & TreeMovie(0) & "'") Then
+                    If PRV_DB_Movies.RS_SearchResult.Length = 1 Then
 
                         ' An empty text is saved too, which clears the location. It is not added
                         ' to the dropdown.
                         Dim location As String = CB_Movie_Location.Text
-                        PRV_DB_Series.RS_SearchResult(0).Item("location") = location
+                        PRV_DB_Movies.RS_SearchResult(0).Item("location") = location
                         DB_SaveXML(False)
 
                         '*ADD LOCATION TO DROPDOWN IF NOT PRESENT
@@ -377,7 +377,7 @@ Partial Public Class Form_Main
         End Try
     End Sub
 
-    Private Sub CB_Series_Location_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CB_Movie_Location.MouseClick
+    Private Sub CB_Movie_Location_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CB_Movie_Location.MouseClick
         PB_Location.Image = PB_Location_M.Image
     End Sub
 
@@ -471,7 +471,7 @@ Partial Public Class Form_Main
 
             Dim FOUND As Boolean = False
 
-            'TV SEARCH HIGHLIGHTER
+            'TREE SEARCH HIGHLIGHTER
             For c = 0 To TreeView_TV.Nodes.Count - 1
                 For m = 0 To TreeView_TV.Nodes(c).Nodes.Count - 1
                     ' A case-insensitive substring match on the node text.

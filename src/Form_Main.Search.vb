@@ -101,7 +101,7 @@ Partial Public Class Form_Main
     ''' Scans a chosen folder tree for video files and searches online for each distinct cleaned
     ''' file name.
     ''' </summary>
-    Private Sub Button_ScanDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_ScanDir.Click, Label_ScanDir.Click
+    Private Sub PB_ScanDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_ScanDir.Click, Label_ScanDir.Click
         Try
             If PRG_Loading Then show_LoadingMsg() : Exit Sub
             '
@@ -172,7 +172,7 @@ Partial Public Class Form_Main
         Catch ex As Exception
             'Hide wait
             Me.GroupBox_Wait.Visible = False
-            Update_LOG("ERROR [Button_ScanDir_Click] [" & ex.Message & "]", False)
+            Update_LOG("ERROR [PB_ScanDir_Click] [" & ex.Message & "]", False)
         End Try
     End Sub
 
@@ -238,27 +238,27 @@ Partial Public Class Form_Main
             '
             Me.GroupBox_Wait.Visible = True
             '
-            Dim MovieName As String : Dim MovieTitle As String
+            Dim MovieID As String : Dim MovieTitle As String
             Dim MovieCategory As String
-            Dim AddSerries As Boolean
+            Dim AddResult As Boolean
             '
             For Sel As Integer = 0 To Movies_Selected.Count - 1 'Seleziona gli elementi da aggiungere
                 ' The item text is the movie id set by searchMovies; sub-item 1 is the title.
-                MovieName = Movies_Selected(Sel).Text
+                MovieID = Movies_Selected(Sel).Text
                 MovieTitle = Movies_Selected(Sel).SubItems(1).Text
                 MovieCategory = CB_Category.Text
-                AddSerries = False
-                ' The movie XML must be on disk before Add_SeriesToDB runs. A failed download
+                AddResult = False
+                ' The movie XML must be on disk before Add_MovieToDB runs. A failed download
                 ' skips only this movie and the loop goes on.
-                If Download_Movie(MovieName) Then
+                If Download_Movie(MovieID) Then
                     Update_Status("Updating DB... please wait...")
                     If FILTER_Text <> "" Then PB_Search_Movie_Click(Nothing, Nothing)
-                    AddSerries = Add_SeriesToDB(MovieName, MovieTitle, MovieCategory)
+                    AddResult = Add_MovieToDB(MovieID, MovieTitle, MovieCategory)
                     '
                     Update_Status()
-                    If AddSerries Then
-                        Delete_Movie(MovieName, True)
-                        Refresh_TvDBTree(MovieName, False)
+                    If AddResult Then
+                        Delete_Movie(MovieID, True)
+                        Refresh_MovieTree(MovieID, False)
                         DB_Categories_SaveXML(False)
                         Refresh_Categories()
                         ' CB_Category.Text is read again for the next selected movie, so it is put
@@ -318,7 +318,7 @@ Partial Public Class Form_Main
     ''' Downloads one movie's XML into DB_PATH_Movies. On failure it logs the error, shows it in the
     ''' status line and returns False.
     ''' </summary>
-    Public Function Download_Movie(ByVal my_SeriesID As String, Optional ByVal my_Download_EN As Boolean = False) As Boolean
+    Public Function Download_Movie(ByVal my_MovieID As String, Optional ByVal my_Download_EN As Boolean = False) As Boolean
         Try
             Dim oldCursor As Cursor = Me.Cursor
             '
@@ -328,20 +328,20 @@ Partial Public Class Form_Main
             '
             If my_Download_EN Then
                 Current_Laguage = "en"
-                my_FileName = Module_MovieDB.DB_PATH_Movies & my_SeriesID & "-en.xml"
+                my_FileName = Module_MovieDB.DB_PATH_Movies & my_MovieID & "-en.xml"
             Else
-                my_FileName = Module_MovieDB.DB_PATH_Movies & my_SeriesID & ".xml"
+                my_FileName = Module_MovieDB.DB_PATH_Movies & my_MovieID & ".xml"
             End If
             '
             If IO.File.Exists(my_FileName) Then
                 Try
                     IO.File.Delete(my_FileName)
-                Catch ex As Exception : Throw New Exception("cannot delete movies data " & my_SeriesID & ".xml")
+                Catch ex As Exception : Throw New Exception("cannot delete movies data " & my_MovieID & ".xml")
                 End Try
             End If
             '
             If WEB_Download(DB_Mirror & _
-                            DB_GetMovie.Replace("<id>", my_SeriesID).Replace("<language>", Current_Laguage), _
+                            DB_GetMovie.Replace("<id>", my_MovieID).Replace("<language>", Current_Laguage), _
                             my_FileName, False, Nothing, False, False) Is Nothing Then
                 ' WEB_Download returning Nothing is the failure signal.
                 Throw New Exception("cannot download movies data from " & DB_Mirror)
@@ -523,7 +523,7 @@ Partial Public Class Form_Main
         End Try
     End Sub
 
-    Private Sub PB_Series_Season_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Movie_Poster.Click
+    Private Sub PB_Movie_Poster_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Movie_Poster.Click
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ShowFull_Image(Me.PB_Movie_Poster.Tag, Me.TB_Movie_Title.Text)
@@ -538,7 +538,7 @@ Partial Public Class Form_Main
                 End If
             End If
         Catch ex As Exception
-            Update_LOG("ERROR [PB_Series_Season_Click] [" & ex.Message & "]", False)
+            Update_LOG("ERROR [PB_Movie_Poster_Click] [" & ex.Message & "]", False)
         End Try
     End Sub
 #End Region

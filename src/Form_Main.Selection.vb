@@ -1,8 +1,6 @@
 Imports Free_MovieDB.Form_Main
 Imports Free_MovieDB.Module_XML
 Imports Free_MovieDB.Module_Functions
-Imports Free_MovieDB.Module_MyFunctions
-Imports Free_MovieDB.Module_Image
 Imports Free_MovieDB.Module_MovieDB
 Imports System.Threading
 Imports System.IO
@@ -45,8 +43,8 @@ Partial Public Class Form_Main
 
                     Cursor = Cursors.WaitCursor
                     Dim SERIES_ID As String = ItemData(0)
-                    Dim Series_Runtime As String = ""
-                    Dim Series_TageLine As String = ""
+                    Dim Movie_Runtime As String = ""
+                    Dim Movie_Tagline As String = ""
 
                     Dim Backdrop_Images As String = ""
                     Dim Backdrop_ID As String = ""
@@ -86,13 +84,13 @@ Partial Public Class Form_Main
                     Dim xNode As XmlNode = xNode_List.Item(0)
 
 
-                    Series_Runtime = readXML(xNode, "runtime", "", False, "")
-                    Series_TageLine = readXML(xNode, "tagline", "", False, "")
+                    Movie_Runtime = readXML(xNode, "runtime", "", False, "")
+                    Movie_Tagline = readXML(xNode, "tagline", "", False, "")
 
                     ' A localized file may lack runtime or tagline. Only those two fields are
                     ' filled from the English copy, which is downloaded once and checked again
                     ' because the download can fail.
-                    If Series_Runtime = "" Or Series_TageLine = "" Then
+                    If Movie_Runtime = "" Or Movie_Tagline = "" Then
                         If Not (DB_Language = "en") Then
                             If Not IO.File.Exists(DB_PATH_Movies & SERIES_ID & "-en.xml") Then Download_Movie(SERIES_ID, True)
                             If IO.File.Exists(DB_PATH_Movies & SERIES_ID & "-en.xml") Then
@@ -101,8 +99,8 @@ Partial Public Class Form_Main
                                 If _xNode_List IsNot Nothing Then
                                     Dim _xNode As XmlNode = _xNode_List.Item(0)
 
-                                    If Series_Runtime = "" Then Series_Runtime = readXML(_xNode, "runtime", "", False, "")
-                                    If Series_TageLine = "" Then Series_TageLine = readXML(_xNode, "tagline", "", False, "")
+                                    If Movie_Runtime = "" Then Movie_Runtime = readXML(_xNode, "runtime", "", False, "")
+                                    If Movie_Tagline = "" Then Movie_Tagline = readXML(_xNode, "tagline", "", False, "")
                                 End If
                                 _xNode_List = Nothing
                             End If
@@ -110,17 +108,17 @@ Partial Public Class Form_Main
                     End If
 
                     ' Runtime is in minutes; "?" marks it as unknown.
-                    If Not Series_Runtime = "" Then
-                        Series_Runtime = Series_Runtime & " m."
+                    If Not Movie_Runtime = "" Then
+                        Movie_Runtime = Movie_Runtime & " m."
                     Else
-                        Series_Runtime = "?"
+                        Movie_Runtime = "?"
                     End If
 
                     TB_Movie_Title.Text = readXML(xNode, "name", "", False, "")
                     TB_Movie_Title.Tag = SERIES_ID
                     TB_Movie_Released.Text = readXML(xNode, "released", "", False, "")
-                    TB_Movie_Runtime.Text = Series_Runtime
-                    TB_Movie_Tagline.Text = Series_TageLine
+                    TB_Movie_Runtime.Text = Movie_Runtime
+                    TB_Movie_Tagline.Text = Movie_Tagline
                     TB_Movie_Tagline.Tag = readXML(xNode, "trailer", "", False, "")
 
                     temp_Budget = readXML(xNode, "budget", "", False, "")
@@ -161,9 +159,9 @@ Partial Public Class Form_Main
                     TB_Movie_Studio.Text = readXML(xNode, "studios/studio", "name", False, ControlChars.NewLine)
                     TB_Movie_Overview.Text = readXML(xNode, "overview", "", False, "")
 
-                    If PRV_DB_Series.RS_Search("id='" & SERIES_ID & "'") = True Then
-                        Dim MV_Watched As String = Read_DSItem(PRV_DB_Series.RS_SearchResult(0).Item("watched"))
-                        Dim MV_Location As String = Read_DSItem(PRV_DB_Series.RS_SearchResult(0).Item("location"))
+                    If PRV_DB_Movies.RS_Search("id='" & SERIES_ID & "'") = True Then
+                        Dim MV_Watched As String = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0).Item("watched"))
+                        Dim MV_Location As String = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0).Item("location"))
 
                         ' Any case of "y" counts as watched.
                         If MV_Watched.ToUpper = "Y" Then CK_Watched.Checked = True
@@ -391,7 +389,7 @@ Partial Public Class Form_Main
 #Region "   Search Funcions"
 
     '[SEARCH] - Click SearchBox
-    Private Sub ListView_SearchSeries_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView_SearchMovie.Click
+    Private Sub ListView_SearchMovie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView_SearchMovie.Click
         Try
             Dim SL As ListView.SelectedListViewItemCollection = ListView_SearchMovie.SelectedItems
             ' Overviews from the search results are kept keyed by title.
@@ -448,12 +446,12 @@ Partial Public Class Form_Main
             End If
 
         Catch ex As Exception
-            Update_LOG("ERROR [ListView_SearchSeries_SelectedIndexChanged] [" & ex.Message & "]", True)
+            Update_LOG("ERROR [ListView_SearchMovie_Click] [" & ex.Message & "]", True)
         End Try
     End Sub
 
     'Add new Movie to the DB
-    Private Function Add_SeriesToDB(ByVal my_ID As String, ByVal my_Title As String, Optional ByVal my_Category As String = "Movies") As Boolean
+    Private Function Add_MovieToDB(ByVal my_ID As String, ByVal my_Title As String, Optional ByVal my_Category As String = "Movies") As Boolean
         Try
 
             '[RS_Series]            'id, title, category
@@ -479,31 +477,31 @@ Partial Public Class Form_Main
 
 
             'Check if Movie already exist in the DB, if so, read already gathered info
-            If PRV_DB_Series.RS_Search("id='" & my_ID & "'") = True Then
-                If PRV_DB_Series.RS_SearchResult.Length = 1 Then
-                    sWatched = Read_DSItem(PRV_DB_Series.RS_SearchResult(0).Item("watched"))
-                    sLocation = Read_DSItem(PRV_DB_Series.RS_SearchResult(0).Item("location"))
+            If PRV_DB_Movies.RS_Search("id='" & my_ID & "'") = True Then
+                If PRV_DB_Movies.RS_SearchResult.Length = 1 Then
+                    sWatched = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0).Item("watched"))
+                    sLocation = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0).Item("location"))
                 End If
             End If
 
             'Delete Previous entry
-            PRV_DB_Series.RS_Delete("id='" & my_ID & "'")
+            PRV_DB_Movies.RS_Delete("id='" & my_ID & "'")
 
             'Add New series
-            PRV_DB_Series.RS_AddNew()
-            PRV_DB_Series.RS_NewDataRow("id") = my_ID
-            PRV_DB_Series.RS_NewDataRow("title") = my_Title
-            PRV_DB_Series.RS_NewDataRow("category") = my_Category
-            PRV_DB_Series.RS_NewDataRow("watched") = sWatched
-            PRV_DB_Series.RS_NewDataRow("location") = sLocation
-            PRV_DB_Series.RS_Save()
+            PRV_DB_Movies.RS_AddNew()
+            PRV_DB_Movies.RS_NewDataRow("id") = my_ID
+            PRV_DB_Movies.RS_NewDataRow("title") = my_Title
+            PRV_DB_Movies.RS_NewDataRow("category") = my_Category
+            PRV_DB_Movies.RS_NewDataRow("watched") = sWatched
+            PRV_DB_Movies.RS_NewDataRow("location") = sLocation
+            PRV_DB_Movies.RS_Save()
 
             ' RS_Save alone does not write the file; the XML database is saved here.
             DB_SaveXML(False)
             Return True
 
         Catch ex As Exception
-            Update_LOG("ERROR [Add_SeriesToDB(" & my_ID & ")] [" & ex.Message & "]", True)
+            Update_LOG("ERROR [Add_MovieToDB(" & my_ID & ")] [" & ex.Message & "]", True)
             Return False
         End Try
     End Function

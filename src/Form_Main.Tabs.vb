@@ -29,7 +29,7 @@ Partial Public Class Form_Main
         End Try
     End Sub
 
-    Private Sub TB_SearchSeries_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TB_SearchMovie.KeyUp
+    Private Sub TB_SearchMovie_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TB_SearchMovie.KeyUp
         ' Enter with text starts one search unless PRV_AlreadySearched is set. Any other key
         ' clears the flag, so editing the text allows a new search.
         If e.KeyCode = Keys.Enter And TB_SearchMovie.Text <> "" Then
@@ -70,11 +70,11 @@ Partial Public Class Form_Main
 
 #End Region
 
-#Region "********** TV Shows Tab **********"
+#Region "********** Movie Tabs **********"
 
     Private Sub TabControl_Tv_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl_Tv.SelectedIndexChanged
         Try
-            Dim my_SeriesID As String = ""
+            Dim my_MovieID As String = ""
 
             ' In netbook mode the cast tab control is moved to Y = 171 whenever the TV tab
             ' changes.
@@ -87,12 +87,12 @@ Partial Public Class Form_Main
                 ' the Show_ methods then exit at once.
                 If TB_Movie_Title.Tag = "" Then
                     Dim MyNodeSplit() As String = TreeView_TV.SelectedNode.Tag.Split("\")
-                    my_SeriesID = MyNodeSplit(0)
+                    my_MovieID = MyNodeSplit(0)
                 Else
-                    my_SeriesID = TB_Movie_Title.Tag
+                    my_MovieID = TB_Movie_Title.Tag
                 End If
             Catch ex As Exception
-                my_SeriesID = ""
+                my_MovieID = ""
             End Try
 
             ' Selecting Posters clears the fanart boxes, and selecting Fanart clears the poster
@@ -106,7 +106,7 @@ Partial Public Class Form_Main
                 PB_Fanart_5.Image = Nothing : PB_Fanart_5.Visible = False
                 PB_Fanart_6.Image = Nothing : PB_Fanart_6.Visible = False
 
-                Show_Posters(my_SeriesID)
+                Show_Posters(my_MovieID)
             ElseIf TabControl_Tv.SelectedTab Is TabPage_Fanart Then
                 'Clear Poster Images
                 PB_Posters_1.Image = Nothing : PB_Posters_1.Visible = False
@@ -116,7 +116,7 @@ Partial Public Class Form_Main
                 PB_Posters_5.Image = Nothing : PB_Posters_5.Visible = False
                 PB_Posters_6.Image = Nothing : PB_Posters_6.Visible = False
 
-                Show_Fanart(my_SeriesID)
+                Show_Fanart(my_MovieID)
             ElseIf TabControl_Tv.SelectedTab Is TabPage_Video Then
                 Try
                     'clear
@@ -140,8 +140,8 @@ Partial Public Class Form_Main
                                     If Directory.Exists(DB_PATH & "temp\") = False Then Directory.CreateDirectory(DB_PATH & "temp\")
                                     ' Writes temp\<id>.xml, which is read back on the next line.
                                     ' The temp folder is created first so this write has a target.
-                                    WEB_Download(DB_Mirror & DB_GetMovie.Replace("<id>", my_SeriesID).Replace("<language>", "en"), DB_PATH & "temp\" & my_SeriesID & ".xml", False, Nothing, False, False)
-                                    my_CastList = readXMLdocument(DB_PATH & "temp\" & my_SeriesID & ".xml", "OpenSearchDescription/movies/movie")
+                                    WEB_Download(DB_Mirror & DB_GetMovie.Replace("<id>", my_MovieID).Replace("<language>", "en"), DB_PATH & "temp\" & my_MovieID & ".xml", False, Nothing, False, False)
+                                    my_CastList = readXMLdocument(DB_PATH & "temp\" & my_MovieID & ".xml", "OpenSearchDescription/movies/movie")
                                     If IsNothing(my_CastList) = False Then
                                         my_CastNode = my_CastList.Item(0)
                                         TB_Movie_Tagline.Tag = readXML(my_CastNode, "trailer", "", False, "")
@@ -181,22 +181,22 @@ Partial Public Class Form_Main
         End Try
     End Sub
 
-    Private Sub Show_Posters(ByVal my_SeriesID As String)
-        If my_SeriesID = "" Then Exit Sub
+    Private Sub Show_Posters(ByVal my_MovieID As String)
+        If my_MovieID = "" Then Exit Sub
 
         Dim my_Array(6, 2) As String
         Dim FLG_DownloadError As Boolean = False
         Dim i As Integer
         Dim node As System.Xml.XmlNode = Nothing
 
-        Dim my_Images As XmlNodeList = readXMLdocument(DB_PATH_Movies & my_SeriesID & ".xml", "OpenSearchDescription/movies/movie/images/image[@type='poster' and @size='original']")
+        Dim my_Images As XmlNodeList = readXMLdocument(DB_PATH_Movies & my_MovieID & ".xml", "OpenSearchDescription/movies/movie/images/image[@type='poster' and @size='original']")
         ' With no matching images nothing is changed, so the page label and boxes keep their
         ' previous state.
         If my_Images.Count > 0 Then
             ' Paging resets only when a different movie is shown. Prev/Next call back with the
             ' same ID, so the current page is kept.
-            If PRV_Posters_ID <> my_SeriesID Then
-                PRV_Posters_ID = my_SeriesID 'Aktuell gezeigte ID
+            If PRV_Posters_ID <> my_MovieID Then
+                PRV_Posters_ID = my_MovieID 'Aktuell gezeigte ID
                 PRV_Posters_CPage = 1
                 ' Page count is the ceiling of count/6, so a partial last page still counts. For
                 ' example, 13 posters give 13/6 = 2.17, which floors to 2 and is not whole, so
@@ -234,12 +234,12 @@ Partial Public Class Form_Main
 
             ' Every slot is tried even after a failure. The server-down status is shown once if
             ' any of the six returns False; otherwise the status is cleared.
-            If showImage(PB_Posters_1, DB_PATH_Images_Poster & my_SeriesID, my_Array(0, 0), my_Array(0, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_1, True) = False Then FLG_DownloadError = True
-            If showImage(PB_Posters_2, DB_PATH_Images_Poster & my_SeriesID, my_Array(1, 0), my_Array(1, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_2, True) = False Then FLG_DownloadError = True
-            If showImage(PB_Posters_3, DB_PATH_Images_Poster & my_SeriesID, my_Array(2, 0), my_Array(2, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_3, True) = False Then FLG_DownloadError = True
-            If showImage(PB_Posters_4, DB_PATH_Images_Poster & my_SeriesID, my_Array(3, 0), my_Array(3, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_4, True) = False Then FLG_DownloadError = True
-            If showImage(PB_Posters_5, DB_PATH_Images_Poster & my_SeriesID, my_Array(4, 0), my_Array(4, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_5, True) = False Then FLG_DownloadError = True
-            If showImage(PB_Posters_6, DB_PATH_Images_Poster & my_SeriesID, my_Array(5, 0), my_Array(5, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_6, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Posters_1, DB_PATH_Images_Poster & my_MovieID, my_Array(0, 0), my_Array(0, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_1, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Posters_2, DB_PATH_Images_Poster & my_MovieID, my_Array(1, 0), my_Array(1, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_2, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Posters_3, DB_PATH_Images_Poster & my_MovieID, my_Array(2, 0), my_Array(2, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_3, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Posters_4, DB_PATH_Images_Poster & my_MovieID, my_Array(3, 0), my_Array(3, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_4, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Posters_5, DB_PATH_Images_Poster & my_MovieID, my_Array(4, 0), my_Array(4, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_5, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Posters_6, DB_PATH_Images_Poster & my_MovieID, my_Array(5, 0), my_Array(5, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_6, True) = False Then FLG_DownloadError = True
             If FLG_DownloadError = True Then
                 Update_Status(DBNET_MsgServerDown, True)
             Else
@@ -289,17 +289,17 @@ Partial Public Class Form_Main
 
 #Region "*********** Fanarts Tab ************"
 
-    Private Sub Show_Fanart(ByVal my_SeriesID As String)
-        If my_SeriesID = "" Then Exit Sub
+    Private Sub Show_Fanart(ByVal my_MovieID As String)
+        If my_MovieID = "" Then Exit Sub
 
         Dim my_Array(6, 2) As String
         Dim FLG_DownloadError As Boolean = False
         Dim i As Integer
 
-        Dim my_Images As XmlNodeList = readXMLdocument(DB_PATH_Movies & my_SeriesID & ".xml", "OpenSearchDescription/movies/movie/images/image[@type='backdrop' and @size='original']")
+        Dim my_Images As XmlNodeList = readXMLdocument(DB_PATH_Movies & my_MovieID & ".xml", "OpenSearchDescription/movies/movie/images/image[@type='backdrop' and @size='original']")
         If my_Images.Count > 0 Then
-            If PRV_Fanart_ID <> my_SeriesID Then
-                PRV_Fanart_ID = my_SeriesID 'Aktuell gezeigte ID
+            If PRV_Fanart_ID <> my_MovieID Then
+                PRV_Fanart_ID = my_MovieID 'Aktuell gezeigte ID
                 PRV_Fanart_CPage = 1
                 ' Same ceiling page count as for posters. For example, 7 backdrops give 2 pages.
                 PRV_Fanart_TPage = Math.Floor(my_Images.Count / 6)
@@ -330,12 +330,12 @@ Partial Public Class Form_Main
             ' The backdrop folder for this movie is created before any slot is loaded into it.
             If Directory.Exists(DB_PATH_Images_Backdrop & PRV_Fanart_ID) = False Then Directory.CreateDirectory(DB_PATH_Images_Backdrop & PRV_Fanart_ID)
 
-            If showImage(PB_Fanart_1, DB_PATH_Images_Backdrop & my_SeriesID, my_Array(0, 0), my_Array(0, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_1, True) = False Then FLG_DownloadError = True
-            If showImage(PB_Fanart_2, DB_PATH_Images_Backdrop & my_SeriesID, my_Array(1, 0), my_Array(1, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_2, True) = False Then FLG_DownloadError = True
-            If showImage(PB_Fanart_3, DB_PATH_Images_Backdrop & my_SeriesID, my_Array(2, 0), my_Array(2, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_3, True) = False Then FLG_DownloadError = True
-            If showImage(PB_Fanart_4, DB_PATH_Images_Backdrop & my_SeriesID, my_Array(3, 0), my_Array(3, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_4, True) = False Then FLG_DownloadError = True
-            If showImage(PB_Fanart_5, DB_PATH_Images_Backdrop & my_SeriesID, my_Array(4, 0), my_Array(4, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_5, True) = False Then FLG_DownloadError = True
-            If showImage(PB_Fanart_6, DB_PATH_Images_Backdrop & my_SeriesID, my_Array(5, 0), my_Array(5, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_6, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Fanart_1, DB_PATH_Images_Backdrop & my_MovieID, my_Array(0, 0), my_Array(0, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_1, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Fanart_2, DB_PATH_Images_Backdrop & my_MovieID, my_Array(1, 0), my_Array(1, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_2, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Fanart_3, DB_PATH_Images_Backdrop & my_MovieID, my_Array(2, 0), my_Array(2, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_3, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Fanart_4, DB_PATH_Images_Backdrop & my_MovieID, my_Array(3, 0), my_Array(3, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_4, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Fanart_5, DB_PATH_Images_Backdrop & my_MovieID, my_Array(4, 0), my_Array(4, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_5, True) = False Then FLG_DownloadError = True
+            If showImage(PB_Fanart_6, DB_PATH_Images_Backdrop & my_MovieID, my_Array(5, 0), my_Array(5, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_6, True) = False Then FLG_DownloadError = True
             If FLG_DownloadError = True Then
                 Update_Status(DBNET_MsgServerDown, True)
             Else

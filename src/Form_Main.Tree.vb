@@ -11,7 +11,7 @@ Partial Public Class Form_Main
 
 #Region "Variables Declaration"
 
-  Private PRV_DB_Series As Class_XMLDB                    ' Holds Series DB (it's a Class not file PATH)
+  Private PRV_DB_Movies As Class_XMLDB                    ' Holds movies DB (it's a Class not file PATH)
 #End Region
 
 #Region "Controls"
@@ -46,13 +46,13 @@ Partial Public Class Form_Main
       If Config_Read("showAssemblyVersion", "") = "Y" Then Me.Text = Me.Text + " " + Application.ProductVersion
 
       ' Count movies
-      For i = 0 To PRV_DB_Series.RS_Data.Length - 1
+      For i = 0 To PRV_DB_Movies.RS_Data.Length - 1
 
         ' Read every record and insert Movie code (id) into MovieList hashtable
-        If PRV_DB_Series.RS_Data(i)("id") <> "[INTERNAL_USE]" Then
+        If PRV_DB_Movies.RS_Data(i)("id") <> "[INTERNAL_USE]" Then
           ' A movie can span several records, so ids are de-duplicated and each movie is counted
           ' once.
-          If MovieList.ContainsKey(PRV_DB_Series.RS_Data(i)("id")) = False Then MovieList.Add(PRV_DB_Series.RS_Data(i)("id"), PRV_DB_Series.RS_Data(i)("id"))
+          If MovieList.ContainsKey(PRV_DB_Movies.RS_Data(i)("id")) = False Then MovieList.Add(PRV_DB_Movies.RS_Data(i)("id"), PRV_DB_Movies.RS_Data(i)("id"))
         End If
 
       Next
@@ -162,14 +162,14 @@ Partial Public Class Form_Main
 
 #End Region
 
-#Region "Tree View / TvDB"
+#Region "Tree View"
 
   ''' <summary>
-  ''' Rebuilds the category tree from the series DB. An empty my_AddSeriesID clears and reloads the
+  ''' Rebuilds the category tree from the series DB. An empty my_AddMovieID clears and reloads the
   ''' whole tree and restores expansion. A non-empty id only appends that movie's records to the
   ''' existing tree. my_ForceUpdate first re-downloads details for every catalogued movie.
   ''' </summary>
-  Private Sub Refresh_TvDBTree(Optional ByVal my_AddSeriesID As String = "", Optional ByVal my_ForceUpdate As Boolean = False)
+  Private Sub Refresh_MovieTree(Optional ByVal my_AddMovieID As String = "", Optional ByVal my_ForceUpdate As Boolean = False)
 
     Dim i As Integer
 
@@ -183,8 +183,6 @@ Partial Public Class Form_Main
 
     Dim Find_Category As Integer
     Dim Find_Movie As Integer
-    Dim Find_Season As Integer
-    Dim Find_Episode As Integer
     Dim Find_Node As Integer
 
     Dim Category As String
@@ -211,16 +209,16 @@ Partial Public Class Form_Main
 
     Dim Movie_Title_Search As String
 
-    ' Open TV Series DB (if not exists exit from function)
+    ' Open movies DB (if not exists exit from function)
 
-    If IO.File.Exists(PRV_DBFile_Series) = False Then
+    If IO.File.Exists(PRV_DBFile_Movies) = False Then
       Exit Sub
     End If
 
-    If PRV_DB_Series.DB_Open("", "id|title|category|location|watched") = False Then
+    If PRV_DB_Movies.DB_Open("", "id|title|category|location|watched") = False Then
 
-      Update_LOG("ERROR [RefreshTvDBTree.DB_Open] [" & PRV_DB_Series.DB_Error & "]", False)
-      MessageBox.Show("ERROR: cannot open DB:" & vbCrLf & vbCrLf & PRV_DB_Series.DB_Error, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Update_LOG("ERROR [Refresh_MovieTree.DB_Open] [" & PRV_DB_Movies.DB_Error & "]", False)
+      MessageBox.Show("ERROR: cannot open DB:" & vbCrLf & vbCrLf & PRV_DB_Movies.DB_Error, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
     Else
 
@@ -253,7 +251,7 @@ Partial Public Class Form_Main
         ExpandAll = False
 
         ' Only a full reload clears the tree. Adding a single movie keeps the nodes already shown.
-        If my_AddSeriesID = "" Then TreeView_TV.Nodes.Clear()
+        If my_AddMovieID = "" Then TreeView_TV.Nodes.Clear()
 
         '    ' ============================================
         '    ' Update Movie Data from TheMovieDB.org (XML)
@@ -266,22 +264,22 @@ Partial Public Class Form_Main
           Search_Category = ""
 
           ' Loop Files found
-          For i = 0 To PRV_DB_Series.RS_Data.Length - 1
+          For i = 0 To PRV_DB_Movies.RS_Data.Length - 1
 
             ' Inside this block my_ForceUpdate is always True, so every record except the internal
             ' one is queued. Records sharing an id are queued once, and the first record's
             ' category wins.
-            If (PRV_DB_Series.RS_Data(i)("id") <> "[INTERNAL_USE]" And my_ForceUpdate = True) Or (PRV_DB_Series.RS_Data(i)("id") = my_AddSeriesID) Then
+            If (PRV_DB_Movies.RS_Data(i)("id") <> "[INTERNAL_USE]" And my_ForceUpdate = True) Or (PRV_DB_Movies.RS_Data(i)("id") = my_AddMovieID) Then
 
               ' Read every record and insert Movie code (id) into foundTemp hashtable
-              If foundTemp.ContainsKey(PRV_DB_Series.RS_Data(i)("id")) = False Then
+              If foundTemp.ContainsKey(PRV_DB_Movies.RS_Data(i)("id")) = False Then
 
-                Search_Category = Read_DSItem(PRV_DB_Series.RS_Data(i)("category"))
+                Search_Category = Read_DSItem(PRV_DB_Movies.RS_Data(i)("category"))
                 ' Records with no category are filed under "Movies". The tree build below uses the
                 ' same default.
                 If Search_Category = "" Then Search_Category = "Movies"
 
-                foundTemp.Add(PRV_DB_Series.RS_Data(i)("id"), Search_Category)
+                foundTemp.Add(PRV_DB_Movies.RS_Data(i)("id"), Search_Category)
 
               End If
 
@@ -313,7 +311,7 @@ Partial Public Class Form_Main
                 Movie_Title_Search = Module_XML.readXML(Movie_Node_0, "name", "", False, "")
                 Search_Category = foundEnum.Value.ToString
 
-                Add_SeriesToDB(foundEnum.Key.ToString, Movie_Title_Search, Search_Category)
+                Add_MovieToDB(foundEnum.Key.ToString, Movie_Title_Search, Search_Category)
 
               End If
 
@@ -327,7 +325,7 @@ Partial Public Class Form_Main
 
         ' Update TreeView
 
-        Find_Movie = PRV_DB_Series.RS_Data.Length - 1
+        Find_Movie = PRV_DB_Movies.RS_Data.Length - 1
 
         Movie_ID = ""
         Movie_Title = ""
@@ -347,18 +345,16 @@ Partial Public Class Form_Main
         ' Loop Files found
         For i = 0 To Find_Movie
 
-          ' For a single add, only records whose id matches my_AddSeriesID get a node. Every
+          ' For a single add, only records whose id matches my_AddMovieID get a node. Every
           ' record with that id adds its own node.
-          If (PRV_DB_Series.RS_Data(i)("id") <> "[INTERNAL_USE]") And (my_AddSeriesID = "" Or my_AddSeriesID = PRV_DB_Series.RS_Data(i)("id")) Then
+          If (PRV_DB_Movies.RS_Data(i)("id") <> "[INTERNAL_USE]") And (my_AddMovieID = "" Or my_AddMovieID = PRV_DB_Movies.RS_Data(i)("id")) Then
 
             Find_Category = -1
-            Find_Season = -1
-            Find_Episode = -1
 
-            Movie_ID = PRV_DB_Series.RS_Data(i)("id")
-            Movie_Title = PRV_DB_Series.RS_Data(i)("title")
-            Category = Read_DSItem(PRV_DB_Series.RS_Data(i)("category"))
-            watched = Read_DSItem(PRV_DB_Series.RS_Data(i)("watched"))
+            Movie_ID = PRV_DB_Movies.RS_Data(i)("id")
+            Movie_Title = PRV_DB_Movies.RS_Data(i)("title")
+            Category = Read_DSItem(PRV_DB_Movies.RS_Data(i)("category"))
+            watched = Read_DSItem(PRV_DB_Movies.RS_Data(i)("watched"))
 
             If Category = "" Then Category = "Movies"
 
@@ -367,7 +363,6 @@ Partial Public Class Form_Main
             ' Find if Category exists in the tree view
 
             Find_Category = -1
-            Find_Season = -1
 
             For Find_Node = 0 To TreeView_TV.Nodes.Count - 1
 
@@ -428,7 +423,7 @@ Partial Public Class Form_Main
           New_ID = Movie_ID
 
 
-          If my_AddSeriesID = "" Then
+          If my_AddMovieID = "" Then
 
             '    Set Progress Bar (if not SingleUpdate)
             Try
@@ -449,7 +444,7 @@ Partial Public Class Form_Main
         ' ============================================
         ' Restore Tree State
         ' ============================================
-        If my_AddSeriesID = "" And TreeView_TV.Nodes.Count > 0 Then
+        If my_AddMovieID = "" And TreeView_TV.Nodes.Count > 0 Then
 
           PBAR_Tree.Value = 100
 
@@ -527,7 +522,7 @@ Partial Public Class Form_Main
         PRV_TreeRefreshing = False
         PBAR_Tree.Visible = False
         Me.Cursor = Cursors.Default
-        Update_LOG("ERROR [RefreshTvDBTree] [" & ex.Message & "]", True)
+        Update_LOG("ERROR [Refresh_MovieTree] [" & ex.Message & "]", True)
       End Try
 
     End If
@@ -538,7 +533,7 @@ Partial Public Class Form_Main
 
 
 #Region "Functions"
-  Sub FRM_ClearAddSeries()
+  Sub FRM_ClearAddMovie()
 
     ' Clear SEARCH Tab Page
     TB_SearchMovie.Text = ""

@@ -15,10 +15,10 @@ Partial Public Class Form_Main
     Public PRV_DB_Saving As Boolean = False
     Public PRV_DB_Key As String = ""
     Public PRV_TreeCategory As String = ""
-    Public PRV_TreeSeriesID As String = ""
-    Public PRV_TreeSeriesName As String = ""
+    Public PRV_TreeMovieID As String = ""
+    Public PRV_TreeMovieName As String = ""
     Public PRV_TreeRefreshing As Boolean = False
-    Public PRV_DBFile_Series As String = ""
+    Public PRV_DBFile_Movies As String = ""
     Public PRV_DBFile_Categories As String = ""
     Public PRV_DBFile_Video As String = ""
     Public PRV_DBFile_Bloopers As String = ""

@@ -7,7 +7,7 @@ Partial Public Class Form_MovieDB
     Inherits System.Windows.Forms.Form
 
 #Region "Form / Icon Functions"
-    Private Sub Form_TvDB_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form_MovieDB_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         'De standaard grootte op schermen moet opgeslagen worden
         If PRG_NetbookMode = False Then

@@ -5,18 +5,18 @@ Partial Public Class Form_MovieDB
 
 #Region " TMDB Functions "
 
-    Private Sub Show_ActorImages(ByVal my_SeriesID As String)
-        If my_SeriesID = "" Then Exit Sub
+    Private Sub Show_ActorImages(ByVal my_ActorID As String)
+        If my_ActorID = "" Then Exit Sub
         Dim my_Images(12, 2) As String, ACounter As Integer
         ' Only profile-type images at original size count, so the page total depends on that
         ' filter and not on every image in the actor file.
-        Dim tmp_Nodes As XmlNodeList = readXMLdocument(DB_PATH_Actors & "actor-" & my_SeriesID & ".xml", "OpenSearchDescription/people/person/images/image[@type='profile' and @size='original']")
+        Dim tmp_Nodes As XmlNodeList = readXMLdocument(DB_PATH_Actors & "actor-" & my_ActorID & ".xml", "OpenSearchDescription/people/person/images/image[@type='profile' and @size='original']")
         Dim StartIndex As Integer, EndIndex As Integer
         If tmp_Nodes.Count > 0 Then
             ' Paging state resets only when the actor changes, so redrawing the same actor keeps
             ' its current page.
-            If PRV_Actor_ID <> my_SeriesID Then
-                PRV_Actor_ID = my_SeriesID : PRV_Actor_CPage = 1
+            If PRV_Actor_ID <> my_ActorID Then
+                PRV_Actor_ID = my_ActorID : PRV_Actor_CPage = 1
                 ' Total pages is the count divided by 12, rounded up. For example, 25 images gives
                 ' Floor(25/12) = 2 with a remainder, so 3 pages.
                 PRV_Actor_TPage = Math.Floor(tmp_Nodes.Count / 12)
@@ -50,18 +50,18 @@ Partial Public Class Form_MovieDB
             If Directory.Exists(DB_PATH_Images_Actor & PRV_Actor_ID) = False Then
                 Directory.CreateDirectory(DB_PATH_Images_Actor & PRV_Actor_ID)
             End If
-            showImage(PB_Images_01, DB_PATH_Images_Actor & my_SeriesID, my_Images(0, 0), my_Images(0, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_01, True)
-            showImage(PB_Images_02, DB_PATH_Images_Actor & my_SeriesID, my_Images(1, 0), my_Images(1, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_02, True)
-            showImage(PB_Images_03, DB_PATH_Images_Actor & my_SeriesID, my_Images(2, 0), my_Images(2, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_03, True)
-            showImage(PB_Images_04, DB_PATH_Images_Actor & my_SeriesID, my_Images(3, 0), my_Images(3, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_04, True)
-            showImage(PB_Images_05, DB_PATH_Images_Actor & my_SeriesID, my_Images(4, 0), my_Images(4, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_05, True)
-            showImage(PB_Images_06, DB_PATH_Images_Actor & my_SeriesID, my_Images(5, 0), my_Images(5, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_06, True)
-            showImage(PB_Images_07, DB_PATH_Images_Actor & my_SeriesID, my_Images(6, 0), my_Images(6, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_07, True)
-            showImage(PB_Images_08, DB_PATH_Images_Actor & my_SeriesID, my_Images(7, 0), my_Images(7, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_08, True)
-            showImage(PB_Images_09, DB_PATH_Images_Actor & my_SeriesID, my_Images(8, 0), my_Images(8, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_09, True)
-            showImage(PB_Images_10, DB_PATH_Images_Actor & my_SeriesID, my_Images(9, 0), my_Images(9, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_10, True)
-            showImage(PB_Images_11, DB_PATH_Images_Actor & my_SeriesID, my_Images(10, 0), my_Images(10, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_11, True)
-            showImage(PB_Images_12, DB_PATH_Images_Actor & my_SeriesID, my_Images(11, 0), my_Images(11, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_12, True)
+            showImage(PB_Images_01, DB_PATH_Images_Actor & my_ActorID, my_Images(0, 0), my_Images(0, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_01, True)
+            showImage(PB_Images_02, DB_PATH_Images_Actor & my_ActorID, my_Images(1, 0), my_Images(1, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_02, True)
+            showImage(PB_Images_03, DB_PATH_Images_Actor & my_ActorID, my_Images(2, 0), my_Images(2, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_03, True)
+            showImage(PB_Images_04, DB_PATH_Images_Actor & my_ActorID, my_Images(3, 0), my_Images(3, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_04, True)
+            showImage(PB_Images_05, DB_PATH_Images_Actor & my_ActorID, my_Images(4, 0), my_Images(4, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_05, True)
+            showImage(PB_Images_06, DB_PATH_Images_Actor & my_ActorID, my_Images(5, 0), my_Images(5, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_06, True)
+            showImage(PB_Images_07, DB_PATH_Images_Actor & my_ActorID, my_Images(6, 0), my_Images(6, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_07, True)
+            showImage(PB_Images_08, DB_PATH_Images_Actor & my_ActorID, my_Images(7, 0), my_Images(7, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_08, True)
+            showImage(PB_Images_09, DB_PATH_Images_Actor & my_ActorID, my_Images(8, 0), my_Images(8, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_09, True)
+            showImage(PB_Images_10, DB_PATH_Images_Actor & my_ActorID, my_Images(9, 0), my_Images(9, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_10, True)
+            showImage(PB_Images_11, DB_PATH_Images_Actor & my_ActorID, my_Images(10, 0), my_Images(10, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_11, True)
+            showImage(PB_Images_12, DB_PATH_Images_Actor & my_ActorID, my_Images(11, 0), my_Images(11, 1), PB_DWL_Posters, Nothing, True, PBAR_Images_12, True)
         Else
             ' With no matching images every box is cleared and hidden. The paging state is left as
             ' it was.
@@ -171,7 +171,7 @@ Partial Public Class Form_MovieDB
         FRM_ClearFields()
 
         '----[ Refresh treeview ]----
-        Refresh_TvDBTree("", True)
+        Refresh_MovieTree("", True)
 
     End Sub
 
@@ -356,33 +356,33 @@ Partial Public Class Form_MovieDB
         If my_RemoveFromTree = False Then
             ' The record is removed from the record set first and then saved to XML, so the file
             ' matches the tree.
-            PRV_DB_Series.RS_Delete("id='" & tmp_SSid & "'")
+            PRV_DB_Movies.RS_Delete("id='" & tmp_SSid & "'")
             DB_SaveXML(False)
             '---[ Clear fields ]---
             FRM_ClearFields()
         End If
 
         '----[ Remove treeview Item ]----
-        Dim tmp_SelSeason As Integer = 0, tmp_SelEpisode As Integer = 0, tmp_RemoveShow As Integer = -1
+        Dim tmp_SelCategory As Integer = 0, tmp_SelMovie As Integer = 0, tmp_RemoveShow As Integer = -1
         ' The tree has two levels, categories with movie nodes under them, and movies are matched
         ' by node Name.
-        For tmp_SelSeason = 0 To TreeView_TV.Nodes.Count - 1
-            For tmp_SelEpisode = 0 To TreeView_TV.Nodes(tmp_SelSeason).Nodes.Count - 1
-                If TreeView_TV.Nodes(tmp_SelSeason).Nodes(tmp_SelEpisode).Name = tmp_SSid Then
-                    tmp_RemoveShow = tmp_SelEpisode : Exit For
+        For tmp_SelCategory = 0 To TreeView_TV.Nodes.Count - 1
+            For tmp_SelMovie = 0 To TreeView_TV.Nodes(tmp_SelCategory).Nodes.Count - 1
+                If TreeView_TV.Nodes(tmp_SelCategory).Nodes(tmp_SelMovie).Name = tmp_SSid Then
+                    tmp_RemoveShow = tmp_SelMovie : Exit For
                 End If
             Next
-            ' Because the inner loop exits first, tmp_SelSeason still holds the category of the
+            ' Because the inner loop exits first, tmp_SelCategory still holds the category of the
             ' match when this exits.
             If tmp_RemoveShow > -1 Then Exit For
         Next
 
         ' If no node matches, the tree is left unchanged.
         If tmp_RemoveShow > -1 Then
-            TreeView_TV.Nodes(tmp_SelSeason).Nodes(tmp_RemoveShow).Remove()
+            TreeView_TV.Nodes(tmp_SelCategory).Nodes(tmp_RemoveShow).Remove()
             ' A category left with no movies is removed as well.
-            If TreeView_TV.Nodes(tmp_SelSeason).Nodes.Count = 0 Then
-                TreeView_TV.Nodes(tmp_SelSeason).Remove()
+            If TreeView_TV.Nodes(tmp_SelCategory).Nodes.Count = 0 Then
+                TreeView_TV.Nodes(tmp_SelCategory).Remove()
             End If
         End If
 
@@ -392,7 +392,7 @@ Partial Public Class Form_MovieDB
         End If
     End Sub
 
-#Region " TV Series "
+#Region " Movies "
 
     Private Sub TreeView_TV_NodeMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles TreeView_TV.NodeMouseClick
         Try
@@ -404,29 +404,29 @@ Partial Public Class Form_MovieDB
                     Dim tmp_TreeNodeID As String() = e.Node.Tag.Split("\")
                     Dim tmp_ChildNode As String() = e.Node.FullPath.Split("\")
                     If tmp_TreeNodeID.Length = 1 Then
-                        PRV_TreeSeriesID = tmp_TreeNodeID(0)
+                        PRV_TreeMovieID = tmp_TreeNodeID(0)
                         PRV_TreeCategory = tmp_ChildNode(0)
-                        PRV_TreeSeriesName = tmp_ChildNode(1)
-                        TSM_Upd_Movie.Text = "Update movie [" & PRV_TreeSeriesName & "]"
-                        TSM_Del_Movie.Text = "Delete movie [" & PRV_TreeSeriesName & "]"
+                        PRV_TreeMovieName = tmp_ChildNode(1)
+                        TSM_Upd_Movie.Text = "Update movie [" & PRV_TreeMovieName & "]"
+                        TSM_Del_Movie.Text = "Delete movie [" & PRV_TreeMovieName & "]"
                     End If
                 End If
             End If
         Catch ex As Exception
             ' Any failure clears the selection, so the delete handler exits on the empty id.
             TSCB_Movie.SelectedIndex = 0
-            PRV_TreeSeriesID = ""
-            PRV_TreeSeriesName = ""
+            PRV_TreeMovieID = ""
+            PRV_TreeMovieName = ""
             PRV_TreeCategory = ""
         End Try
     End Sub
 
-    Private Sub TSM_Del_Season_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Del_Movie.Click
-        If PRV_TreeSeriesID = "" Then Exit Sub
+    Private Sub TSM_Del_Movie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Del_Movie.Click
+        If PRV_TreeMovieID = "" Then Exit Sub
 
         ' The default button is No, so pressing Enter does not delete.
-        If MessageBox.Show("Delete [" & PRV_TreeSeriesName & "] from database?", PRG_Name, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
-            Delete_Movie(PRV_TreeSeriesID)
+        If MessageBox.Show("Delete [" & PRV_TreeMovieName & "] from database?", PRG_Name, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
+            Delete_Movie(PRV_TreeMovieID)
         End If
     End Sub
 
@@ -434,17 +434,17 @@ Partial Public Class Form_MovieDB
     ''' The order matters here. The record is refreshed first, then the old node is removed without
     ''' touching the database, and then the tree re-adds it.
     ''' </summary>
-    Private Sub TSM_Upd_Series_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Upd_Movie.Click
-        '----[ TSM Update Series ]----
-        If Download_Movie(PRV_TreeSeriesID) = True Then
-            '----[ Update Series ]----
-            Add_SeriesToDB(PRV_TreeSeriesID, PRV_TreeSeriesName, PRV_TreeCategory)
+    Private Sub TSM_Upd_Movie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Upd_Movie.Click
+        '----[ TSM Update Movie ]----
+        If Download_Movie(PRV_TreeMovieID) = True Then
+            '----[ Update Movie ]----
+            Add_MovieToDB(PRV_TreeMovieID, PRV_TreeMovieName, PRV_TreeCategory)
 
-            '----[ Delete Series from Treeview ]----
-            Delete_Movie(PRV_TreeSeriesID, True)
+            '----[ Delete Movie from Treeview ]----
+            Delete_Movie(PRV_TreeMovieID, True)
 
-            '----[ Add Series to treeview ]----
-            Refresh_TvDBTree(PRV_TreeSeriesID)
+            '----[ Add Movie to treeview ]----
+            Refresh_MovieTree(PRV_TreeMovieID)
 
         End If
     End Sub

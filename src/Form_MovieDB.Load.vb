@@ -12,7 +12,7 @@ Partial Public Class Form_MovieDB
 
 #Region "Form Load"
 
-    Private Sub Form_TVShowDB_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_MovieDB_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Init_PRG_Data()
         ' The video table starts empty on every load.
         PRV_DB_VideoHT = New Hashtable
@@ -43,13 +43,13 @@ Partial Public Class Form_MovieDB
         If (Not Directory.Exists(DB_PATH_Images_Actor)) Then Directory.CreateDirectory(DB_PATH_Images_Actor)
 
         '--- DB files ---
-        PRV_DBFile_Series = DB_PATH & "MoviesDB.xml"
+        PRV_DBFile_Movies = DB_PATH & "MoviesDB.xml"
         PRV_DBFile_Categories = DB_PATH & "Categories.xml"
         'check for MovieDB xml
-        If (Not File.Exists(PRV_DBFile_Series)) Then
+        If (Not File.Exists(PRV_DBFile_Movies)) Then
             ' A missing file is written fresh before Class_XMLDB opens it.
             DB_SaveXML(True)
-        ElseIf (FileLen(PRV_DBFile_Series) = 0) Then
+        ElseIf (FileLen(PRV_DBFile_Movies) = 0) Then
             ' A zero-length file gets the same treatment as a missing one, so the loader never
             ' gets an empty document.
             DB_SaveXML(True)
@@ -62,7 +62,7 @@ Partial Public Class Form_MovieDB
         End If
 
         'load the xml db
-        PRV_DB_Series = New Class_XMLDB(PRV_DBFile_Series)
+        PRV_DB_Movies = New Class_XMLDB(PRV_DBFile_Movies)
 
         '---------------
 
@@ -79,9 +79,9 @@ Partial Public Class Form_MovieDB
         ' checks run.
         Me.Visible = False
         FRM_ClearFields()
-        FRM_ClearAddSeries()
+        FRM_ClearAddMovie()
 
-        'Clear TV tree/browser data
+        'Clear tree/browser data
         TreeView_TV.Nodes.Clear()
         '--- Load form data ---
         Dim frmW, frmH As Integer
@@ -312,8 +312,8 @@ Partial Public Class Form_MovieDB
         ' This runs after the auto-detection above, which may have rewritten the proxy setting.
         init_Proxy()
 
-        '----- Refresh TV Shows/Episodes -----
-        Refresh_TvDBTree("", False)
+        '----- Refresh Movies -----
+        Refresh_MovieTree("", False)
         '----- Refresh Categories -----
         Refresh_Categories()
         Refresh_Location()

@@ -18,17 +18,17 @@ Partial Public Class Form_MovieDB
 			If Module_Functions.PRG_Loading = True Then Exit Sub
 			' Index 0 is never taken as a choice. Both the saved tree ID and the text must also be
 			' non-empty.
-			If TSCB_Movie.SelectedIndex > 0 And PRV_TreeSeriesID <> "" And TSCB_Movie.Text <> "" Then
+			If TSCB_Movie.SelectedIndex > 0 And PRV_TreeMovieID <> "" And TSCB_Movie.Text <> "" Then
 				'Get the ID of the selected manual choice
 				Dim DAT_MAL_ID As String = TSCB_Movie.Text
 				'Hide the menu
 				Me.CMS_Movie.Visible = False
-				If Me.Add_SeriesToDB(Me.PRV_TreeSeriesID, Me.PRV_TreeSeriesName, DAT_MAL_ID) = True Then
+				If Me.Add_MovieToDB(Me.PRV_TreeMovieID, Me.PRV_TreeMovieName, DAT_MAL_ID) = True Then
 					' The old entry is deleted only after the add with the manual choice succeeds,
 					' so a failed add leaves the existing entry in place.
-					Delete_Movie(Me.PRV_TreeSeriesID, True)
+					Delete_Movie(Me.PRV_TreeMovieID, True)
 					'Now refresh only this series
-					Refresh_TvDBTree(Me.PRV_TreeSeriesID, False)
+					Refresh_MovieTree(Me.PRV_TreeMovieID, False)
 				End If
 			End If
 		Catch ex As Exception
@@ -134,7 +134,7 @@ Partial Public Class Form_MovieDB
 		End If
 		If MessageBox.Show("Compacting database will remove all posters and wallpapers of movies that are no longer present in the DB." & vbCrLf & vbCrLf & "Do you want to continue?", Module_Functions.PRG_Name, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.No Then Exit Sub
 		Update_Status("Compacting database... please wait...")
-		Me.PRV_DB_Series.DB_Open("", "")
+		Me.PRV_DB_Movies.DB_Open("", "")
 		'find total files, delete orphans
 		Dim DAT_DIRECTORIES() As String = {DB_PATH_Images_Poster, DB_PATH_Images_Backdrop}
 		Dim DAT_DIR_SUB() As String
@@ -144,11 +144,11 @@ Partial Public Class Form_MovieDB
 		Dim DAT_IMG_LIST As New Collections.Hashtable
 		Dim DAT_DEL_LIST As New Collections.ArrayList
 		Dim DAT_DEL_COUNT As Double
-		For i As Integer = 0 To Me.PRV_DB_Series.RS_Data.Length - 1
+		For i As Integer = 0 To Me.PRV_DB_Movies.RS_Data.Length - 1
 			' Rows with id "[INTERNAL_USE]" are skipped.
-			If Me.PRV_DB_Series.RS_Data(i)("id") <> "[INTERNAL_USE]" Then
-				If Not DAT_IMG_LIST.ContainsKey(Me.PRV_DB_Series.RS_Data(i)("id")) Then
-					DAT_IMG_LIST.Add(Me.PRV_DB_Series.RS_Data(i)("id"), Me.PRV_DB_Series.RS_Data(i)("id"))
+			If Me.PRV_DB_Movies.RS_Data(i)("id") <> "[INTERNAL_USE]" Then
+				If Not DAT_IMG_LIST.ContainsKey(Me.PRV_DB_Movies.RS_Data(i)("id")) Then
+					DAT_IMG_LIST.Add(Me.PRV_DB_Movies.RS_Data(i)("id"), Me.PRV_DB_Movies.RS_Data(i)("id"))
 				End If
 			End If
 		Next
@@ -172,8 +172,8 @@ Partial Public Class Form_MovieDB
 					DAT_DIR_ID = IO.Path.GetFileName(DAT_DIR_IMG)
 					' A folder is kept only if some row's id equals the folder name. With no
 					' match, the folder and everything in it are deleted.
-					Me.PRV_DB_Series.RS_Search("id='" & DAT_DIR_ID & "'")
-					If Me.PRV_DB_Series.RS_SearchResult.Length = 0 Then
+					Me.PRV_DB_Movies.RS_Search("id='" & DAT_DIR_ID & "'")
+					If Me.PRV_DB_Movies.RS_SearchResult.Length = 0 Then
 						'Delete the folder
 						Try
 							' The count is raised after the delete, so a folder that could not be
@@ -230,15 +230,15 @@ Partial Public Class Form_MovieDB
 		' updated.
 		Dim DAT_TREE_INFO() As String = Me.TreeView_TV.SelectedNode.Name.Split("\")
 		If Me.TreeView_TV.SelectedNode.Parent IsNot Nothing Then
-			If Me.PRV_DB_Series.RS_Search("id='" & DAT_TREE_INFO(0) & "'") Then
+			If Me.PRV_DB_Movies.RS_Search("id='" & DAT_TREE_INFO(0) & "'") Then
 				' Only a single exact match is written; zero or duplicate matches leave the data
 				' untouched.
-				If Me.PRV_DB_Series.RS_SearchResult.Length = 1 Then
+				If Me.PRV_DB_Movies.RS_SearchResult.Length = 1 Then
 					'Save new value
 					Dim DAT_NEW_VALUE As String = ""
 					' Watched state is stored as "Y" or "N".
 					If Me.CK_Watched.Checked = True Then DAT_NEW_VALUE = "Y" Else DAT_NEW_VALUE = "N"
-					Me.PRV_DB_Series.RS_SearchResult(0)("watched") = DAT_NEW_VALUE
+					Me.PRV_DB_Movies.RS_SearchResult(0)("watched") = DAT_NEW_VALUE
 					' The record is saved before the tree icon changes.
 					Me.DB_SaveXML(False)
 					'Now update the tree
@@ -262,7 +262,7 @@ Partial Public Class Form_MovieDB
 	''' Editing the location switches to the M icon. It stays until PB_Location_Click saves and sets
 	''' the C icon.
 	''' </summary>
-	Private Sub CB_Series_Location_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CB_Movie_Location.KeyUp
+	Private Sub CB_Movie_Location_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CB_Movie_Location.KeyUp
 		'Change the icon to LOAD
 		Me.PB_Location.Image = Me.PB_Location_M.Image
 	End Sub
@@ -271,11 +271,11 @@ Partial Public Class Form_MovieDB
 		Try
 			If Me.TreeView_TV.SelectedNode IsNot Nothing Then
 				Dim DAT_TREE_INFO() As String = Me.TreeView_TV.SelectedNode.Name.Split("\")
-				If Me.PRV_DB_Series.RS_Search("id='" & DAT_TREE_INFO(0) & "'") = True Then
-					If Me.PRV_DB_Series.RS_SearchResult.Length = 1 Then
+				If Me.PRV_DB_Movies.RS_Search("id='" & DAT_TREE_INFO(0) & "'") = True Then
+					If Me.PRV_DB_Movies.RS_SearchResult.Length = 1 Then
 						' Empty text clears the stored location but is never added to the list.
 						Dim DAT_LOCATION As String = Me.CB_Movie_Location.Text
-						Me.PRV_DB_Series.RS_SearchResult(0)("location") = DAT_LOCATION
+						Me.PRV_DB_Movies.RS_SearchResult(0)("location") = DAT_LOCATION
 						'Save!
 						Me.DB_SaveXML(False)
 						'Add item if does not exists
@@ -306,7 +306,7 @@ Partial Public Class Form_MovieDB
 		End Try
 
 	End Sub
-	Private Sub CB_Series_Location_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CB_Movie_Location.MouseClick
+	Private Sub CB_Movie_Location_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CB_Movie_Location.MouseClick
 		Me.PB_Location.Image = Me.PB_Location_M.Image
 	End Sub
 

@@ -9,7 +9,7 @@ Partial Public Class Form_MovieDB
     '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 
     '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-    'SEARCH TV DB
+    'SEARCH MOVIE DB
     '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 
     'CONTEXT MENU CAST/BANNERS
@@ -26,10 +26,10 @@ Partial Public Class Form_MovieDB
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 
         Dim xmlNodeItem As XmlNode
-        Dim xmlNodeSeries As XmlNodeList
-        Dim SerieID, SerieTitle As String
+        Dim xmlNodeMovies As XmlNodeList
+        Dim MovieID, MovieTitle As String
         Dim Date_Release As String
-        Dim Series_Overview As String
+        Dim Movie_Overview As String
         Dim Image_ID, Image_URL As String
 
         Dim myItem As ListViewItem
@@ -68,7 +68,7 @@ Partial Public Class Form_MovieDB
             Exit Sub
         End If
 
-        xmlNodeSeries = readXMLdocument(xmlData, "OpenSearchDescription/movies/movie")
+        xmlNodeMovies = readXMLdocument(xmlData, "OpenSearchDescription/movies/movie")
 
         ' DataOK turns True on the first node that has an id, duplicate or not. While it stays
         ' False, the warning is shown and PRV_AlreadySearched is set, so a repeated Enter does not
@@ -78,43 +78,43 @@ Partial Public Class Form_MovieDB
         Image_URL = ""
         Image_ID = ""
         Date_Release = ""
-        SerieTitle = ""
-        SerieID = ""
-        Series_Overview = ""
+        MovieTitle = ""
+        MovieID = ""
+        Movie_Overview = ""
 
-        If Not (xmlNodeSeries Is Nothing) Then
+        If Not (xmlNodeMovies Is Nothing) Then
 
             ' Maps movie id to overview for the selection handler. It is rebuilt only when the
             ' query returned movie nodes.
             PRV_SearchData = New Hashtable
 
-            For Each xmlNodeItem In xmlNodeSeries
+            For Each xmlNodeItem In xmlNodeMovies
 
                 Try
-                    SerieID = readXML(xmlNodeItem, "id", "", False, "")
+                    MovieID = readXML(xmlNodeItem, "id", "", False, "")
                 Catch ex As Exception
-                    SerieID = ""
+                    MovieID = ""
                 End Try
 
                 Try
-                    Series_Overview = readXML(xmlNodeItem, "overview", "", False, "")
+                    Movie_Overview = readXML(xmlNodeItem, "overview", "", False, "")
                 Catch ex As Exception
-                    Series_Overview = ""
+                    Movie_Overview = ""
                 End Try
 
                 ' Nodes without an id are skipped entirely.
-                If Not SerieID = "" Then
+                If Not MovieID = "" Then
 
                     DataOK = True
 
                     ' When the response lists an id more than once, only the first occurrence
                     ' produces a row and an overview.
-                    If Not PRV_SearchData.ContainsKey(SerieID) Then
+                    If Not PRV_SearchData.ContainsKey(MovieID) Then
 
-                        PRV_SearchData.Add(SerieID, Series_Overview)
+                        PRV_SearchData.Add(MovieID, Movie_Overview)
 
                         myItem = New ListViewItem
-                        myItem.Text = SerieID
+                        myItem.Text = MovieID
 
                         Try
                             Image_ID = readXML(xmlNodeItem, "images/image[@type='poster' and @size='thumb']", "id", True, "")
@@ -124,9 +124,9 @@ Partial Public Class Form_MovieDB
                         End Try
 
                         Try
-                            SerieTitle = readXML(xmlNodeItem, "name", "", False, "")
+                            MovieTitle = readXML(xmlNodeItem, "name", "", False, "")
                         Catch ex As Exception
-                            SerieTitle = ""
+                            MovieTitle = ""
                         End Try
 
                         Try
@@ -142,7 +142,7 @@ Partial Public Class Form_MovieDB
 
                         ' Column order is id, title, release date. The add handler reads the title
                         ' from SubItems(1).
-                        myItem.SubItems.Add(SerieTitle)
+                        myItem.SubItems.Add(MovieTitle)
                         myItem.SubItems.Add(Date_Release)
 
                         ListView_SearchSeries.Items.Add(myItem)
@@ -189,7 +189,7 @@ Partial Public Class Form_MovieDB
     ''' <summary>
     ''' Runs on Click and works on the first selected row.
     ''' </summary>
-    Private Sub ListView_SearchSeries_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView_SearchSeries.Click
+    Private Sub ListView_SearchSeries_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView_SearchSeries.Click
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -233,7 +233,7 @@ Partial Public Class Form_MovieDB
     '*****************************************************************************
     'COPY SERIES DATA FROM TVDB INTO USER DATA
     '*****************************************************************************
-    Private Function Add_SeriesToDB(ByVal my_ID As String, ByVal my_Title As String, Optional ByVal my_Category As String = "Movies") As Boolean
+    Private Function Add_MovieToDB(ByVal my_ID As String, ByVal my_Title As String, Optional ByVal my_Category As String = "Movies") As Boolean
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -246,27 +246,27 @@ Partial Public Class Form_MovieDB
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 
-        If PRV_DB_Series.RS_Search("id='" & my_ID & "'") Then
+        If PRV_DB_Movies.RS_Search("id='" & my_ID & "'") Then
             ' Watched flag and location carry over only when exactly one stored record has this
             ' id. Otherwise the new record starts with them empty.
-            If PRV_DB_Series.RS_SearchResult.Length = 1 Then
-                DataWatched = Read_DSItem(PRV_DB_Series.RS_SearchResult(0)("watched"))
-                DataLocation = Read_DSItem(PRV_DB_Series.RS_SearchResult(0)("location"))
+            If PRV_DB_Movies.RS_SearchResult.Length = 1 Then
+                DataWatched = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0)("watched"))
+                DataLocation = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0)("location"))
             End If
         End If
 
         ' The delete runs even when no record was found, so all rows with this id end up replaced
         ' by exactly one new row.
-        PRV_DB_Series.RS_Delete("id='" & my_ID & "'")
+        PRV_DB_Movies.RS_Delete("id='" & my_ID & "'")
 
-        PRV_DB_Series.RS_AddNew()
-        PRV_DB_Series.RS_NewDataRow("id") = my_ID
-        PRV_DB_Series.RS_NewDataRow("title") = my_Title
-        PRV_DB_Series.RS_NewDataRow("category") = my_Category
-        PRV_DB_Series.RS_NewDataRow("watched") = DataWatched
-        PRV_DB_Series.RS_NewDataRow("location") = DataLocation
+        PRV_DB_Movies.RS_AddNew()
+        PRV_DB_Movies.RS_NewDataRow("id") = my_ID
+        PRV_DB_Movies.RS_NewDataRow("title") = my_Title
+        PRV_DB_Movies.RS_NewDataRow("category") = my_Category
+        PRV_DB_Movies.RS_NewDataRow("watched") = DataWatched
+        PRV_DB_Movies.RS_NewDataRow("location") = DataLocation
 
-        PRV_DB_Series.RS_Save()
+        PRV_DB_Movies.RS_Save()
 
         ' The record is saved to the dataset first, then the XML file is written.
         DB_SaveXML(False)
@@ -291,8 +291,8 @@ Partial Public Class Form_MovieDB
         Dim myItems As ListView.SelectedListViewItemCollection = ListView_SearchSeries.SelectedItems
         ' The movie is added only with a selected result and a non-empty category. The downloaded
         ' data decides whether the local database is touched.
-        Dim SeriesTitle As String
-        Dim SeriesID As String
+        Dim MovieTitle As String
+        Dim MovieID As String
         Dim MyCategory As String
 
         Dim AddResult As Boolean
@@ -314,29 +314,29 @@ Partial Public Class Form_MovieDB
         'CHECK IF DB IS INITIALIZED
         If Not CheckDBState() Then Exit Sub
 
-        SeriesID = myItems(0).Text
+        MovieID = myItems(0).Text
         ' Column 1 holds the title set by the search.
-        SeriesTitle = myItems(0).SubItems(1).Text
+        MovieTitle = myItems(0).SubItems(1).Text
         MyCategory = CB_Category.Text
 
         'INIT VARIABLES
         AddResult = False
 
         'DOWNLOAD SERIES DATA
-        If Download_Movie(SeriesID) Then
+        If Download_Movie(MovieID) Then
 
             ' The local record is written only after the movie data downloaded, so a failed
             ' download leaves the database unchanged.
             Update_Status("Updating DB... please wait...")
-            AddResult = Add_SeriesToDB(SeriesID, SeriesTitle, MyCategory)
+            AddResult = Add_MovieToDB(MovieID, MovieTitle, MyCategory)
             Update_Status()
 
             If AddResult Then
 
-                Delete_Movie(SeriesID, True)
+                Delete_Movie(MovieID, True)
 
                 'CALL REFRESH TVDBSERIES TREE
-                Refresh_TvDBTree(SeriesID, False)
+                Refresh_MovieTree(MovieID, False)
 
                 'SAVE MAIN DB
                 DB_Categories_SaveXML(False)
@@ -347,9 +347,9 @@ Partial Public Class Form_MovieDB
                 ' Set after the category refresh so the chosen category stays in the box whatever
                 ' the refresh did to it.
                 CB_Category.Text = MyCategory
-                Update_Status("Movie [" & SeriesTitle & "] has been added to database")
+                Update_Status("Movie [" & MovieTitle & "] has been added to database")
 
-                FRM_ClearAddSeries()
+                FRM_ClearAddMovie()
 
             End If
         End If
@@ -375,7 +375,7 @@ Partial Public Class Form_MovieDB
     '%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%
     'DOWNLOAD SERIES
     '%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%
-    Public Function Download_Movie(ByVal my_SeriesID As String) As Boolean
+    Public Function Download_Movie(ByVal my_MovieID As String) As Boolean
 
         ' Returns False after showing the error when the old file can't be deleted or the download
         ' fails.
@@ -389,16 +389,16 @@ Partial Public Class Form_MovieDB
             ' The file is named after the id: for example, id "550" gives "550.xml" under
             ' DB_PATH_Movies. Deleting it first means a failed download leaves no stale data
             ' behind.
-            If File.Exists(DB_PATH_Movies & my_SeriesID & ".xml") Then
+            If File.Exists(DB_PATH_Movies & my_MovieID & ".xml") Then
                 Try
-                    File.Delete(DB_PATH_Movies & my_SeriesID & ".xml")
+                    File.Delete(DB_PATH_Movies & my_MovieID & ".xml")
                 Catch ex As Exception
-                    Throw New Exception("cannot delete movies data " & my_SeriesID & ".xml")
+                    Throw New Exception("cannot delete movies data " & my_MovieID & ".xml")
                 End Try
             End If
 
             ' A Nothing result from WEB_Download is treated as a failed download.
-            If WEB_Download(DB_Mirror & DB_GetMovie.Replace("<id>", my_SeriesID).Replace("<language>", DB_Language), DB_PATH_Movies & my_SeriesID & ".xml", False, Nothing, False) Is Nothing Then
+            If WEB_Download(DB_Mirror & DB_GetMovie.Replace("<id>", my_MovieID).Replace("<language>", DB_Language), DB_PATH_Movies & my_MovieID & ".xml", False, Nothing, False) Is Nothing Then
                 Throw New Exception("cannot download movies data from " & DB_Mirror)
             End If
 
@@ -674,7 +674,7 @@ Partial Public Class Form_MovieDB
 
 #Region " M O V I E   P O S T E R   M E N U "
 
-    Private Sub PB_Series_Season_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Movie_Poster.Click
+    Private Sub PB_Movie_Poster_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Movie_Poster.Click
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
@@ -757,7 +757,7 @@ Partial Public Class Form_MovieDB
     ''' Enter starts a search unless the last one found nothing and no other key was released since.
     ''' Any other key, or Enter on an empty box, clears the flag.
     ''' </summary>
-    Private Sub TB_SearchSeries_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TB_SearchMovie.KeyUp
+    Private Sub TB_SearchMovie_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TB_SearchMovie.KeyUp
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++

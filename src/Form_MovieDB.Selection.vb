@@ -157,16 +157,16 @@ Partial Public Class Form_MovieDB
       myDico.Add("TV bench", "TV bench")
 
       ' Without a collection file, only the fixed locations are offered.
-      If File.Exists(PRV_DBFile_Series) = False Then Exit Sub
-      If PRV_DB_Series.DB_Open("", "id|season|category|location|watched") = False Then
-         MessageBox.Show("Cannot open DB! Error:" & vbCrLf & vbCrLf & PRV_DB_Series.DB_Error, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+      If File.Exists(PRV_DBFile_Movies) = False Then Exit Sub
+      If PRV_DB_Movies.DB_Open("", "id|season|category|location|watched") = False Then
+         MessageBox.Show("Cannot open DB! Error:" & vbCrLf & vbCrLf & PRV_DB_Movies.DB_Error, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Stop)
          Exit Sub
       End If
 
-      For myI0 = 0 To PRV_DB_Series.RS_Data.Length - 1
+      For myI0 = 0 To PRV_DB_Movies.RS_Data.Length - 1
          ' The placeholder row is not a movie, and its location is ignored.
-         If PRV_DB_Series.RS_Data(myI0).Item("id") <> "[INTERNAL_USE]" Then
-            myTest = Read_DSItem(PRV_DB_Series.RS_Data(myI0).Item("location"))
+         If PRV_DB_Movies.RS_Data(myI0).Item("id") <> "[INTERNAL_USE]" Then
+            myTest = Read_DSItem(PRV_DB_Movies.RS_Data(myI0).Item("location"))
             If myTest <> "" And myDico.ContainsKey(myTest) = False Then
                myCount += 1
                myDico.Add(myTest, myTest)
@@ -182,7 +182,7 @@ Partial Public Class Form_MovieDB
    End Sub
 #End Region
 
-#Region "TV Db"
+#Region "Movie Db"
    Private Sub TreeView_TV_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView_TV.AfterSelect
       Dim myName As String
       Dim myNameArr() As String
@@ -274,9 +274,9 @@ Partial Public Class Form_MovieDB
 
                ' The watched and location controls are only filled and enabled when the movie has
                ' a row in the collection database; "Y" in either case marks it as watched.
-               If PRV_DB_Series.RS_Search("id='" & myMovieName & "'") = True Then
-                  Dim myWatch As String = Read_DSItem(PRV_DB_Series.RS_SearchResult(0).Item("watched"))
-                  Dim myLocation As String = Read_DSItem(PRV_DB_Series.RS_SearchResult(0).Item("location"))
+               If PRV_DB_Movies.RS_Search("id='" & myMovieName & "'") = True Then
+                  Dim myWatch As String = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0).Item("watched"))
+                  Dim myLocation As String = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0).Item("location"))
                   If myWatch.ToUpper = "Y" Then CK_Watched.Checked = True
 
                   CB_Movie_Location.Enabled = True
@@ -505,12 +505,12 @@ Partial Public Class Form_MovieDB
       End Try
 
    End Sub
-   Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_Filter.Click
+   Private Sub PB_Filter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_Filter.Click
       ' Empty filter text leaves the previous filter and the tree as they were.
       If TB_Filter.Text = "" Then Exit Sub
       FILTER_Type = TB_Filter_Type.Text
       FILTER_Text = TB_Filter.Text
-      Refresh_TvDBTree("", False)
+      Refresh_MovieTree("", False)
    End Sub
 #End Region
 

@@ -23,12 +23,12 @@ Partial Public Class Form_MovieDB
     '########################################################################
     '########################################################################
     '########################################################################
-#Region "TV-Form Elements"
+#Region "Form Elements"
     '########################################################################
     '#### TREEVIEW TV
     '########################################################################
     Private Sub TabControl_Tv_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl_Tv.SelectedIndexChanged
-        Dim my_SeriesID As String = ""
+        Dim my_MovieID As String = ""
         ' In netbook mode the cast tabs are moved up to y=171 on every tab change.
         If PRG_NetbookMode = True Then
             TabControl_Cast.Location = New Point(TabControl_Cast.Location.X, 171)
@@ -39,14 +39,14 @@ Partial Public Class Form_MovieDB
             ' "DB_Name\..."; the first segment is taken as the movie ID.
             If TB_Movie_Title.Tag = "" Then
                 Dim my_Split() As String = TreeView_TV.SelectedNode.Tag.Split("\") '=> DB_Name\my_Series
-                my_SeriesID = my_Split(0)
+                my_MovieID = my_Split(0)
             Else
-                my_SeriesID = TB_Movie_Title.Tag
+                my_MovieID = TB_Movie_Title.Tag
             End If
         Catch ex As Exception
             ' With no selected node the split throws. The ID stays empty, so Show_Posters and
             ' Show_Fanart exit without drawing.
-            my_SeriesID = ""
+            my_MovieID = ""
         End Try
 
         '----------------------------------------------------------------------
@@ -69,7 +69,7 @@ Partial Public Class Form_MovieDB
             PB_Fanart_6.Visible = False
 
             'SHOW IMAGES
-            Show_Posters(my_SeriesID)
+            Show_Posters(my_MovieID)
 
             '----------------------------------------------------------------------
             '-   FANART
@@ -89,7 +89,7 @@ Partial Public Class Form_MovieDB
             PB_Posters_6.Image = Nothing
             PB_Posters_6.Visible = False
 
-            Show_Fanart(my_SeriesID)
+            Show_Fanart(my_MovieID)
 
             '----------------------------------------------------------------------
             '-   VIDEO
@@ -115,13 +115,13 @@ Partial Public Class Form_MovieDB
 
                             ' The template's <id> and <language> placeholders are filled, with the
                             ' language forced to "en". The result overwrites temp\<id>.xml.
-                            Dim tmp_URL As String = DB_Mirror & DB_GetMovie.Replace("<id>", my_SeriesID).Replace("<language>", "en")
-                            Dim tmp_File As String = DB_PATH & "temp\" & my_SeriesID & ".xml"
+                            Dim tmp_URL As String = DB_Mirror & DB_GetMovie.Replace("<id>", my_MovieID).Replace("<language>", "en")
+                            Dim tmp_File As String = DB_PATH & "temp\" & my_MovieID & ".xml"
                             'Get en movie infos.
                             WEB_Download(tmp_URL, tmp_File, False, Nothing, False)
 
                             '-> readXML
-                            Dim my_XML_Nodes As System.Xml.XmlNodeList = Module_XML.readXMLdocument(DB_PATH & "temp\" & my_SeriesID & ".xml", "OpenSearchDescription/movies/movie")
+                            Dim my_XML_Nodes As System.Xml.XmlNodeList = Module_XML.readXMLdocument(DB_PATH & "temp\" & my_MovieID & ".xml", "OpenSearchDescription/movies/movie")
                             ' Only the first movie node is read. Any download or parse error is
                             ' swallowed, the Tag stays empty, and the "no trailer" text is shown.
                             If Not (my_XML_Nodes Is Nothing) Then
@@ -170,9 +170,9 @@ Partial Public Class Form_MovieDB
     '########################################################################
     '### DEFINE POSTERS
     '########################################################################
-    Private Sub Show_Posters(ByVal my_SeriesID As String)
+    Private Sub Show_Posters(ByVal my_MovieID As String)
         ' With an empty ID the page label and boxes keep whatever they showed before.
-        If my_SeriesID = "" Then : Exit Sub : End If
+        If my_MovieID = "" Then : Exit Sub : End If
 
         Dim my_XML_Nodes As XmlNodeList
         ' Rows 0-5 hold the id (column 0) and url (column 1) for each of the six boxes. The array
@@ -181,14 +181,14 @@ Partial Public Class Form_MovieDB
         '-1- LOAD XML
         my_img = New String(6, 2) {}
         ' Only original-size posters are listed.
-        my_XML_Nodes = Module_XML.readXMLdocument(DB_PATH_Movies & my_SeriesID & ".xml", "OpenSearchDescription/movies/movie/images/image[@type='poster' and @size='original']")
+        my_XML_Nodes = Module_XML.readXMLdocument(DB_PATH_Movies & my_MovieID & ".xml", "OpenSearchDescription/movies/movie/images/image[@type='poster' and @size='original']")
 
         Dim my_Movie_Img As XmlNode = Nothing
         ' With no matching posters nothing is updated, including the page label.
         If my_XML_Nodes.Count > 0 Then
             '-2- PRV_...
-            If Not (PRV_Posters_ID = my_SeriesID) Then
-                PRV_Posters_ID = my_SeriesID
+            If Not (PRV_Posters_ID = my_MovieID) Then
+                PRV_Posters_ID = my_MovieID
                 PRV_Posters_CPage = 1
                 ' This is a ceiling of count/6. 13 posters gives Floor(2.17)=2, not a whole
                 ' number, so 3 pages. 12 posters gives exactly 2.
@@ -221,12 +221,12 @@ Partial Public Class Form_MovieDB
             Next
             '####################################################################
 
-            showImage(PB_Posters_1, DB_PATH_Images_Poster & my_SeriesID, my_img(0, 0), my_img(0, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_1, True)
-            showImage(PB_Posters_2, DB_PATH_Images_Poster & my_SeriesID, my_img(1, 0), my_img(1, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_2, True)
-            showImage(PB_Posters_3, DB_PATH_Images_Poster & my_SeriesID, my_img(2, 0), my_img(2, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_3, True)
-            showImage(PB_Posters_4, DB_PATH_Images_Poster & my_SeriesID, my_img(3, 0), my_img(3, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_4, True)
-            showImage(PB_Posters_5, DB_PATH_Images_Poster & my_SeriesID, my_img(4, 0), my_img(4, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_5, True)
-            showImage(PB_Posters_6, DB_PATH_Images_Poster & my_SeriesID, my_img(5, 0), my_img(5, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_6, True)
+            showImage(PB_Posters_1, DB_PATH_Images_Poster & my_MovieID, my_img(0, 0), my_img(0, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_1, True)
+            showImage(PB_Posters_2, DB_PATH_Images_Poster & my_MovieID, my_img(1, 0), my_img(1, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_2, True)
+            showImage(PB_Posters_3, DB_PATH_Images_Poster & my_MovieID, my_img(2, 0), my_img(2, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_3, True)
+            showImage(PB_Posters_4, DB_PATH_Images_Poster & my_MovieID, my_img(3, 0), my_img(3, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_4, True)
+            showImage(PB_Posters_5, DB_PATH_Images_Poster & my_MovieID, my_img(4, 0), my_img(4, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_5, True)
+            showImage(PB_Posters_6, DB_PATH_Images_Poster & my_MovieID, my_img(5, 0), my_img(5, 1), PB_DWL_Posters, Nothing, True, PBAR_Posters_6, True)
             '####################################################################
 
         End If
@@ -284,21 +284,21 @@ Partial Public Class Form_MovieDB
     '########################################################################
     '### DEFINE FANART
     '########################################################################
-    Private Sub Show_Fanart(ByVal my_SeriesID As String)
+    Private Sub Show_Fanart(ByVal my_MovieID As String)
         ' Same flow as Show_Posters, but for backdrops and their own paging state.
-        If my_SeriesID = "" Then : Exit Sub : End If
+        If my_MovieID = "" Then : Exit Sub : End If
 
         Dim my_XML_Nodes As XmlNodeList
         Dim my_img(,) As String
         '-1- LOAD XML
         my_img = New String(6, 2) {}
         ' Only original-size backdrops are listed.
-        my_XML_Nodes = Module_XML.readXMLdocument(DB_PATH_Movies & my_SeriesID & ".xml", "OpenSearchDescription/movies/movie/images/image[@type='backdrop' and @size='original']")
+        my_XML_Nodes = Module_XML.readXMLdocument(DB_PATH_Movies & my_MovieID & ".xml", "OpenSearchDescription/movies/movie/images/image[@type='backdrop' and @size='original']")
 
         If my_XML_Nodes.Count > 0 Then
             '-2- PRV_...
-            If Not (PRV_Fanart_ID = my_SeriesID) Then
-                PRV_Fanart_ID = my_SeriesID
+            If Not (PRV_Fanart_ID = my_MovieID) Then
+                PRV_Fanart_ID = my_MovieID
                 PRV_Fanart_CPage = 1
                 ' Ceiling of count/6, as for posters. 7 backdrops gives 2 pages.
                 PRV_Fanart_TPage = Floor(my_XML_Nodes.Count() / 6.0)
@@ -330,14 +330,14 @@ Partial Public Class Form_MovieDB
 
             '####################################################################
             If Not (IO.Directory.Exists(DB_PATH_Images_Backdrop & PRV_Fanart_ID)) Then : IO.Directory.CreateDirectory(DB_PATH_Images_Backdrop & PRV_Fanart_ID) : End If
-            ' PRV_Fanart_ID equals my_SeriesID here, so the folder created above is the one passed
+            ' PRV_Fanart_ID equals my_MovieID here, so the folder created above is the one passed
             ' to each box.
-            showImage(PB_Fanart_1, DB_PATH_Images_Backdrop & my_SeriesID, my_img(0, 0), my_img(0, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_1, True)
-            showImage(PB_Fanart_2, DB_PATH_Images_Backdrop & my_SeriesID, my_img(1, 0), my_img(1, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_2, True)
-            showImage(PB_Fanart_3, DB_PATH_Images_Backdrop & my_SeriesID, my_img(2, 0), my_img(2, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_3, True)
-            showImage(PB_Fanart_4, DB_PATH_Images_Backdrop & my_SeriesID, my_img(3, 0), my_img(3, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_4, True)
-            showImage(PB_Fanart_5, DB_PATH_Images_Backdrop & my_SeriesID, my_img(4, 0), my_img(4, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_5, True)
-            showImage(PB_Fanart_6, DB_PATH_Images_Backdrop & my_SeriesID, my_img(5, 0), my_img(5, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_6, True)
+            showImage(PB_Fanart_1, DB_PATH_Images_Backdrop & my_MovieID, my_img(0, 0), my_img(0, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_1, True)
+            showImage(PB_Fanart_2, DB_PATH_Images_Backdrop & my_MovieID, my_img(1, 0), my_img(1, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_2, True)
+            showImage(PB_Fanart_3, DB_PATH_Images_Backdrop & my_MovieID, my_img(2, 0), my_img(2, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_3, True)
+            showImage(PB_Fanart_4, DB_PATH_Images_Backdrop & my_MovieID, my_img(3, 0), my_img(3, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_4, True)
+            showImage(PB_Fanart_5, DB_PATH_Images_Backdrop & my_MovieID, my_img(4, 0), my_img(4, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_5, True)
+            showImage(PB_Fanart_6, DB_PATH_Images_Backdrop & my_MovieID, my_img(5, 0), my_img(5, 1), PB_DWL_Fanart, Nothing, True, PBAR_Fanart_6, True)
             '####################################################################
         End If
     End Sub

@@ -1,6 +1,5 @@
 Imports System.Windows.Forms
-Imports System_Backup = System
-Imports IO_Backup = System.IO
+Imports System.IO
 Imports Microsoft.VisualBasic.FileIO
 
 Partial Public Class Form_MovieDB
@@ -42,16 +41,16 @@ Partial Public Class Form_MovieDB
             Update_Status("Backup database in progress... please wait...")
             Try
                 Dim DB_Backups() As String
-                DB_Backups = IO_Backup.Directory.GetFiles(DAT_Path & "BackupDB\")
+                DB_Backups = Directory.GetFiles(DAT_Path & "BackupDB\")
                 ' Deletes entries until fewer than 20 archives remain, so there are at most 20
                 ' once the new one is written. The listing is re-read after each delete because
                 ' the array does not shrink on its own.
                 Do Until DB_Backups.Length < 20
-                    IO_Backup.File.Delete(DB_Backups(0))
-                    DB_Backups = IO_Backup.Directory.GetFiles(DAT_Path & "BackupDB\")
+                    File.Delete(DB_Backups(0))
+                    DB_Backups = Directory.GetFiles(DAT_Path & "BackupDB\")
                     System.Windows.Forms.Application.DoEvents()
                 Loop
-            Catch ex As System_Backup.Exception
+            Catch ex As Exception
                 ' If the folder cannot be listed or a file cannot be deleted, the error is logged
                 ' and the backup still goes ahead.
                 Update_LOG("ERROR [Backup_Database.FileDelete()]: " & ex.Message)
@@ -63,16 +62,16 @@ Partial Public Class Form_MovieDB
             ' Zips only the *.xml files under DB_PATH into the dated archive.
             CreateZIP(FILE_BK, DB_PATH, "*.xml", "")
             Update_Status("")
-        Catch ex As System_Backup.Exception
+        Catch ex As Exception
 
         End Try
     End Sub
 
-    Private Sub Refresh_TvDBTree(Optional ByVal my_AddSeriesID As String = "", Optional ByVal my_ForceUpdate As Boolean = False)
+    Private Sub Refresh_MovieTree(Optional ByVal my_AddMovieID As String = "", Optional ByVal my_ForceUpdate As Boolean = False)
         ' No database file means there is nothing to show, so the tree is left as it is.
-        If IO_Backup.File.Exists(PRV_DBFile_Series) = False Then Exit Sub
-        If PRV_DB_Series.DB_Open("", "id|title|category|location|watched") = False Then
-            System.Windows.Forms.MessageBox.Show("Cannot open DB! Error:" & vbNewLine & vbNewLine & PRV_DB_Series.DB_Error, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If File.Exists(PRV_DBFile_Movies) = False Then Exit Sub
+        If PRV_DB_Movies.DB_Open("", "id|title|category|location|watched") = False Then
+            System.Windows.Forms.MessageBox.Show("Cannot open DB! Error:" & vbNewLine & vbNewLine & PRV_DB_Movies.DB_Error, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
         Try
@@ -92,7 +91,7 @@ Partial Public Class Form_MovieDB
 
             ' An empty id means a full reload. Otherwise only that one movie is added to the
             ' existing tree.
-            If my_AddSeriesID = "" Then
+            If my_AddMovieID = "" Then
                 TreeView_TV.Nodes.Clear()
             End If
             ' Sorting and expanding run at the end for a full load, and also when a single add
@@ -100,34 +99,34 @@ Partial Public Class Form_MovieDB
             If TreeView_TV.Nodes.Count = 0 Then
                 FRM_Loaded = True
             End If
-            If (my_ForceUpdate = True) Or (my_AddSeriesID <> "") Then 'FORCE UPDATE
-                Dim SearchSeries_items As New Collections.Hashtable
+            If (my_ForceUpdate = True) Or (my_AddMovieID <> "") Then 'FORCE UPDATE
+                Dim SearchMovie_items As New Collections.Hashtable
                 Dim Current_Category As String = ""
-                For PRV_TV1 As Integer = 0 To PRV_DB_Series.RS_Data.Length - 1
+                For PRV_TV1 As Integer = 0 To PRV_DB_Movies.RS_Data.Length - 1
                     ' "[INTERNAL_USE]" is the header record DB_SaveXML always writes first, so it
                     ' is never downloaded or shown.
-                    If ((PRV_DB_Series.RS_Data(PRV_TV1).Item("id") <> "[INTERNAL_USE]") And my_ForceUpdate) Or (PRV_DB_Series.RS_Data(PRV_TV1).Item("id") = my_AddSeriesID) Then
+                    If ((PRV_DB_Movies.RS_Data(PRV_TV1).Item("id") <> "[INTERNAL_USE]") And my_ForceUpdate) Or (PRV_DB_Movies.RS_Data(PRV_TV1).Item("id") = my_AddMovieID) Then
                         ' Ids are keyed in the Hashtable so each movie is downloaded once. If an
                         ' id appears twice, the category of its first row wins.
-                        If SearchSeries_items.ContainsKey(PRV_DB_Series.RS_Data(PRV_TV1).Item("id")) = False Then
-                            Current_Category = Read_DSItem(PRV_DB_Series.RS_Data(PRV_TV1).Item("category"))
+                        If SearchMovie_items.ContainsKey(PRV_DB_Movies.RS_Data(PRV_TV1).Item("id")) = False Then
+                            Current_Category = Read_DSItem(PRV_DB_Movies.RS_Data(PRV_TV1).Item("category"))
                             ' An empty category falls back to "Movies", here and when the tree is
                             ' built.
                             If Current_Category = "" Then Current_Category = "Movies"
-                            Call SearchSeries_items.Add(PRV_DB_Series.RS_Data(PRV_TV1).Item("id"), Current_Category)
+                            Call SearchMovie_items.Add(PRV_DB_Movies.RS_Data(PRV_TV1).Item("id"), Current_Category)
                         End If
                     End If
                 Next
                 Dim Curr_Progress As Double = 0
                 'UPDATE DATABASE WITH ONLINE FILES
-                For Each SearchSeries_Item As Collections.DictionaryEntry In SearchSeries_items
+                For Each SearchMovie_Item As Collections.DictionaryEntry In SearchMovie_items
                     Curr_Progress = Curr_Progress + 1
-                    Update_Status("Updating database... please wait... [" & Curr_Progress & "/" & SearchSeries_items.Count & "]")
+                    Update_Status("Updating database... please wait... [" & Curr_Progress & "/" & SearchMovie_items.Count & "]")
                     ' Rows whose download fails, or whose file is missing afterwards, keep their
                     ' stored title and category.
-                    If Download_Movie(SearchSeries_Item.Key.ToString) = True Then
-                        If IO_Backup.File.Exists(DB_PATH_Movies & SearchSeries_Item.Key.ToString & ".xml") Then
-                            XDoc = readXMLdocument(DB_PATH_Movies & SearchSeries_Item.Key.ToString & ".xml", "OpenSearchDescription/movies/movie")
+                    If Download_Movie(SearchMovie_Item.Key.ToString) = True Then
+                        If File.Exists(DB_PATH_Movies & SearchMovie_Item.Key.ToString & ".xml") Then
+                            XDoc = readXMLdocument(DB_PATH_Movies & SearchMovie_Item.Key.ToString & ".xml", "OpenSearchDescription/movies/movie")
                             If XDoc.Count > 0 Then
                                 ' Only the first movie element of the downloaded file supplies the
                                 ' title.
@@ -136,15 +135,15 @@ Partial Public Class Form_MovieDB
                                 XNode = Nothing
                             End If
                             Dim My_Title As String = Module_XML.readXML(XNode, "name", "", False, "")
-                            Current_Category = SearchSeries_Item.Value.ToString
-                            Add_SeriesToDB(SearchSeries_Item.Key.ToString, My_Title, Current_Category)
+                            Current_Category = SearchMovie_Item.Value.ToString
+                            Add_MovieToDB(SearchMovie_Item.Key.ToString, My_Title, Current_Category)
                         End If
                     End If
                 Next
             End If
 
             'NO UPDATE
-            Dim TreeCount As Integer = PRV_DB_Series.RS_Data.Length - 1
+            Dim TreeCount As Integer = PRV_DB_Movies.RS_Data.Length - 1
             Dim Tree_Movie As String = ""
             Dim Tree_Title As String = ""
             Dim Tree_Category As String = ""
@@ -152,21 +151,20 @@ Partial Public Class Form_MovieDB
             Dim MovieText As String = ""
             Dim TVDB_Banner As String = ""
             Dim TVDB_BannerLoaded As Boolean = False
-            Dim N_Series As New Collections.Hashtable
             Dim N_Years As New Collections.Hashtable
             Dim ParentNode_Movie As String = ""
             XDoc = Nothing
             XNode = Nothing
 
             For TreeRowMovie As Integer = 0 To TreeCount
-                If (PRV_DB_Series.RS_Data(TreeRowMovie).Item("id") <> "[INTERNAL_USE]") And ((my_AddSeriesID = "") Or (my_AddSeriesID = PRV_DB_Series.RS_Data(TreeRowMovie).Item("id"))) Then
+                If (PRV_DB_Movies.RS_Data(TreeRowMovie).Item("id") <> "[INTERNAL_USE]") And ((my_AddMovieID = "") Or (my_AddMovieID = PRV_DB_Movies.RS_Data(TreeRowMovie).Item("id"))) Then
                     Dim SNode As Integer = -1
                     Dim SNode_Year As Integer = -1
                     Dim INode As Integer = -1
-                    Tree_Movie = PRV_DB_Series.RS_Data(TreeRowMovie).Item("id")
-                    Tree_Title = PRV_DB_Series.RS_Data(TreeRowMovie).Item("title")
-                    Tree_Category = Read_DSItem(PRV_DB_Series.RS_Data(TreeRowMovie).Item("category"))
-                    Tree_Watched = Read_DSItem(PRV_DB_Series.RS_Data(TreeRowMovie).Item("watched"))
+                    Tree_Movie = PRV_DB_Movies.RS_Data(TreeRowMovie).Item("id")
+                    Tree_Title = PRV_DB_Movies.RS_Data(TreeRowMovie).Item("title")
+                    Tree_Category = Read_DSItem(PRV_DB_Movies.RS_Data(TreeRowMovie).Item("category"))
+                    Tree_Watched = Read_DSItem(PRV_DB_Movies.RS_Data(TreeRowMovie).Item("watched"))
                     If Tree_Category = "" Then Tree_Category = "Movies"
 
                     'ADD NODE
@@ -222,13 +220,13 @@ Partial Public Class Form_MovieDB
 
                 ParentNode_Movie = Tree_Movie
 
-                If my_AddSeriesID = "" Then
+                If my_AddMovieID = "" Then
                     Try
                         ' Percentage over the last row index: with 5 rows, TreeCount is 4 and row
                         ' 2 gives 50. With a single row the divisor is 0 and the assignment
                         ' throws, which the empty catch absorbs.
                         PBAR_Tree.Value = Math.Floor((TreeRowMovie * 100) / TreeCount)
-                    Catch ex As System_Backup.Exception
+                    Catch ex As Exception
 
                     End Try
                     ' The UI is pumped only during program loading or a forced update, so other
@@ -238,7 +236,7 @@ Partial Public Class Form_MovieDB
             Next
 
 
-            If (my_AddSeriesID = "") Or (FRM_Loaded = True) Then
+            If (my_AddMovieID = "") Or (FRM_Loaded = True) Then
                 PBAR_Tree.Value = 100
                 System.Windows.Forms.Application.DoEvents()
                 TreeView_TV.Sort()
@@ -251,20 +249,20 @@ Partial Public Class Form_MovieDB
             PBAR_Tree.Visible = False
             Update_Status("")
             PRV_TreeRefreshing = False
-        Catch ex As System_Backup.Exception
+        Catch ex As Exception
             PRV_TreeRefreshing = False
             PBAR_Tree.Visible = False
             Me.Cursor = Cursors.Default
             Update_Status("")
-            Update_LOG("ERROR RefreshTvDBTree(): " & ex.Message)
+            Update_LOG("ERROR Refresh_MovieTree(): " & ex.Message)
             System.Windows.Forms.MessageBox.Show("ERROR: " & ex.Message, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
-    Private Sub Button_CNC_Serie_Click(ByVal sender As System.Object, ByVal e As System_Backup.EventArgs)
+    Private Sub Button_CNC_Serie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Public Sub FRM_ClearAddSeries()
+    Public Sub FRM_ClearAddMovie()
         TB_SearchMovie.Text = ""
         TB_SearchOverview.Text = ""
         ' Removes items from the front one at a time until the list is empty.
@@ -395,17 +393,17 @@ Partial Public Class Form_MovieDB
             My_OldCursor = Me.Cursor
             ' Writes to a .tmp file first, so the real database is only overwritten after a
             ' complete write. A leftover .tmp from an earlier run is deleted here.
-            My_DBFileOld = PRV_DBFile_Series & ".tmp"
+            My_DBFileOld = PRV_DBFile_Movies & ".tmp"
             Me.Cursor = Cursors.WaitCursor
-            If IO_Backup.File.Exists(My_DBFileOld) Then
-                IO_Backup.File.Delete(My_DBFileOld)
+            If File.Exists(My_DBFileOld) Then
+                File.Delete(My_DBFileOld)
             End If
             myDBFileOut = New System.IO.StreamWriter(My_DBFileOld)
 
             ' The in-memory header row is dropped so it is not written a second time by the loop
             ' below. In initialize-only mode the in-memory data is not touched.
             If my_OnlyInitialize = False Then
-                PRV_DB_Series.RS_Delete("id='[INTERNAL_USE]'")
+                PRV_DB_Movies.RS_Delete("id='[INTERNAL_USE]'")
             End If
             myDBFileOut.WriteLine("<xml>")
             myDBFileOut.WriteLine(vbTab & "<!-- DO NOT MODIFY THIS FILE! -->")
@@ -424,21 +422,21 @@ Partial Public Class Form_MovieDB
             If Not my_OnlyInitialize Then
                 'PROGRESS BAR
                 PBAR_Tree.Visible = True
-                Dim My_Items As Integer = PRV_DB_Series.RS_Data.Length
-                For DataRow As Integer = 0 To PRV_DB_Series.RS_Data.Length - 1
+                Dim My_Items As Integer = PRV_DB_Movies.RS_Data.Length
+                For DataRow As Integer = 0 To PRV_DB_Movies.RS_Data.Length - 1
                     myDBFileOut.WriteLine(vbTab & "<movies>")
-                    myDBFileOut.WriteLine(vbTab & vbTab & "<id>" & Parse_DBDataOUT(PRV_DB_Series.RS_Data(DataRow).Item("id")) & "</id>")
-                    myDBFileOut.WriteLine(vbTab & vbTab & "<title>" & Parse_DBDataOUT(PRV_DB_Series.RS_Data(DataRow).Item("title")) & "</title>")
-                    myDBFileOut.WriteLine(vbTab & vbTab & "<category>" & Parse_DBDataOUT(PRV_DB_Series.RS_Data(DataRow).Item("category")) & "</category>")
-                    myDBFileOut.WriteLine(vbTab & vbTab & "<location>" & Parse_DBDataOUT(PRV_DB_Series.RS_Data(DataRow).Item("location")) & "</location>")
-                    myDBFileOut.WriteLine(vbTab & vbTab & "<watched>" & PRV_DB_Series.RS_Data(DataRow).Item("watched") & "</watched>")
+                    myDBFileOut.WriteLine(vbTab & vbTab & "<id>" & Parse_DBDataOUT(PRV_DB_Movies.RS_Data(DataRow).Item("id")) & "</id>")
+                    myDBFileOut.WriteLine(vbTab & vbTab & "<title>" & Parse_DBDataOUT(PRV_DB_Movies.RS_Data(DataRow).Item("title")) & "</title>")
+                    myDBFileOut.WriteLine(vbTab & vbTab & "<category>" & Parse_DBDataOUT(PRV_DB_Movies.RS_Data(DataRow).Item("category")) & "</category>")
+                    myDBFileOut.WriteLine(vbTab & vbTab & "<location>" & Parse_DBDataOUT(PRV_DB_Movies.RS_Data(DataRow).Item("location")) & "</location>")
+                    myDBFileOut.WriteLine(vbTab & vbTab & "<watched>" & PRV_DB_Movies.RS_Data(DataRow).Item("watched") & "</watched>")
                     myDBFileOut.WriteLine(vbTab & "</movies>")
                     Try
                         ' Progress uses the 1-based row count: with 4 items, row 0 gives 25 and
                         ' the last row gives 100.
                         PBAR_Tree.Value = Math.Floor(((DataRow + 1) * 100) / My_Items)
                         System.Windows.Forms.Application.DoEvents()
-                    Catch ex As System_Backup.Exception
+                    Catch ex As Exception
                         PBAR_Tree.Value = 100
                     End Try
                 Next
@@ -448,11 +446,11 @@ Partial Public Class Form_MovieDB
             myDBFileOut.Close()
             ' Copying with overwrite replaces the live file in one step. The .tmp stays behind
             ' until the next save deletes it.
-            IO_Backup.File.Copy(My_DBFileOld, PRV_DBFile_Series, True)
+            File.Copy(My_DBFileOld, PRV_DBFile_Movies, True)
             PRV_DB_Saving = False
             Me.Cursor = My_OldCursor
             Return True
-        Catch ex As System_Backup.Exception
+        Catch ex As Exception
             ' Any failure leaves the previous database file in place, because it is only replaced
             ' by the copy above.
             System.Windows.Forms.MessageBox.Show("FATAL ERROR: cannote save DB. Please close and reopen Free MovieDB." & vbNewLine & "Error description: " & ex.Message, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -35,10 +35,10 @@ Partial Public Class Form_MovieDB
     Dim PRV_DB_Saving As New Boolean
     Dim PRV_DB_Key As String = ""
     Dim PRV_TreeCategory As String = ""
-    Dim PRV_TreeSeriesID As String = ""
-    Dim PRV_TreeSeriesName As String = ""
+    Dim PRV_TreeMovieID As String = ""
+    Dim PRV_TreeMovieName As String = ""
     Dim PRV_TreeRefreshing As New Boolean
-    Dim PRV_DBFile_Series As String = ""
+    Dim PRV_DBFile_Movies As String = ""
     Dim PRV_DBFile_Categories As String = ""
     Dim PRV_DBFile_Video As String = ""
     Dim PRV_Posters_ID As String = ""

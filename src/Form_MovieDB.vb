@@ -188,7 +188,7 @@ Partial Public Class Form_MovieDB
     Private PRV_SearchData As Hashtable ' Data from internet
 
     '//Setup new XMLDB type classes, for storing data once we get it.
-    Private PRV_DB_Series As Class_XMLDB
+    Private PRV_DB_Movies As Class_XMLDB
     Private PRV_DB_Categories As Class_XMLDB
     ''' <summary>
     ''' Hashtable is untyped, so keys and values come back as Object and must be cast. Looking up a
