@@ -1,16 +1,12 @@
-#Region "Option Pack"
 Option Explicit On
 Option Strict On
-#End Region
 
-#Region "Import Pack"
 Imports System.Data.Odbc
 Imports Microsoft.Win32
 Imports System.IO
 Imports System.Drawing.Imaging
 Imports ICSharpCode
 Imports ICSharpCode.SharpZipLib.Zip
-#End Region
 
 Partial Public Class Form_Main
     Inherits System.Windows.Forms.Form

@@ -14,10 +14,6 @@ Partial Public Class Form_Main
   Private PRV_DB_Movies As Class_XMLDB                    ' Holds movies DB (it's a Class not file PATH)
 #End Region
 
-#Region "Controls"
-
-#End Region
-
 #Region "Internet Donate + Version"
 
   Sub Donate_Set()
@@ -173,20 +169,11 @@ Partial Public Class Form_Main
 
     Dim i As Integer
 
-    Dim ADD_New As Boolean
-
-    Dim NewFilesData As Hashtable
-    Dim foundMovies As Hashtable
-
-    Dim Movie_SearchID As String
-    Dim New_ID As String
-
     Dim Find_Category As Integer
     Dim Find_Movie As Integer
     Dim Find_Node As Integer
 
     Dim Category As String
-    Dim Year As String
 
     Dim Movie_ID As String
     Dim Movie_Title As String
@@ -200,7 +187,7 @@ Partial Public Class Form_Main
 
     Dim Movie_Node_0 As XmlNode
 
-    Dim ElapsedTime As Double
+    Dim Curr_Progress As Double
 
     Dim foundTemp As Hashtable
     Dim Search_Category As String
@@ -288,11 +275,11 @@ Partial Public Class Form_Main
           Next
 
           ' Used as a simple 1-based counter for the "[n/total]" status text.
-          ElapsedTime = 0
+          Curr_Progress = 0
           For Each foundEnum In foundTemp
 
-            ElapsedTime = ElapsedTime + 1
-            Update_Status("Updating database... please wait... [" & ElapsedTime & "/" & foundTemp.Count & "]", False)
+            Curr_Progress = Curr_Progress + 1
+            Update_Status("Updating database... please wait... [" & Curr_Progress & "/" & foundTemp.Count & "]", False)
 
             If Download_Movie(foundEnum.Key.ToString, False) = True Then
 
@@ -331,14 +318,8 @@ Partial Public Class Form_Main
         Movie_Title = ""
         Category = ""
         watched = ""
-        Movie_SearchID = ""
-        Year = ""
 
         ' Initialize variables
-        ADD_New = False
-        NewFilesData = New Hashtable()
-        foundMovies = New Hashtable()
-        New_ID = ""
         Movie_XMLdata = Nothing
         Movie_Node_0 = Nothing
 
@@ -419,8 +400,6 @@ Partial Public Class Form_Main
             TreeView_TV.Nodes(Find_Category).Nodes.Add(Movie_Node)
 
           End If
-
-          New_ID = Movie_ID
 
 
           If my_AddMovieID = "" Then

@@ -1,8 +1,3 @@
-#Region "Imports"
-
-
-#End Region
-
 Partial Public Class Form_Main
     Inherits System.Windows.Forms.Form
 

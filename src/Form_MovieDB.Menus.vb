@@ -1,15 +1,6 @@
 Partial Public Class Form_MovieDB
 	Inherits System.Windows.Forms.Form
 
-#Region "Controls"
-#End Region
-
-#Region "Variables (PRIVATE)"
-#End Region
-
-#Region "Variables (PUBLIC)"
-#End Region
-
 #Region "Tree Utility"
 
 	Private Sub TSCB_Movie_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSCB_Movie.SelectedIndexChanged

@@ -7,14 +7,6 @@ Imports Free_MovieDB.Module_MovieDB
 Partial Public Class Form_MovieDB
    Inherits System.Windows.Forms.Form
 
-#Region "Private declarations"
-
-#End Region
-
-#Region "Controls"
-
-#End Region
-
 #Region "Main DB"
    ''' <summary>
    ''' Rewrites the categories file. With my_OnlyInitialize set, it writes the placeholder plus a

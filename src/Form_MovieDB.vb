@@ -204,12 +204,6 @@ Partial Public Class Form_MovieDB
     ''' </summary>
     Private PRV_DB_Edit As Boolean
 
-    '//Setup more manageable tree view variables
-
-    'REM: Share menu results
-
-    '//Filter variables
-
 #End Region
 
 End Class
