@@ -216,7 +216,6 @@ Partial Public Class Form_Main
     End Sub
     Public Sub Refresh_Location()
         Try
-            Dim my_TMP_Loc_Count As Integer
             Dim my_TMP_Location As String
 
             ' Tracks locations already listed so each appears only once. It is seeded with the
@@ -248,7 +247,6 @@ Partial Public Class Form_Main
                     my_TMP_Location = Module_MovieDB.Read_DSItem(PRV_DB_Movies.RS_Data(my_i).Item("location"))
                     ' Empty locations are skipped so the blank entry stays unique.
                     If my_TMP_Location <> "" And my_TempHT.ContainsKey(my_TMP_Location) = False Then
-                        my_TMP_Loc_Count += 1
                         my_TempHT.Add(my_TMP_Location, my_TMP_Location)
                         CB_Movie_Location.Items.Add(my_TMP_Location)
                     End If

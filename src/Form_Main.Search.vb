@@ -12,7 +12,7 @@ Partial Public Class Form_Main
     ''' Maps each listed movie id to its overview. It is also the duplicate check when filling the
     ''' search list.
     ''' </summary>
-    Private PRV_SearchData As Hashtable 'Hashtable with search progress data
+    Private PRV_SearchData As Hashtable
 
 #Region " ScanDir "
 
@@ -117,8 +117,6 @@ Partial Public Class Form_Main
                 Dim my_FileName As String = ""
                 Dim my_ExtensionList As String = "|.AVI|.MKV|.MOV|.WMV|.WMP|.WM|.ASF|.MPG|.MPEG|.MPE|.M1V|.M2V|.MPV2|.MP2V|.TS|.TP|.TPR|.PVA|.M2TS|.M2T|.MTS|.EVO|.M2P|.MP4|.M4V|.MP4V|.MPV4|.HDMOV|.3GP|.3GPP|.OGM|.OGV|.DIVX|.VP6|.RMVB|.AMV|"
                 Dim my_ListFound As New Hashtable
-                '
-                Me.PRV_SearchData = New Hashtable
                 '
                 If IO.Directory.Exists(my_Path) Then
                     ' Subfolders are included. A folder that cannot be read throws and ends the
@@ -323,11 +321,11 @@ Partial Public Class Form_Main
             Dim oldCursor As Cursor = Me.Cursor
             '
             Me.Cursor = Cursors.WaitCursor
-            Dim Current_Laguage As String = DB_Language
+            Dim Current_Language As String = DB_Language
             Dim my_FileName As String
             '
             If my_Download_EN Then
-                Current_Laguage = "en"
+                Current_Language = "en"
                 my_FileName = Module_MovieDB.DB_PATH_Movies & my_MovieID & "-en.xml"
             Else
                 my_FileName = Module_MovieDB.DB_PATH_Movies & my_MovieID & ".xml"
@@ -341,7 +339,7 @@ Partial Public Class Form_Main
             End If
             '
             If WEB_Download(DB_Mirror & _
-                            DB_GetMovie.Replace("<id>", my_MovieID).Replace("<language>", Current_Laguage), _
+                            DB_GetMovie.Replace("<id>", my_MovieID).Replace("<language>", Current_Language), _
                             my_FileName, False, Nothing, False, False) Is Nothing Then
                 ' WEB_Download returning Nothing is the failure signal.
                 Throw New Exception("cannot download movies data from " & DB_Mirror)

@@ -42,7 +42,7 @@ Partial Public Class Form_Main
                     End If
 
                     Cursor = Cursors.WaitCursor
-                    Dim SERIES_ID As String = ItemData(0)
+                    Dim Movie_ID As String = ItemData(0)
                     Dim Movie_Runtime As String = ""
                     Dim Movie_Tagline As String = ""
 
@@ -52,31 +52,27 @@ Partial Public Class Form_Main
                     Dim Poster_ID As String = ""
                     Dim temp_Budget As String
                     Dim temp_Revenue As String
-                    Dim SeasonNR_IMG As String = ""
-
-                    Dim RND As New Random()
-
 
                     ' The movie file is downloaded on first view. Without it nothing can be shown.
-                    If Not IO.File.Exists(DB_PATH_Movies & SERIES_ID & ".xml") Then
-                        If Download_Movie(SERIES_ID, False) = False Then
-                            MessageBox.Show("Error, db " & SERIES_ID & ".xml not found!", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    If Not IO.File.Exists(DB_PATH_Movies & Movie_ID & ".xml") Then
+                        If Download_Movie(Movie_ID, False) = False Then
+                            MessageBox.Show("Error, db " & Movie_ID & ".xml not found!", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End If
 
 
-                    TSM_Info.Text = "TheMovieDB.org id: " & SERIES_ID
+                    TSM_Info.Text = "TheMovieDB.org id: " & Movie_ID
                     TB_Movie_Title.ContextMenuStrip = CMS_Info
 
                     CK_Watched.Checked = False
                     CK_Watched.Enabled = True
 
 
-                    Dim xNode_List As XmlNodeList = readXMLdocument(DB_PATH_Movies & SERIES_ID & ".xml", "OpenSearchDescription/movies/movie")
+                    Dim xNode_List As XmlNodeList = readXMLdocument(DB_PATH_Movies & Movie_ID & ".xml", "OpenSearchDescription/movies/movie")
                     If xNode_List Is Nothing Then
-                        MessageBox.Show("Error reading " & DB_PATH_Movies & SERIES_ID & ".xml - wrong xml format?", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        MessageBox.Show("Error reading " & DB_PATH_Movies & Movie_ID & ".xml - wrong xml format?", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Cursor = Cursors.Default
                         Exit Sub
                     End If
@@ -92,9 +88,9 @@ Partial Public Class Form_Main
                     ' because the download can fail.
                     If Movie_Runtime = "" Or Movie_Tagline = "" Then
                         If Not (DB_Language = "en") Then
-                            If Not IO.File.Exists(DB_PATH_Movies & SERIES_ID & "-en.xml") Then Download_Movie(SERIES_ID, True)
-                            If IO.File.Exists(DB_PATH_Movies & SERIES_ID & "-en.xml") Then
-                                Dim _xNode_List As XmlNodeList = readXMLdocument(DB_PATH_Movies & SERIES_ID & "-en.xml", "OpenSearchDescription/movies/movie")
+                            If Not IO.File.Exists(DB_PATH_Movies & Movie_ID & "-en.xml") Then Download_Movie(Movie_ID, True)
+                            If IO.File.Exists(DB_PATH_Movies & Movie_ID & "-en.xml") Then
+                                Dim _xNode_List As XmlNodeList = readXMLdocument(DB_PATH_Movies & Movie_ID & "-en.xml", "OpenSearchDescription/movies/movie")
                                 ' An English copy that cannot be read adds nothing.
                                 If _xNode_List IsNot Nothing Then
                                     Dim _xNode As XmlNode = _xNode_List.Item(0)
@@ -115,7 +111,7 @@ Partial Public Class Form_Main
                     End If
 
                     TB_Movie_Title.Text = readXML(xNode, "name", "", False, "")
-                    TB_Movie_Title.Tag = SERIES_ID
+                    TB_Movie_Title.Tag = Movie_ID
                     TB_Movie_Released.Text = readXML(xNode, "released", "", False, "")
                     TB_Movie_Runtime.Text = Movie_Runtime
                     TB_Movie_Tagline.Text = Movie_Tagline
@@ -159,7 +155,7 @@ Partial Public Class Form_Main
                     TB_Movie_Studio.Text = readXML(xNode, "studios/studio", "name", False, ControlChars.NewLine)
                     TB_Movie_Overview.Text = readXML(xNode, "overview", "", False, "")
 
-                    If PRV_DB_Movies.RS_Search("id='" & SERIES_ID & "'") = True Then
+                    If PRV_DB_Movies.RS_Search("id='" & Movie_ID & "'") = True Then
                         Dim MV_Watched As String = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0).Item("watched"))
                         Dim MV_Location As String = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0).Item("location"))
 
@@ -175,7 +171,7 @@ Partial Public Class Form_Main
                     ' Reselecting the same movie jumps back to the details tab, and so does
                     ' leaving the add tab. Otherwise the current tab is refreshed for the new
                     ' movie.
-                    If Previous_MovieID = SERIES_ID Then
+                    If Previous_MovieID = Movie_ID Then
                         TabControl_Tv.SelectedTab = TabPage_Series
                     ElseIf TabControl_Tv.SelectedTab Is TabPage_AddSeries Then
                         TabControl_Tv.SelectedTab = TabPage_Series
@@ -239,7 +235,7 @@ Partial Public Class Form_Main
                         Backdrop_Images = ""
                         Backdrop_ID = ""
                     End Try
-                    showImage(PB_Movie_Backdrop, DB_PATH_Images_Backdrop & SERIES_ID & "\", Backdrop_ID, Backdrop_Images, PB_DWL_Screens, PB_NOT_Screens, False, PBAR_Screen, True)
+                    showImage(PB_Movie_Backdrop, DB_PATH_Images_Backdrop & Movie_ID & "\", Backdrop_ID, Backdrop_Images, PB_DWL_Screens, PB_NOT_Screens, False, PBAR_Screen, True)
 
                     'Get Poster
                     Try
@@ -249,7 +245,7 @@ Partial Public Class Form_Main
                         poster_Images = ""
                         Poster_ID = ""
                     End Try
-                    showImage(PB_Movie_Poster, DB_PATH_Images_Poster & SERIES_ID & "\", Poster_ID, poster_Images, PB_DWL_Posters, PB_Movie_Poster, False, PBAR_Season, True)
+                    showImage(PB_Movie_Poster, DB_PATH_Images_Poster & Movie_ID & "\", Poster_ID, poster_Images, PB_DWL_Posters, PB_Movie_Poster, False, PBAR_Season, True)
 
                     'Cast Data
                     Dim name As String = ""
@@ -295,7 +291,7 @@ Partial Public Class Form_Main
     End Sub
 
 
-    '[SERIES] - [CAST] - Select Actor
+    '[MOVIE] - [CAST] - Select Actor
     Private Sub ListView_Cast_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView_Cast.SelectedIndexChanged
         Try
             If ListView_Cast.SelectedItems.Count > 0 Then
@@ -386,13 +382,13 @@ Partial Public Class Form_Main
 #End Region
 
 
-#Region "   Search Funcions"
+#Region "   Search Functions"
 
     '[SEARCH] - Click SearchBox
     Private Sub ListView_SearchMovie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView_SearchMovie.Click
         Try
             Dim SL As ListView.SelectedListViewItemCollection = ListView_SearchMovie.SelectedItems
-            ' Overviews from the search results are kept keyed by title.
+            ' Overviews from the search results are kept keyed by movie id.
             If PRV_SearchData.Contains(SL(0).Text) Then
                 TB_SearchOverview.Text = PRV_SearchData(SL(0).Text)
             Else
@@ -403,8 +399,8 @@ Partial Public Class Form_Main
                 Dim CB_Text As String = Clipboard.GetText()
                 Dim dt As Date = Now
                 If InStr(CB_Text, ".be/") > 0 Then
-                    ' Keeps only the text after ".be/" and joins it with the second column and the
-                    ' title, separated by "|".
+                    ' Keeps only the text after ".be/" and joins it with the title (second column)
+                    ' and the id, separated by "|".
                     CB_Text = Mid(CB_Text, InStr(CB_Text, ".be/") + 4)
                     CB_Text = SL(0).SubItems(1).Text & "|" & SL(0).Text & "|" & CB_Text
 
@@ -454,7 +450,7 @@ Partial Public Class Form_Main
     Private Function Add_MovieToDB(ByVal my_ID As String, ByVal my_Title As String, Optional ByVal my_Category As String = "Movies") As Boolean
         Try
 
-            '[RS_Series]            'id, title, category
+            '[RS_Movies]            'id, title, category
             Dim sWatched As String = ""
             Dim sLocation As String = ""
 
@@ -487,7 +483,7 @@ Partial Public Class Form_Main
             'Delete Previous entry
             PRV_DB_Movies.RS_Delete("id='" & my_ID & "'")
 
-            'Add New series
+            'Add New movie
             PRV_DB_Movies.RS_AddNew()
             PRV_DB_Movies.RS_NewDataRow("id") = my_ID
             PRV_DB_Movies.RS_NewDataRow("title") = my_Title

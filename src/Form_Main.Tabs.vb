@@ -134,17 +134,17 @@ Partial Public Class Form_Main
                         If TB_Movie_Tagline.Tag = "" Then
                             If DB_Language.ToUpper <> "EN" Then
                                 Try
-                                    Dim my_CastList As XmlNodeList = Nothing
-                                    Dim my_CastNode As XmlNode = Nothing
+                                    Dim my_MovieList As XmlNodeList = Nothing
+                                    Dim my_MovieNode As XmlNode = Nothing
 
                                     If Directory.Exists(DB_PATH & "temp\") = False Then Directory.CreateDirectory(DB_PATH & "temp\")
                                     ' Writes temp\<id>.xml, which is read back on the next line.
                                     ' The temp folder is created first so this write has a target.
                                     WEB_Download(DB_Mirror & DB_GetMovie.Replace("<id>", my_MovieID).Replace("<language>", "en"), DB_PATH & "temp\" & my_MovieID & ".xml", False, Nothing, False, False)
-                                    my_CastList = readXMLdocument(DB_PATH & "temp\" & my_MovieID & ".xml", "OpenSearchDescription/movies/movie")
-                                    If IsNothing(my_CastList) = False Then
-                                        my_CastNode = my_CastList.Item(0)
-                                        TB_Movie_Tagline.Tag = readXML(my_CastNode, "trailer", "", False, "")
+                                    my_MovieList = readXMLdocument(DB_PATH & "temp\" & my_MovieID & ".xml", "OpenSearchDescription/movies/movie")
+                                    If IsNothing(my_MovieList) = False Then
+                                        my_MovieNode = my_MovieList.Item(0)
+                                        TB_Movie_Tagline.Tag = readXML(my_MovieNode, "trailer", "", False, "")
                                     End If
                                 Catch ex As Exception
                                     Update_LOG("ERROR [TabControl_Tv.TabPage_Video] [" & ex.Message & "]", False)
@@ -187,7 +187,6 @@ Partial Public Class Form_Main
         Dim my_Array(6, 2) As String
         Dim FLG_DownloadError As Boolean = False
         Dim i As Integer
-        Dim node As System.Xml.XmlNode = Nothing
 
         Dim my_Images As XmlNodeList = readXMLdocument(DB_PATH_Movies & my_MovieID & ".xml", "OpenSearchDescription/movies/movie/images/image[@type='poster' and @size='original']")
         ' With no matching images nothing is changed, so the page label and boxes keep their
@@ -217,7 +216,6 @@ Partial Public Class Form_Main
             ' Zero-based index of the first poster on the current page. For example, page 3 starts
             ' at (3*6)-6 = 12 and covers indexes 12 to 17.
             Dim my_Start As Integer = (PRV_Posters_CPage * 6) - 6
-            Dim my_End As Integer = (PRV_Posters_CPage * 6)
 
             'Listen anlegen
             For i = 0 To 5
@@ -314,7 +312,6 @@ Partial Public Class Form_Main
             Label_Fanart_Page.Text = "Page " & PRV_Fanart_CPage & "/" & PRV_Fanart_TPage
 
             Dim my_Start As Integer = (PRV_Fanart_CPage * 6) - 6
-            Dim my_End As Integer = (PRV_Fanart_CPage * 6)
 
             'Listen anlegen
             For i = 0 To 5
