@@ -22,7 +22,6 @@ Partial Public Class Form_Main
 
         Try
 
-            Dim t_new As Boolean
             Dim t_ok As Boolean
 
             Dim t_version As String
@@ -31,18 +30,15 @@ Partial Public Class Form_Main
             Dim t_text As String
 
             Dim t_error As Boolean
-            Dim t_update As Boolean
             Dim t_data() As Byte
             Dim t_dir As String
 
-            t_new = False
             t_ok = False
 
             t_version = ""
             t_LastUpdate = ""
 
             t_error = False
-            t_update = False
 
             t_text = ""
 

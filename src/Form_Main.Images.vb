@@ -9,17 +9,16 @@ Partial Public Class Form_Main
     Private Sub Show_ActorImages(ByVal my_ActorID As String)
         ' An empty ID leaves the picture boxes exactly as they were.
         If my_ActorID = "" Then Exit Sub
-        Dim Final_Result As Boolean
+        Dim FLG_DownloadError As Boolean
         Dim CNT As Integer
         Dim Array_Img(12, 2) As String
 
-        Final_Result = False
+        FLG_DownloadError = False
         Dim mNodeList As XmlNodeList
         ' Only 'profile' images of size 'original' are paged; the other sizes in the actor file
         ' are ignored.
         mNodeList = readXMLdocument(DB_PATH_Actors & "actor-" & my_ActorID & ".xml", "OpenSearchDescription/people/person/images/image[@type='profile' and @size='" & "original" & "']")
         Dim Index_Start As Integer
-        Dim Index_End As Integer
         If mNodeList.Count > 0 Then
             ' Paging state is reset only when the actor changes, so Prev/Next calls for the same
             ' actor keep the current page.
@@ -40,7 +39,6 @@ Partial Public Class Form_Main
                 PRV_Actor_CPage = 1
             End If
             Label_Images_Page.Text = "Page " & PRV_Actor_CPage & "/" & PRV_Actor_TPage
-            Index_End = (PRV_Actor_CPage * 12)
             ' Page 2 starts at index 12 and covers indices 12..23.
             Index_Start = (PRV_Actor_CPage * 12 - 12)
             For CNT = 0 To 11
@@ -56,33 +54,33 @@ Partial Public Class Form_Main
             Next CNT
             ' The per-actor folder must exist before any showImage call for this actor.
             If Not Directory.Exists(DB_PATH_Images_Actor & PRV_Actor_ID) Then Directory.CreateDirectory(DB_PATH_Images_Actor & PRV_Actor_ID)
-            ' Final_Result becomes True if any of the 12 showImage calls returns False. A single
+            ' FLG_DownloadError becomes True if any of the 12 showImage calls returns False. A single
             ' failure is enough to show the server-down status.
             If Not showImage(PB_Images_01, DB_PATH_Images_Actor & my_ActorID, Array_Img(0, 0), Array_Img(0, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_01, True) Then Final_Result = True
+                  True, PBAR_Images_01, True) Then FLG_DownloadError = True
             If Not showImage(PB_Images_02, DB_PATH_Images_Actor & my_ActorID, Array_Img(1, 0), Array_Img(1, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_02, True) Then Final_Result = True
+                  True, PBAR_Images_02, True) Then FLG_DownloadError = True
             If Not showImage(PB_Images_03, DB_PATH_Images_Actor & my_ActorID, Array_Img(2, 0), Array_Img(2, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_03, True) Then Final_Result = True
+                  True, PBAR_Images_03, True) Then FLG_DownloadError = True
             If Not showImage(PB_Images_04, DB_PATH_Images_Actor & my_ActorID, Array_Img(3, 0), Array_Img(3, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_04, True) Then Final_Result = True
+                  True, PBAR_Images_04, True) Then FLG_DownloadError = True
             If Not showImage(PB_Images_05, DB_PATH_Images_Actor & my_ActorID, Array_Img(4, 0), Array_Img(4, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_05, True) Then Final_Result = True
+                  True, PBAR_Images_05, True) Then FLG_DownloadError = True
             If Not showImage(PB_Images_06, DB_PATH_Images_Actor & my_ActorID, Array_Img(5, 0), Array_Img(5, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_06, True) Then Final_Result = True
+                  True, PBAR_Images_06, True) Then FLG_DownloadError = True
             If Not showImage(PB_Images_07, DB_PATH_Images_Actor & my_ActorID, Array_Img(6, 0), Array_Img(6, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_07, True) Then Final_Result = True
+                  True, PBAR_Images_07, True) Then FLG_DownloadError = True
             If Not showImage(PB_Images_08, DB_PATH_Images_Actor & my_ActorID, Array_Img(7, 0), Array_Img(7, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_08, True) Then Final_Result = True
+                  True, PBAR_Images_08, True) Then FLG_DownloadError = True
             If Not showImage(PB_Images_09, DB_PATH_Images_Actor & my_ActorID, Array_Img(8, 0), Array_Img(8, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_09, True) Then Final_Result = True
+                  True, PBAR_Images_09, True) Then FLG_DownloadError = True
             If Not showImage(PB_Images_10, DB_PATH_Images_Actor & my_ActorID, Array_Img(9, 0), Array_Img(9, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_10, True) Then Final_Result = True
+                  True, PBAR_Images_10, True) Then FLG_DownloadError = True
             If Not showImage(PB_Images_11, DB_PATH_Images_Actor & my_ActorID, Array_Img(10, 0), Array_Img(10, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_11, True) Then Final_Result = True
+                  True, PBAR_Images_11, True) Then FLG_DownloadError = True
             If Not showImage(PB_Images_12, DB_PATH_Images_Actor & my_ActorID, Array_Img(11, 0), Array_Img(11, 1), PB_DWL_Posters, Nothing, _
-                  True, PBAR_Images_12, True) Then Final_Result = True
-            If Final_Result = True Then
+                  True, PBAR_Images_12, True) Then FLG_DownloadError = True
+            If FLG_DownloadError = True Then
                 Update_Status(DBNET_MsgServerDown, True)
             Else
                 Update_Status("", False)
@@ -155,7 +153,7 @@ Partial Public Class Form_Main
         End If
     End Sub
 
-    'CLICK on FANART SHORTCUTS
+    'CLICK on TOOLBAR BUTTONS
     Private Sub PB_Config_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Label_Config.Click, PB_Config.Click
         Form_Config.Show()
     End Sub
@@ -290,22 +288,22 @@ Partial Public Class Form_Main
                 Dim RndNumber As Double = My_ArrayList.Count
 
                 ' The shared hashtable keeps the four chosen indices distinct within one rotation.
-                FileName = CType(My_ArrayList.Item(Rotate_Fanart_GetRnd(My_Hashtable, RndNumber)), String)
+                FileName = My_ArrayList.Item(Rotate_Fanart_GetRnd(My_Hashtable, RndNumber))
                 FilePath = Path.GetDirectoryName(FileName) & "\"
                 FileName = Path.GetFileName(FileName)
                 showImage(PB_RND_IMG_1, FilePath, FileName, "", PB_DWL_Fanart, Nothing, False, Nothing, True)
 
-                FileName = CType(My_ArrayList.Item(Rotate_Fanart_GetRnd(My_Hashtable, RndNumber)), String)
+                FileName = My_ArrayList.Item(Rotate_Fanart_GetRnd(My_Hashtable, RndNumber))
                 FilePath = Path.GetDirectoryName(FileName) & "\"
                 FileName = Path.GetFileName(FileName)
                 showImage(PB_RND_IMG_2, FilePath, FileName, "", PB_DWL_Fanart, Nothing, False, Nothing, True)
 
-                FileName = CType(My_ArrayList.Item(Rotate_Fanart_GetRnd(My_Hashtable, RndNumber)), String)
+                FileName = My_ArrayList.Item(Rotate_Fanart_GetRnd(My_Hashtable, RndNumber))
                 FilePath = Path.GetDirectoryName(FileName) & "\"
                 FileName = Path.GetFileName(FileName)
                 showImage(PB_RND_IMG_3, FilePath, FileName, "", PB_DWL_Fanart, Nothing, False, Nothing, True)
 
-                FileName = CType(My_ArrayList.Item(Rotate_Fanart_GetRnd(My_Hashtable, RndNumber)), String)
+                FileName = My_ArrayList.Item(Rotate_Fanart_GetRnd(My_Hashtable, RndNumber))
                 FilePath = Path.GetDirectoryName(FileName) & "\"
                 FileName = Path.GetFileName(FileName)
                 showImage(PB_RND_IMG_4, FilePath, FileName, "", PB_DWL_Fanart, Nothing, False, Nothing, True)
@@ -369,11 +367,10 @@ Partial Public Class Form_Main
         Try
             Dim X_Index As Integer = 0
             Dim Y_Index As Integer = 0
-            Dim X_Index_Del As Integer = -1
-            Dim Movie_ID As String = my_ID
+            Dim Y_Index_Del As Integer = -1
 
             If my_RemoveFromTree = False Then
-                PRV_DB_Movies.RS_Delete("id='" & Movie_ID & "'")
+                PRV_DB_Movies.RS_Delete("id='" & my_ID & "'")
                 DB_SaveXML(False)
                 FRM_ClearFields()
             End If
@@ -385,17 +382,17 @@ Partial Public Class Form_Main
             ' movie ID. Only the first match is removed.
             For X_Index = 0 To TreeView_TV.Nodes.Count - 1
                 For Y_Index = 0 To TreeView_TV.Nodes(X_Index).Nodes.Count - 1
-                    If TreeView_TV.Nodes(X_Index).Nodes(Y_Index).Name = Movie_ID Then
-                        X_Index_Del = Y_Index
+                    If TreeView_TV.Nodes(X_Index).Nodes(Y_Index).Name = my_ID Then
+                        Y_Index_Del = Y_Index
                         Exit For
                     End If
                 Next
                 ' Exit For leaves X_Index on the category that holds the match, and the removal
                 ' below depends on that.
-                If X_Index_Del > -1 Then Exit For
+                If Y_Index_Del > -1 Then Exit For
             Next
-            If X_Index_Del > -1 Then
-                TreeView_TV.Nodes(X_Index).Nodes(X_Index_Del).Remove()
+            If Y_Index_Del > -1 Then
+                TreeView_TV.Nodes(X_Index).Nodes(Y_Index_Del).Remove()
                 ' A category left with no movies is removed as well.
                 If TreeView_TV.Nodes(X_Index).Nodes.Count = 0 Then TreeView_TV.Nodes(X_Index).Remove()
             End If
@@ -414,12 +411,12 @@ Partial Public Class Form_Main
                     TSCB_Movie.SelectedIndex = 0
                     ' Only a Tag without a backslash is taken as a movie ID. Other tags leave the
                     ' previous selection as it was.
-                    Dim StrFULLPAGE_Array() As String = e.Node.Tag.Split("\")
+                    Dim StrTAG_Array() As String = e.Node.Tag.Split("\")
                     ' FullPath split by the backslash gives the category at [0] and the movie name
                     ' at [1], so this expects the movie node to sit directly under its category.
                     Dim StrFULLPATH_Array() As String = e.Node.FullPath.Split("\")
-                    If StrFULLPAGE_Array.Length = 1 Then
-                        PRV_TreeMovieID = StrFULLPAGE_Array(0)
+                    If StrTAG_Array.Length = 1 Then
+                        PRV_TreeMovieID = StrTAG_Array(0)
                         PRV_TreeCategory = StrFULLPATH_Array(0)
                         PRV_TreeMovieName = StrFULLPATH_Array(1)
                         TSM_Upd_Movie.Text = "Update movie [" & PRV_TreeMovieName & "]"

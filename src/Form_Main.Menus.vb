@@ -3,8 +3,6 @@ Imports System.IO
 Partial Public Class Form_Main
     Inherits System.Windows.Forms.Form
 
-    'DYNAMIC VARIABLES
-
     Private Sub TSM_Del_Movie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Del_Movie.Click
         If PRV_TreeMovieID <> "" Then
             ' No is the default button, so pressing Enter does not delete.
@@ -20,7 +18,7 @@ Partial Public Class Form_Main
     ''' rebuild the tree at this id.
     ''' </summary>
     Private Sub TSM_Upd_Movie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_Upd_Movie.Click
-        'WRITE SERIES DATA TO DB
+        'WRITE MOVIE DATA TO DB
         If Download_Movie(PRV_TreeMovieID, False) = True Then
             '[RE-ADD]
             Add_MovieToDB(PRV_TreeMovieID, "", PRV_TreeCategory)
@@ -35,7 +33,7 @@ Partial Public Class Form_Main
     End Sub
 
     Private Sub TSCB_Movie_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSCB_Movie.SelectedIndexChanged
-        Dim SearchID As String
+        Dim New_Category As String
         Try
             ' Index changes made while PRG_Loading is set are ignored.
             If PRG_Loading = True Then Exit Sub
@@ -43,12 +41,12 @@ Partial Public Class Form_Main
             ' must not be empty.
             If TSCB_Movie.SelectedIndex > 0 And PRV_TreeMovieID <> "" And TSCB_Movie.Text <> "" Then
                 'SELECTED TEXT IS THE CATEGORY
-                SearchID = TSCB_Movie.Text
+                New_Category = TSCB_Movie.Text
                 '--------------------------------------------------------
                 'CLOSE COMBO PANEL
                 CMS_Movie.Visible = False
-                'WRITE SERIES DATA TO DB
-                If Add_MovieToDB(PRV_TreeMovieID, PRV_TreeMovieName, SearchID) = True Then
+                'WRITE MOVIE DATA TO DB
+                If Add_MovieToDB(PRV_TreeMovieID, PRV_TreeMovieName, New_Category) = True Then
                     '[DEL]
                     Delete_Movie(PRV_TreeMovieID, True)
                     Refresh_MovieTree(PRV_TreeMovieID, False)
@@ -170,21 +168,17 @@ Partial Public Class Form_Main
 
 
             Dim IMG_SPATH As String
-            Dim IMG_CUR As String
             Dim IMG_SDIR As String
             Dim IMG_NAME As String
             Dim IMG_COUNT As Double
 
             IMG_SPATH = ""
             IMG_SDIR = ""
-            IMG_CUR = ""
 
             Dim ID_VALUES As Hashtable
-            Dim ID_ARRAY As ArrayList
             ID_VALUES = New Hashtable
-            ID_ARRAY = New ArrayList
 
-            'COLLECT SERIES IDs
+            'COLLECT MOVIE IDs
             For i = 0 To PRV_DB_Movies.RS_Data.Length - 1
                 ' Rows whose id is "[INTERNAL_USE]" are skipped, and an id seen twice is added
                 ' only once.
@@ -304,7 +298,7 @@ Partial Public Class Form_Main
                             PRV_DB_Movies.RS_SearchResult(0).Item("watched") = status
                             DB_SaveXML(False)
 
-                            'UPDATE THE SERIES ICON
+                            'UPDATE THE MOVIE ICON
                             If CK_Watched.Checked = True Then
                                 TreeView_TV.SelectedNode.ImageKey = "Watched"
                                 TreeView_TV.SelectedNode.SelectedImageKey = "Watched"
@@ -331,7 +325,7 @@ Partial Public Class Form_Main
     End Sub
 
     Private Sub PB_Location_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PB_Location.Click
-        'UPDATE MOVIE/SERIE/ETC. LOCATION
+        'UPDATE MOVIE LOCATION
 
         If CheckDBState() = False Then Exit Sub
 
