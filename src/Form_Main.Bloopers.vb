@@ -24,7 +24,6 @@ Partial Public Class Form_Main
 
             Dim t_ok As Boolean
 
-            Dim t_version As String
             Dim t_LastUpdate As String
 
             Dim t_text As String
@@ -35,7 +34,6 @@ Partial Public Class Form_Main
 
             t_ok = False
 
-            t_version = ""
             t_LastUpdate = ""
 
             t_error = False

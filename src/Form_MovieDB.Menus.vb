@@ -133,7 +133,6 @@ Partial Public Class Form_MovieDB
 		Dim DAT_DIR_ID As String = ""
 		Dim DAT_DIR_IMG As String = ""
 		Dim DAT_IMG_LIST As New Collections.Hashtable
-		Dim DAT_DEL_LIST As New Collections.ArrayList
 		Dim DAT_DEL_COUNT As Double
 		For i As Integer = 0 To Me.PRV_DB_Movies.RS_Data.Length - 1
 			' Rows with id "[INTERNAL_USE]" are skipped.

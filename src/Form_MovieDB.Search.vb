@@ -242,7 +242,6 @@ Partial Public Class Form_MovieDB
         ' Replaces any stored record for the movie while keeping its watched and location values.
         ' Always returns True.
         Dim DataLocation As String = ""
-        Dim DataLastUpdate As String = ""
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 

@@ -207,19 +207,17 @@ Partial Public Class Form_MovieDB
 
                ' Every exit below resets the cursor, and any new early exit must do the same.
                Me.Cursor = Cursors.WaitCursor
-               Dim myMovieName As String = myNameArr(0)
-               Dim myMovieRate As String = ""
+               Dim myMovieID As String = myNameArr(0)
                Dim myMOVIE_BACKDROP_URL As String = ""
                Dim myMOVIE_BACKDROP_ID As String = ""
                Dim myMOVIE_POSTER_URL As String = ""
                Dim myMOVIE_POSTER_ID As String = ""
-               Dim myRND As New Random
 
                ' A missing movie file is downloaded once; if the download fails, the selection
                ' stops here.
-               If File.Exists(DB_PATH_Movies & myMovieName & ".xml") = False Then
-                  If Download_Movie(myMovieName) = False Then
-                     MessageBox.Show("Error, db " & myMovieName & ".xml not found!", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
+               If File.Exists(DB_PATH_Movies & myMovieID & ".xml") = False Then
+                  If Download_Movie(myMovieID) = False Then
+                     MessageBox.Show("Error, db " & myMovieID & ".xml not found!", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
                      Me.Cursor = Cursors.Default
                      Exit Sub
                   End If
@@ -228,7 +226,7 @@ Partial Public Class Form_MovieDB
                '/////////////////////////////////////////
                ' Build INFO page
                '/////////////////////////////////////////
-               TSM_Info.Text = "TheMovieDB.org id: " & myMovieName
+               TSM_Info.Text = "TheMovieDB.org id: " & myMovieID
                TB_Movie_Title.ContextMenuStrip = CMS_Info
 
 
@@ -236,10 +234,10 @@ Partial Public Class Form_MovieDB
                CK_Watched.Checked = False
                CK_Watched.Enabled = True
 
-               Dim myNodes As XmlNodeList = readXMLdocument(DB_PATH_Movies & myMovieName & ".xml", "OpenSearchDescription/movies/movie")
+               Dim myNodes As XmlNodeList = readXMLdocument(DB_PATH_Movies & myMovieID & ".xml", "OpenSearchDescription/movies/movie")
 
                If myNodes Is Nothing Then
-                  MessageBox.Show("Error reading " & DB_PATH_Movies & myMovieName & ".xml - wrong xml format?", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                  MessageBox.Show("Error reading " & DB_PATH_Movies & myMovieID & ".xml - wrong xml format?", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
                   Me.Cursor = Cursors.Default
                   Exit Sub
                End If
@@ -248,7 +246,7 @@ Partial Public Class Form_MovieDB
                Dim myNode As XmlNode = myNodes.Item(0)
 
                TB_Movie_Title.Text = readXML(myNode, "name", "", False, "")
-               TB_Movie_Title.Tag = myMovieName
+               TB_Movie_Title.Tag = myMovieID
                TB_Movie_Released.Text = readXML(myNode, "released", "", False, "")
                ' The unit suffix is added even when the runtime is missing, which shows " m." on
                ' its own.
@@ -266,7 +264,7 @@ Partial Public Class Form_MovieDB
 
                ' The watched and location controls are only filled and enabled when the movie has
                ' a row in the collection database; "Y" in either case marks it as watched.
-               If PRV_DB_Movies.RS_Search("id='" & myMovieName & "'") = True Then
+               If PRV_DB_Movies.RS_Search("id='" & myMovieID & "'") = True Then
                   Dim myWatch As String = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0).Item("watched"))
                   Dim myLocation As String = Read_DSItem(PRV_DB_Movies.RS_SearchResult(0).Item("location"))
                   If myWatch.ToUpper = "Y" Then CK_Watched.Checked = True
@@ -280,7 +278,7 @@ Partial Public Class Form_MovieDB
 
                ' Reselecting the same movie returns to the Series tab. A different movie refreshes
                ' the open tab, except the add tab, which is swapped for Series.
-               If myName = myMovieName Then
+               If myName = myMovieID Then
                   TabControl_Tv.SelectedTab = TabPage_Series
                Else
                   If TabControl_Tv.SelectedTab Is TabPage_AddSeries Then
@@ -347,7 +345,7 @@ Partial Public Class Form_MovieDB
                   myMOVIE_BACKDROP_ID = ""
                End Try
 
-               showImage(PB_Movie_Backdrop, DB_PATH_Images_Backdrop & myMovieName & "\", myMOVIE_BACKDROP_ID, myMOVIE_BACKDROP_URL,
+               showImage(PB_Movie_Backdrop, DB_PATH_Images_Backdrop & myMovieID & "\", myMOVIE_BACKDROP_ID, myMOVIE_BACKDROP_URL,
                          PB_DWL_Screens, PB_NOT_Screens, False, PBAR_Screen, True)
 
                '/////////////////////////////////////////
@@ -361,7 +359,7 @@ Partial Public Class Form_MovieDB
                   myMOVIE_POSTER_ID = ""
                End Try
 
-               showImage(PB_Movie_Poster, DB_PATH_Images_Poster & myMovieName & "\", myMOVIE_POSTER_ID, myMOVIE_POSTER_URL,
+               showImage(PB_Movie_Poster, DB_PATH_Images_Poster & myMovieID & "\", myMOVIE_POSTER_ID, myMOVIE_POSTER_URL,
                          PB_DWL_Posters, PB_Movie_Poster, False, PBAR_Season, True)
 
                '/////////////////////////////////////////

@@ -183,7 +183,6 @@ Partial Public Class Form_MovieDB
         ' Only original-size posters are listed.
         my_XML_Nodes = Module_XML.readXMLdocument(DB_PATH_Movies & my_MovieID & ".xml", "OpenSearchDescription/movies/movie/images/image[@type='poster' and @size='original']")
 
-        Dim my_Movie_Img As XmlNode = Nothing
         ' With no matching posters nothing is updated, including the page label.
         If my_XML_Nodes.Count > 0 Then
             '-2- PRV_...
@@ -205,7 +204,6 @@ Partial Public Class Form_MovieDB
             '-4- SET NAV
             Label_Posters_Page.Text = "Page " & PRV_Posters_CPage & "/" & PRV_Posters_TPage
             '-5- SHOW IMAGES
-            Dim max_member As Int32 = PRV_Posters_CPage * 6
             ' The first index on the page. Page 3 starts at 12 and covers nodes 12-17.
             Dim start_member As Int32 = PRV_Posters_CPage * 6 - 6
             For i As Int32 = 0 To 5
@@ -314,7 +312,6 @@ Partial Public Class Form_MovieDB
             '-4- SET NAV
             Label_Fanart_Page.Text = "Page " & PRV_Fanart_CPage & "/" & PRV_Fanart_TPage
             '-5- SHOW IMAGES
-            Dim max_member As Int32 = PRV_Fanart_CPage * 6
             ' Page 2 starts at node 6.
             Dim start_member As Int32 = PRV_Fanart_CPage * 6 - 6
 

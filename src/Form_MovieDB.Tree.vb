@@ -102,18 +102,18 @@ Partial Public Class Form_MovieDB
             If (my_ForceUpdate = True) Or (my_AddMovieID <> "") Then 'FORCE UPDATE
                 Dim SearchMovie_items As New Collections.Hashtable
                 Dim Current_Category As String = ""
-                For PRV_TV1 As Integer = 0 To PRV_DB_Movies.RS_Data.Length - 1
+                For TreeRow As Integer = 0 To PRV_DB_Movies.RS_Data.Length - 1
                     ' "[INTERNAL_USE]" is the header record DB_SaveXML always writes first, so it
                     ' is never downloaded or shown.
-                    If ((PRV_DB_Movies.RS_Data(PRV_TV1).Item("id") <> "[INTERNAL_USE]") And my_ForceUpdate) Or (PRV_DB_Movies.RS_Data(PRV_TV1).Item("id") = my_AddMovieID) Then
+                    If ((PRV_DB_Movies.RS_Data(TreeRow).Item("id") <> "[INTERNAL_USE]") And my_ForceUpdate) Or (PRV_DB_Movies.RS_Data(TreeRow).Item("id") = my_AddMovieID) Then
                         ' Ids are keyed in the Hashtable so each movie is downloaded once. If an
                         ' id appears twice, the category of its first row wins.
-                        If SearchMovie_items.ContainsKey(PRV_DB_Movies.RS_Data(PRV_TV1).Item("id")) = False Then
-                            Current_Category = Read_DSItem(PRV_DB_Movies.RS_Data(PRV_TV1).Item("category"))
+                        If SearchMovie_items.ContainsKey(PRV_DB_Movies.RS_Data(TreeRow).Item("id")) = False Then
+                            Current_Category = Read_DSItem(PRV_DB_Movies.RS_Data(TreeRow).Item("category"))
                             ' An empty category falls back to "Movies", here and when the tree is
                             ' built.
                             If Current_Category = "" Then Current_Category = "Movies"
-                            Call SearchMovie_items.Add(PRV_DB_Movies.RS_Data(PRV_TV1).Item("id"), Current_Category)
+                            Call SearchMovie_items.Add(PRV_DB_Movies.RS_Data(TreeRow).Item("id"), Current_Category)
                         End If
                     End If
                 Next
@@ -148,19 +148,12 @@ Partial Public Class Form_MovieDB
             Dim Tree_Title As String = ""
             Dim Tree_Category As String = ""
             Dim Tree_Watched As String = ""
-            Dim MovieText As String = ""
-            Dim TVDB_Banner As String = ""
-            Dim TVDB_BannerLoaded As Boolean = False
-            Dim N_Years As New Collections.Hashtable
-            Dim ParentNode_Movie As String = ""
             XDoc = Nothing
             XNode = Nothing
 
             For TreeRowMovie As Integer = 0 To TreeCount
                 If (PRV_DB_Movies.RS_Data(TreeRowMovie).Item("id") <> "[INTERNAL_USE]") And ((my_AddMovieID = "") Or (my_AddMovieID = PRV_DB_Movies.RS_Data(TreeRowMovie).Item("id"))) Then
                     Dim SNode As Integer = -1
-                    Dim SNode_Year As Integer = -1
-                    Dim INode As Integer = -1
                     Tree_Movie = PRV_DB_Movies.RS_Data(TreeRowMovie).Item("id")
                     Tree_Title = PRV_DB_Movies.RS_Data(TreeRowMovie).Item("title")
                     Tree_Category = Read_DSItem(PRV_DB_Movies.RS_Data(TreeRowMovie).Item("category"))
@@ -170,8 +163,7 @@ Partial Public Class Form_MovieDB
                     'ADD NODE
                     Dim NewNode As New TreeNode
 
-                    'FIND IF SERIES IS ALREADY LOADED
-                    INode = -1
+                    'FIND IF CATEGORY IS ALREADY LOADED
                     SNode = -1
                     ' Category nodes are top-level nodes matched by Name, so each category text
                     ' gets exactly one node.
@@ -181,7 +173,7 @@ Partial Public Class Form_MovieDB
                             Exit For
                         End If
                     Next
-                    'SERIES NOT FOUND, CREATE IT
+                    'CATEGORY NOT FOUND, CREATE IT
                     If SNode = -1 Then
                         NewNode = New TreeNode
                         NewNode.Text = Tree_Category
@@ -199,7 +191,7 @@ Partial Public Class Form_MovieDB
                         Next
                     End If
 
-                    'LOAD MOVIE INFORMATIONS TO SERIES TREEVIEW
+                    'LOAD MOVIE INFORMATIONS TO TREEVIEW
                     NewNode = New TreeNode
                     NewNode.Text = Tree_Title
                     NewNode.Name = Tree_Movie
@@ -217,8 +209,6 @@ Partial Public Class Form_MovieDB
                     ' the loop.
                     TreeView_TV.Nodes(SNode).Nodes.Add(NewNode)
                 End If
-
-                ParentNode_Movie = Tree_Movie
 
                 If my_AddMovieID = "" Then
                     Try
@@ -382,7 +372,7 @@ Partial Public Class Form_MovieDB
     Function DB_SaveXML(Optional ByVal my_OnlyInitialize As Boolean = False) As Boolean
         Dim myDBFileOut As System.IO.StreamWriter = Nothing
         Dim My_OldCursor As Cursor
-        Dim My_DBFileOld As String
+        Dim My_DBFileTmp As String
         Try
             ' Guards against re-entry: DoEvents in the write loop can let another save start while
             ' this one is running.
@@ -393,12 +383,12 @@ Partial Public Class Form_MovieDB
             My_OldCursor = Me.Cursor
             ' Writes to a .tmp file first, so the real database is only overwritten after a
             ' complete write. A leftover .tmp from an earlier run is deleted here.
-            My_DBFileOld = PRV_DBFile_Movies & ".tmp"
+            My_DBFileTmp = PRV_DBFile_Movies & ".tmp"
             Me.Cursor = Cursors.WaitCursor
-            If File.Exists(My_DBFileOld) Then
-                File.Delete(My_DBFileOld)
+            If File.Exists(My_DBFileTmp) Then
+                File.Delete(My_DBFileTmp)
             End If
-            myDBFileOut = New System.IO.StreamWriter(My_DBFileOld)
+            myDBFileOut = New System.IO.StreamWriter(My_DBFileTmp)
 
             ' The in-memory header row is dropped so it is not written a second time by the loop
             ' below. In initialize-only mode the in-memory data is not touched.
@@ -446,7 +436,7 @@ Partial Public Class Form_MovieDB
             myDBFileOut.Close()
             ' Copying with overwrite replaces the live file in one step. The .tmp stays behind
             ' until the next save deletes it.
-            File.Copy(My_DBFileOld, PRV_DBFile_Movies, True)
+            File.Copy(My_DBFileTmp, PRV_DBFile_Movies, True)
             PRV_DB_Saving = False
             Me.Cursor = My_OldCursor
             Return True

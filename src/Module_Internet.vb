@@ -114,11 +114,7 @@ Module Module_Internet
         Dim my_WriterStream As BinaryWriter = Nothing
         Try
             Dim my_FileBytes() As Byte = Nothing
-            Dim my_Bytes(0) As Byte
-            my_Bytes(0) = 0
-            Dim my_NULL() As Byte = my_Bytes
-
-            Dim RND As New Random
+            Dim my_NULL() As Byte = {0}
 
             Application.DoEvents()
 
@@ -257,8 +253,6 @@ Module Module_Internet
 
     Public Function WEB_Get(ByVal my_URL As String, Optional my_ShowError As Boolean = True) As String
         Try
-            Dim my_String As String = Nothing
-            Dim RND As New Random
             Dim my_WebClient As New WebClient
 
             Application.DoEvents()
@@ -269,9 +263,7 @@ Module Module_Internet
 
             WEB_Error_404 = False
 
-            my_String = Encoding.UTF8.GetString(my_WebClient.DownloadData(my_URL))
-
-            Return my_String
+            Return Encoding.UTF8.GetString(my_WebClient.DownloadData(my_URL))
 
         Catch ex As Exception
             Dim my_ERROR As String

@@ -21,8 +21,7 @@ Module Module_XML
             Else
                 xmlDOC.LoadXml(my_XML)
             End If
-            Dim Nodes As XmlNodeList = xmlDOC.SelectNodes(my_SelectNodes)
-            Return Nodes
+            Return xmlDOC.SelectNodes(my_SelectNodes)
         Catch ex As Exception
             Return Nothing
         End Try
@@ -34,11 +33,9 @@ Module Module_XML
 
     Public Function readXMLattribute(ByRef my_XMLnode As XmlNode, ByVal my_Attribute As String) As String
         Try
-            Dim result As String = ""
             ' A missing attribute gives Nothing and this access throws, so missing and empty
             ' attributes both yield "".
-            result = my_XMLnode.Attributes(my_Attribute).InnerText
-            Return result
+            Return my_XMLnode.Attributes(my_Attribute).InnerText
         Catch ex As Exception
             Return ""
         End Try

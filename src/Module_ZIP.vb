@@ -14,7 +14,6 @@ Module Module_ZIP
         Dim ostream As FileStream = Nothing
         Dim istream As ZipInputStream = Nothing
         Try
-            Dim record_cnt As Integer = 1
             istream = New ZipInputStream(New FileStream(zipFilename, FileMode.Open, FileAccess.Read))
             Dim zipEntry As ZipEntry = istream.GetNextEntry
             Directory.CreateDirectory(ExtractDir)
