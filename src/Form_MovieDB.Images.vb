@@ -11,7 +11,7 @@ Partial Public Class Form_MovieDB
         ' Only profile-type images at original size count, so the page total depends on that
         ' filter and not on every image in the actor file.
         Dim tmp_Nodes As XmlNodeList = readXMLdocument(DB_PATH_Actors & "actor-" & my_ActorID & ".xml", "OpenSearchDescription/people/person/images/image[@type='profile' and @size='original']")
-        Dim StartIndex As Integer, EndIndex As Integer
+        Dim StartIndex As Integer
         If tmp_Nodes.Count > 0 Then
             ' Paging state resets only when the actor changes, so redrawing the same actor keeps
             ' its current page.
@@ -31,7 +31,6 @@ Partial Public Class Form_MovieDB
                 PRV_Actor_CPage = 1
             End If
             Label_Images_Page.Text = "Page " & PRV_Actor_CPage & "/" & PRV_Actor_TPage
-            EndIndex = PRV_Actor_CPage * 12
             ' The first index on a page is (page - 1) * 12. On page 3 of 25 images that is 24..35,
             ' and only index 24 exists.
             StartIndex = (PRV_Actor_CPage * 12) - 12
@@ -350,36 +349,35 @@ Partial Public Class Form_MovieDB
 #Region " Treeview "
 
     Private Sub Delete_Movie(ByVal my_ID As String, Optional ByVal my_RemoveFromTree As Boolean = False)
-        Dim tmp_SSid As String = my_ID
         ' With my_RemoveFromTree True only the tree node goes, and the database record and the
         ' form fields are left alone.
         If my_RemoveFromTree = False Then
             ' The record is removed from the record set first and then saved to XML, so the file
             ' matches the tree.
-            PRV_DB_Movies.RS_Delete("id='" & tmp_SSid & "'")
+            PRV_DB_Movies.RS_Delete("id='" & my_ID & "'")
             DB_SaveXML(False)
             '---[ Clear fields ]---
             FRM_ClearFields()
         End If
 
         '----[ Remove treeview Item ]----
-        Dim tmp_SelCategory As Integer = 0, tmp_SelMovie As Integer = 0, tmp_RemoveShow As Integer = -1
+        Dim tmp_SelCategory As Integer = 0, tmp_SelMovie As Integer = 0, tmp_RemoveMovie As Integer = -1
         ' The tree has two levels, categories with movie nodes under them, and movies are matched
         ' by node Name.
         For tmp_SelCategory = 0 To TreeView_TV.Nodes.Count - 1
             For tmp_SelMovie = 0 To TreeView_TV.Nodes(tmp_SelCategory).Nodes.Count - 1
-                If TreeView_TV.Nodes(tmp_SelCategory).Nodes(tmp_SelMovie).Name = tmp_SSid Then
-                    tmp_RemoveShow = tmp_SelMovie : Exit For
+                If TreeView_TV.Nodes(tmp_SelCategory).Nodes(tmp_SelMovie).Name = my_ID Then
+                    tmp_RemoveMovie = tmp_SelMovie : Exit For
                 End If
             Next
             ' Because the inner loop exits first, tmp_SelCategory still holds the category of the
             ' match when this exits.
-            If tmp_RemoveShow > -1 Then Exit For
+            If tmp_RemoveMovie > -1 Then Exit For
         Next
 
         ' If no node matches, the tree is left unchanged.
-        If tmp_RemoveShow > -1 Then
-            TreeView_TV.Nodes(tmp_SelCategory).Nodes(tmp_RemoveShow).Remove()
+        If tmp_RemoveMovie > -1 Then
+            TreeView_TV.Nodes(tmp_SelCategory).Nodes(tmp_RemoveMovie).Remove()
             ' A category left with no movies is removed as well.
             If TreeView_TV.Nodes(tmp_SelCategory).Nodes.Count = 0 Then
                 TreeView_TV.Nodes(tmp_SelCategory).Remove()

@@ -10,15 +10,15 @@ Partial Public Class Form_MovieDB
 			' Index 0 is never taken as a choice. Both the saved tree ID and the text must also be
 			' non-empty.
 			If TSCB_Movie.SelectedIndex > 0 And PRV_TreeMovieID <> "" And TSCB_Movie.Text <> "" Then
-				'Get the ID of the selected manual choice
-				Dim DAT_MAL_ID As String = TSCB_Movie.Text
+				'Get the selected category
+				Dim DAT_NEW_CATEGORY As String = TSCB_Movie.Text
 				'Hide the menu
 				Me.CMS_Movie.Visible = False
-				If Me.Add_MovieToDB(Me.PRV_TreeMovieID, Me.PRV_TreeMovieName, DAT_MAL_ID) = True Then
-					' The old entry is deleted only after the add with the manual choice succeeds,
+				If Me.Add_MovieToDB(Me.PRV_TreeMovieID, Me.PRV_TreeMovieName, DAT_NEW_CATEGORY) = True Then
+					' The old entry is deleted only after the add under the new category succeeds,
 					' so a failed add leaves the existing entry in place.
 					Delete_Movie(Me.PRV_TreeMovieID, True)
-					'Now refresh only this series
+					'Now refresh only this movie
 					Refresh_MovieTree(Me.PRV_TreeMovieID, False)
 				End If
 			End If

@@ -4,20 +4,10 @@ Imports System.Xml
 Partial Public Class Form_MovieDB
     Inherits System.Windows.Forms.Form
 
-    '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-    '   P R I V A T E   F I E L D S
-    '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-
-    '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-    'SEARCH MOVIE DB
-    '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-
-    'CONTEXT MENU CAST/BANNERS
-
-#Region " G E T   S E R I E S   D A T A "
+#Region " G E T   M O V I E   D A T A "
 
     '*****************************************************************************
-    'Function button, search serues on DB
+    'Function button, search movies on DB
     '*****************************************************************************
 
     Private Sub PB_GetData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_GetData.Click
@@ -184,7 +174,7 @@ Partial Public Class Form_MovieDB
 #End Region
 
 
-#Region " S E R I E S   I M A G E "
+#Region " S E A R C H   I M A G E "
 
     ''' <summary>
     ''' Runs on Click and works on the first selected row.
@@ -231,7 +221,7 @@ Partial Public Class Form_MovieDB
 #End Region
 
     '*****************************************************************************
-    'COPY SERIES DATA FROM TVDB INTO USER DATA
+    'COPY MOVIE DATA FROM TMDB INTO USER DATA
     '*****************************************************************************
     Private Function Add_MovieToDB(ByVal my_ID As String, ByVal my_Title As String, Optional ByVal my_Category As String = "Movies") As Boolean
 
@@ -276,10 +266,10 @@ Partial Public Class Form_MovieDB
     End Function
 
 
-#Region " A D D   S E R I E S "
+#Region " A D D   M O V I E "
 
     '*****************************************************************************
-    'Function button, add series to local DB
+    'Function button, add movie to local DB
     '*****************************************************************************
 
     Private Sub PB_AddSeries_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_AddSeries.Click, Label_AddSeries.Click
@@ -334,7 +324,7 @@ Partial Public Class Form_MovieDB
 
                 Delete_Movie(MovieID, True)
 
-                'CALL REFRESH TVDBSERIES TREE
+                'CALL REFRESH MOVIE TREE
                 Refresh_MovieTree(MovieID, False)
 
                 'SAVE MAIN DB
@@ -369,7 +359,7 @@ Partial Public Class Form_MovieDB
 
 #End Region
 
-#Region " D O W N L O A D   S E R I E S "
+#Region " D O W N L O A D   M O V I E "
 
     '%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%
     'DOWNLOAD SERIES

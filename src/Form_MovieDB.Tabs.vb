@@ -38,7 +38,7 @@ Partial Public Class Form_MovieDB
             ' An empty title Tag means the ID comes from the tree node Tag, which is
             ' "DB_Name\..."; the first segment is taken as the movie ID.
             If TB_Movie_Title.Tag = "" Then
-                Dim my_Split() As String = TreeView_TV.SelectedNode.Tag.Split("\") '=> DB_Name\my_Series
+                Dim my_Split() As String = TreeView_TV.SelectedNode.Tag.Split("\") '=> DB_Name\my_Movie
                 my_MovieID = my_Split(0)
             Else
                 my_MovieID = TB_Movie_Title.Tag

@@ -29,15 +29,12 @@ Partial Public Class Form_MovieDB
     End Sub
 
 #Region "Global_Variables"
-    ''' <summary>
-    ''' New Boolean yields False, so these flags start cleared.
-    ''' </summary>
-    Dim PRV_DB_Saving As New Boolean
+    Dim PRV_DB_Saving As Boolean = False
     Dim PRV_DB_Key As String = ""
     Dim PRV_TreeCategory As String = ""
     Dim PRV_TreeMovieID As String = ""
     Dim PRV_TreeMovieName As String = ""
-    Dim PRV_TreeRefreshing As New Boolean
+    Dim PRV_TreeRefreshing As Boolean = False
     Dim PRV_DBFile_Movies As String = ""
     Dim PRV_DBFile_Categories As String = ""
     Dim PRV_DBFile_Video As String = ""
