@@ -6,11 +6,6 @@ Partial Public Class Form_Main
 
 #Region " Windows Form Designer generated code "
 
-    ''' <summary>
-    ''' Fields declared WithEvents attach any Sub with a Handles clause when a control is assigned
-    ''' to them, and detach it when the field is reassigned or set to Nothing. Renaming one of these
-    ''' fields breaks every Handles clause that names it.
-    ''' </summary>
     Friend WithEvents TSM_Browse_Path As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TSM_Copy_Img_File As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TSM_Copy_ImgTmb As System.Windows.Forms.ToolStripMenuItem
@@ -35,10 +30,6 @@ Partial Public Class Form_Main
     Friend WithEvents PB_Location As System.Windows.Forms.PictureBox
     Friend WithEvents PB_Location_C As System.Windows.Forms.PictureBox
     Friend WithEvents PB_Location_M As System.Windows.Forms.PictureBox
-    ''' <summary>
-    ''' These two fields are Labels, so the user cannot edit their text, and code must not treat
-    ''' them as TextBoxes.
-    ''' </summary>
     Friend WithEvents TB_Movie_Tagline As System.Windows.Forms.Label
     Friend WithEvents TB_Movie_Votes As System.Windows.Forms.Label
     Friend WithEvents Label_Revenue As System.Windows.Forms.Label
@@ -60,10 +51,6 @@ Partial Public Class Form_Main
     Friend WithEvents PB_Images_Next As System.Windows.Forms.PictureBox
     Friend WithEvents Label_Images_Prev As System.Windows.Forms.Label
     Friend WithEvents PB_Images_Prev As System.Windows.Forms.PictureBox
-    ''' <summary>
-    ''' Each PictureBox here is declared next to a ProgressBar with the same number, so the two sets
-    ''' are kept side by side.
-    ''' </summary>
     Friend WithEvents PBAR_Images_01 As System.Windows.Forms.ProgressBar
     Friend WithEvents PB_Images_01 As System.Windows.Forms.PictureBox
     Friend WithEvents PB_Images_07 As System.Windows.Forms.PictureBox

@@ -3,10 +3,6 @@ Partial Public Class Form_Main
 
 #Region "Public Variables"
 
-    ''' <summary>
-    ''' These fields are Public and mutable, so other classes can change them. Nothing here
-    ''' synchronises access, so they should be touched only from the UI thread.
-    ''' </summary>
     Public PRV_DB_Saving As Boolean = False
     Public PRV_DB_Key As String = ""
     Public PRV_TreeCategory As String = ""
@@ -17,9 +13,6 @@ Partial Public Class Form_Main
     Public PRV_DBFile_Categories As String = ""
     Public PRV_DBFile_Video As String = ""
     Public PRV_DBFile_Bloopers As String = ""
-    ''' <summary>
-    ''' The posters, fan art and actor page counters all start at 0 until something sets them.
-    ''' </summary>
     Public PRV_Posters_ID As String = ""
     Public PRV_Posters_CPage As Integer = 0
     Public PRV_Posters_TPage As Integer = 0
@@ -29,17 +22,11 @@ Partial Public Class Form_Main
     Public PRV_Actor_ID As String = ""
     Public PRV_Actor_CPage As Integer = 0
     Public PRV_Actor_TPage As Integer = 0
-    ''' <summary>
-    ''' This stays Nothing until it is assigned, so readers must check for Nothing before using it.
-    ''' </summary>
     Public DAT_ImageMenu_Picture As PictureBox = Nothing
     Public PRV_AlreadySearched As Boolean = False
     Public FILTER_Text As String = ""
     Public FILTER_Last As String = ""
     Public FILTER_Highlight As Boolean = False
-    ''' <summary>
-    ''' These start at -1, which lies outside any zero-based index range.
-    ''' </summary>
     Public FILTER_PosCat As Integer = -1
     Public FILTER_PosName As Integer = -1
     Public FILTER_Bloopers_Last As String = ""
@@ -52,11 +39,6 @@ Partial Public Class Form_Main
 #Region "Controls"
 
     Private components As System.ComponentModel.IContainer
-    ''' <summary>
-    ''' Each WithEvents field re-wires its Handles clauses whenever it is assigned. Replacing a
-    ''' control therefore moves its event handlers to the new instance and detaches them from the
-    ''' old one.
-    ''' </summary>
     Friend WithEvents ListView_Cast As System.Windows.Forms.ListView
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
@@ -83,10 +65,6 @@ Partial Public Class Form_Main
     Friend WithEvents PB_Add_Movie As System.Windows.Forms.PictureBox
     Friend WithEvents PB_Config As System.Windows.Forms.PictureBox
     Friend WithEvents Label_Line As System.Windows.Forms.Label
-    ''' <summary>
-    ''' PB_Star_1 to PB_Star_10 are ten separate boxes, and PictureBox_Star0 to PictureBox_Star2 are
-    ''' a separate set of three.
-    ''' </summary>
     Friend WithEvents PB_Star_1 As System.Windows.Forms.PictureBox
     Friend WithEvents PB_Star_10 As System.Windows.Forms.PictureBox
     Friend WithEvents PB_Star_9 As System.Windows.Forms.PictureBox
@@ -123,21 +101,14 @@ Partial Public Class Form_Main
 
 #End Region
 
-    ''' <summary>
-    ''' InitializeComponent must run first because it assigns the WithEvents fields. Until then
-    ''' those fields are Nothing, and no Handles event is attached.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' The container is disposed only on an explicit Dispose. During finalization its managed
-        ' objects may already be collected.
         If disposing Then
             If components IsNot Nothing Then components.Dispose()
         End If
-        ' The base call runs in both cases so the form always releases its own resources.
         MyBase.Dispose(disposing)
     End Sub
 

@@ -7,15 +7,7 @@ Imports System.Reflection.BindingFlags
 Partial Public Class Form_MovieDB
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' This container is Nothing until something assigns it, so any code that disposes it has to
-    ''' test for Nothing first.
-    ''' </summary>
     Private components As System.ComponentModel.IContainer
-    ''' <summary>
-    ''' WithEvents lets Handles clauses bind to these controls. Assigning a new control to one of
-    ''' these fields moves its handlers to the new instance and detaches them from the old one.
-    ''' </summary>
     Friend WithEvents ListView_Cast As System.Windows.Forms.ListView
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
@@ -111,18 +103,9 @@ Partial Public Class Form_MovieDB
     Friend WithEvents PB_RND_IMG_2 As System.Windows.Forms.PictureBox
     Friend WithEvents PB_RND_IMG_3 As System.Windows.Forms.PictureBox
     Friend WithEvents PB_RND_IMG_4 As System.Windows.Forms.PictureBox
-    ''' <summary>
-    ''' This is the Windows Forms timer, so Tick runs on the UI thread and may touch controls
-    ''' directly. The full name keeps it apart from System.Threading.Timer, which the Imports above
-    ''' bring into scope.
-    ''' </summary>
     Friend WithEvents Timer_Fanart As System.Windows.Forms.Timer
     Friend WithEvents CMS_Movie As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents TSM_Del_Movie As System.Windows.Forms.ToolStripMenuItem
-    ''' <summary>
-    ''' Each progress bar pairs by name suffix with a picture box, such as PBAR_Fanart_1 with
-    ''' PB_Fanart_1. Adding or renumbering a slot means changing both fields.
-    ''' </summary>
     Friend WithEvents PBAR_Fanart_1 As System.Windows.Forms.ProgressBar
     Friend WithEvents PBAR_Fanart_6 As System.Windows.Forms.ProgressBar
     Friend WithEvents PBAR_Fanart_5 As System.Windows.Forms.ProgressBar
@@ -171,11 +154,6 @@ Partial Public Class Form_MovieDB
     Friend WithEvents Label_Video_Line As System.Windows.Forms.Label
     Friend WithEvents Label_Data_Line As System.Windows.Forms.Label
     Friend WithEvents Label18 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Unlike the other fields, this type is unqualified. The file imports only SharpZipLib and
-    ''' System.Threading, so PictureBox resolves only through a project-level import of
-    ''' System.Windows.Forms.
-    ''' </summary>
     Friend WithEvents PB_Movie_Backdrop As PictureBox
 
 #Region "Form Global Variables"
@@ -190,18 +168,8 @@ Partial Public Class Form_MovieDB
     '//Setup new XMLDB type classes, for storing data once we get it.
     Private PRV_DB_Movies As Class_XMLDB
     Private PRV_DB_Categories As Class_XMLDB
-    ''' <summary>
-    ''' Hashtable is untyped, so keys and values come back as Object and must be cast. Looking up a
-    ''' missing key returns Nothing instead of throwing, so callers have to test the result.
-    ''' </summary>
     Private PRV_DB_CategoriesHT As Hashtable
-    ''' <summary>
-    ''' The same Hashtable rules apply here: values need a cast, and a missing key gives Nothing.
-    ''' </summary>
     Private PRV_DB_VideoHT As Hashtable
-    ''' <summary>
-    ''' This starts False, like the other Boolean fields.
-    ''' </summary>
     Private PRV_DB_Edit As Boolean
 
 #End Region
