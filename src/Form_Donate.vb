@@ -12,7 +12,7 @@ Public Class Form_Donate
 
     End Sub
 
-    Private Sub Form_Donate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_Help_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Titolo del form
         Me.Text = PRG_Name & " - Donate and register"

@@ -330,7 +330,7 @@ Partial Public Class Form_Main
         If config_Read("seriesLanguage", "") = "" Then
             DB_Language = "en"
             config_Save("seriesLanguage", "en", "", False)
-            MessageBox.Show("Free MovieDB supports multiple movies languages!" & vbNewLine & vbNewLine & "You can select your default language in the options.", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(PRG_Name & " supports multiple movies languages!" & vbNewLine & vbNewLine & "You can select your default language in the options.", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             DB_Language = config_Read("seriesLanguage", "")
         End If

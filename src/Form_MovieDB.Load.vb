@@ -360,7 +360,7 @@ Partial Public Class Form_MovieDB
             ' longer empty, the notice below appears only once.
             DB_Language = "en"
             Config_Save("seriesLanguage", "en", "", False)
-            MessageBox.Show("Free MovieDB supports multiple movies languages!" & vbNewLine & vbNewLine & "You can select your default language in the options.", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(PRG_Name & " supports multiple movies languages!" & vbNewLine & vbNewLine & "You can select your default language in the options.", PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             DB_Language = Config_Read("seriesLanguage", "")
         End If

@@ -443,7 +443,7 @@ Partial Public Class Form_MovieDB
         Catch ex As Exception
             ' Any failure leaves the previous database file in place, because it is only replaced
             ' by the copy above.
-            System.Windows.Forms.MessageBox.Show("FATAL ERROR: cannote save DB. Please close and reopen Free MovieDB." & vbNewLine & "Error description: " & ex.Message, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            System.Windows.Forms.MessageBox.Show("FATAL ERROR: cannote save DB. Please close and reopen " & PRG_Name & "." & vbNewLine & "Error description: " & ex.Message, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' The .tmp file is released, so the next save can delete it.
             If myDBFileOut IsNot Nothing Then myDBFileOut.Close()
             PRV_DB_Saving = False
